@@ -1,0 +1,350 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class cGTOnly_4
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(cGTOnly_4))
+        Me.lblRazredIzolacijeTP = New System.Windows.Forms.Label()
+        Me.lblVrstaTP = New System.Windows.Forms.Label()
+        Me.lblNamestitev = New System.Windows.Forms.Label()
+        Me.pickRazredIzolacijeTP = New Syncfusion.Windows.Forms.ButtonAdv()
+        Me.pickVrstaTP = New Syncfusion.Windows.Forms.ButtonAdv()
+        Me.pickNamestitev = New Syncfusion.Windows.Forms.ButtonAdv()
+        Me.lblNacinOgrevanjaTP = New System.Windows.Forms.Label()
+        Me.pickNacinOgrevanjaTP = New Syncfusion.Windows.Forms.ButtonAdv()
+        Me.pnlBottom = New System.Windows.Forms.Panel()
+        Me.pnlGrid = New System.Windows.Forms.Panel()
+        Me.gridInput = New C1.Win.C1FlexGrid.C1FlexGrid()
+        Me.cbPrivzete = New System.Windows.Forms.CheckBox()
+        Me.pnlNacinOgrHra = New System.Windows.Forms.Panel()
+        Me.txtNacinOgrevanjaTP = New BravoLor.cTextBox()
+        Me.txtRazredIzolacijeTP = New BravoLor.cTextBox()
+        Me.txtVrstaTP = New BravoLor.cTextBox()
+        Me.txtNamestitev = New BravoLor.cTextBox()
+        Me.pnlBottom.SuspendLayout()
+        CType(Me.gridInput, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.pnlGrid.SuspendLayout()
+        Me.pnlNacinOgrHra.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'lblRazredIzolacijeTP
+        '
+        Me.lblRazredIzolacijeTP.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lblRazredIzolacijeTP.ForeColor = System.Drawing.Color.DimGray
+        Me.lblRazredIzolacijeTP.Location = New System.Drawing.Point(2, 48)
+        Me.lblRazredIzolacijeTP.Name = "lblRazredIzolacijeTP"
+        Me.lblRazredIzolacijeTP.Size = New System.Drawing.Size(176, 16)
+        Me.lblRazredIzolacijeTP.TabIndex = 114
+        Me.lblRazredIzolacijeTP.Text = "Razred izolacije komponent"
+        Me.lblRazredIzolacijeTP.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lblVrstaTP
+        '
+        Me.lblVrstaTP.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lblVrstaTP.ForeColor = System.Drawing.Color.DimGray
+        Me.lblVrstaTP.Location = New System.Drawing.Point(13, 22)
+        Me.lblVrstaTP.Name = "lblVrstaTP"
+        Me.lblVrstaTP.Size = New System.Drawing.Size(135, 16)
+        Me.lblVrstaTP.TabIndex = 108
+        Me.lblVrstaTP.Text = "Vrsta toplotne postaje"
+        Me.lblVrstaTP.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'lblNamestitev
+        '
+        Me.lblNamestitev.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lblNamestitev.ForeColor = System.Drawing.Color.DimGray
+        Me.lblNamestitev.Location = New System.Drawing.Point(11, 0)
+        Me.lblNamestitev.Name = "lblNamestitev"
+        Me.lblNamestitev.Size = New System.Drawing.Size(190, 16)
+        Me.lblNamestitev.TabIndex = 107
+        Me.lblNamestitev.Text = "Namestitev generatorja toplote"
+        Me.lblNamestitev.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'pickRazredIzolacijeTP
+        '
+        Me.pickRazredIzolacijeTP.Appearance = Syncfusion.Windows.Forms.ButtonAppearance.Metro
+        Me.pickRazredIzolacijeTP.BorderStyleAdv = CType(9, Syncfusion.Windows.Forms.ButtonAdvBorderStyle)
+        Me.pickRazredIzolacijeTP.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.pickRazredIzolacijeTP.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
+        Me.pickRazredIzolacijeTP.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.pickRazredIzolacijeTP.Image = CType(resources.GetObject("pickRazredIzolacijeTP.Image"), System.Drawing.Image)
+        Me.pickRazredIzolacijeTP.Location = New System.Drawing.Point(505, 46)
+        Me.pickRazredIzolacijeTP.Name = "pickRazredIzolacijeTP"
+        Me.pickRazredIzolacijeTP.Size = New System.Drawing.Size(15, 15)
+        Me.pickRazredIzolacijeTP.TabIndex = 116
+        Me.pickRazredIzolacijeTP.UseVisualStyle = False
+        Me.pickRazredIzolacijeTP.Visible = False
+        '
+        'pickVrstaTP
+        '
+        Me.pickVrstaTP.Appearance = Syncfusion.Windows.Forms.ButtonAppearance.Metro
+        Me.pickVrstaTP.BorderStyleAdv = CType(9, Syncfusion.Windows.Forms.ButtonAdvBorderStyle)
+        Me.pickVrstaTP.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.pickVrstaTP.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
+        Me.pickVrstaTP.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.pickVrstaTP.Image = CType(resources.GetObject("pickVrstaTP.Image"), System.Drawing.Image)
+        Me.pickVrstaTP.Location = New System.Drawing.Point(505, 22)
+        Me.pickVrstaTP.Name = "pickVrstaTP"
+        Me.pickVrstaTP.Size = New System.Drawing.Size(15, 15)
+        Me.pickVrstaTP.TabIndex = 111
+        Me.pickVrstaTP.UseVisualStyle = False
+        Me.pickVrstaTP.Visible = False
+        '
+        'pickNamestitev
+        '
+        Me.pickNamestitev.Appearance = Syncfusion.Windows.Forms.ButtonAppearance.Metro
+        Me.pickNamestitev.BorderStyleAdv = CType(9, Syncfusion.Windows.Forms.ButtonAdvBorderStyle)
+        Me.pickNamestitev.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.pickNamestitev.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
+        Me.pickNamestitev.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.pickNamestitev.Image = CType(resources.GetObject("pickNamestitev.Image"), System.Drawing.Image)
+        Me.pickNamestitev.Location = New System.Drawing.Point(505, -2)
+        Me.pickNamestitev.Name = "pickNamestitev"
+        Me.pickNamestitev.Size = New System.Drawing.Size(15, 15)
+        Me.pickNamestitev.TabIndex = 109
+        Me.pickNamestitev.UseVisualStyle = False
+        Me.pickNamestitev.Visible = False
+        '
+        'lblNacinOgrevanjaTP
+        '
+        Me.lblNacinOgrevanjaTP.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lblNacinOgrevanjaTP.ForeColor = System.Drawing.Color.DimGray
+        Me.lblNacinOgrevanjaTP.Location = New System.Drawing.Point(1, 3)
+        Me.lblNacinOgrevanjaTP.Name = "lblNacinOgrevanjaTP"
+        Me.lblNacinOgrevanjaTP.Size = New System.Drawing.Size(162, 16)
+        Me.lblNacinOgrevanjaTP.TabIndex = 117
+        Me.lblNacinOgrevanjaTP.Text = "Način ogrevanja hranilnika"
+        Me.lblNacinOgrevanjaTP.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'pickNacinOgrevanjaTP
+        '
+        Me.pickNacinOgrevanjaTP.Appearance = Syncfusion.Windows.Forms.ButtonAppearance.Metro
+        Me.pickNacinOgrevanjaTP.BorderStyleAdv = CType(9, Syncfusion.Windows.Forms.ButtonAdvBorderStyle)
+        Me.pickNacinOgrevanjaTP.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.pickNacinOgrevanjaTP.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Silver
+        Me.pickNacinOgrevanjaTP.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.pickNacinOgrevanjaTP.Image = CType(resources.GetObject("pickNacinOgrevanjaTP.Image"), System.Drawing.Image)
+        Me.pickNacinOgrevanjaTP.Location = New System.Drawing.Point(497, 3)
+        Me.pickNacinOgrevanjaTP.Name = "pickNacinOgrevanjaTP"
+        Me.pickNacinOgrevanjaTP.Size = New System.Drawing.Size(15, 15)
+        Me.pickNacinOgrevanjaTP.TabIndex = 125
+        Me.pickNacinOgrevanjaTP.Visible = False
+        '
+        'pnlBottom
+        '
+        Me.pnlBottom.Controls.Add(Me.pnlGrid)
+        Me.pnlBottom.Controls.Add(Me.pnlNacinOgrHra)
+        Me.pnlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlBottom.Location = New System.Drawing.Point(8, 70)
+        Me.pnlBottom.Name = "pnlBottom"
+        Me.pnlBottom.Size = New System.Drawing.Size(528, 310)
+        Me.pnlBottom.TabIndex = 127
+        '
+        'gridInput
+        '
+        Me.gridInput.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
+        Me.gridInput.AllowResizing = C1.Win.C1FlexGrid.AllowResizingEnum.None
+        Me.gridInput.AllowSorting = C1.Win.C1FlexGrid.AllowSortingEnum.None
+        Me.gridInput.BackColor = System.Drawing.Color.White
+        Me.gridInput.BorderStyle = C1.Win.C1FlexGrid.Util.BaseControls.BorderStyleEnum.None
+        Me.gridInput.ColumnInfo = resources.GetString("gridInput.ColumnInfo")
+        Me.gridInput.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.gridInput.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.gridInput.ForeColor = System.Drawing.Color.Black
+        Me.gridInput.HighLight = C1.Win.C1FlexGrid.HighLightEnum.Never
+        Me.gridInput.Location = New System.Drawing.Point(0, 29)
+        Me.gridInput.Name = "gridInput"
+        Me.gridInput.Rows.Count = 3
+        Me.gridInput.Rows.DefaultSize = 20
+        Me.gridInput.Rows.MaxSize = 30
+        Me.gridInput.Rows.MinSize = 24
+        Me.gridInput.ScrollBars = System.Windows.Forms.ScrollBars.None
+        Me.gridInput.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Cell
+        Me.gridInput.ShowButtons = CType(2, C1.Win.C1FlexGrid.ShowButtonsEnum)
+        Me.gridInput.ShowSortPosition = C1.Win.C1FlexGrid.ShowSortPositionEnum.None
+        Me.gridInput.Size = New System.Drawing.Size(528, 239)
+        Me.gridInput.StyleInfo = resources.GetString("gridInput.StyleInfo")
+        Me.gridInput.TabIndex = 112
+        '
+        'pnlGrid
+        '
+        Me.pnlGrid.Controls.Add(Me.cbPrivzete)
+        Me.pnlGrid.Controls.Add(Me.gridInput)
+        Me.pnlGrid.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlGrid.Location = New System.Drawing.Point(0, 34)
+        Me.pnlGrid.Name = "pnlGrid"
+        Me.pnlGrid.Size = New System.Drawing.Size(528, 268)
+        Me.pnlGrid.TabIndex = 114
+        '
+        'cbPrivzete
+        '
+        Me.cbPrivzete.AutoSize = True
+        Me.cbPrivzete.BackColor = System.Drawing.Color.Transparent
+        Me.cbPrivzete.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.cbPrivzete.Location = New System.Drawing.Point(246, 6)
+        Me.cbPrivzete.Name = "cbPrivzete"
+        Me.cbPrivzete.Size = New System.Drawing.Size(273, 17)
+        Me.cbPrivzete.TabIndex = 113
+        Me.cbPrivzete.Text = "Privzete vrednosti glede na nazivno moč po projektu"
+        Me.cbPrivzete.UseVisualStyleBackColor = False
+        '
+        'pnlNacinOgrHra
+        '
+        Me.pnlNacinOgrHra.Controls.Add(Me.lblNacinOgrevanjaTP)
+        Me.pnlNacinOgrHra.Controls.Add(Me.pickNacinOgrevanjaTP)
+        Me.pnlNacinOgrHra.Controls.Add(Me.txtNacinOgrevanjaTP)
+        Me.pnlNacinOgrHra.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlNacinOgrHra.Location = New System.Drawing.Point(0, 0)
+        Me.pnlNacinOgrHra.Name = "pnlNacinOgrHra"
+        Me.pnlNacinOgrHra.Size = New System.Drawing.Size(528, 34)
+        Me.pnlNacinOgrHra.TabIndex = 113
+        '
+        'txtNacinOgrevanjaTP
+        '
+        Me.txtNacinOgrevanjaTP.BackColor = System.Drawing.SystemColors.Window
+        Me.txtNacinOgrevanjaTP.CheckInput = True
+        Me.txtNacinOgrevanjaTP.Enabled = False
+        Me.txtNacinOgrevanjaTP.ErrorMessage = "Smer je obvezno vnosno polje"
+        Me.txtNacinOgrevanjaTP.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.txtNacinOgrevanjaTP.InputFormat = BravoLor.cTextBox.eInputFormat.Niz
+        Me.txtNacinOgrevanjaTP.LineColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
+        Me.txtNacinOgrevanjaTP.Location = New System.Drawing.Point(169, 3)
+        Me.txtNacinOgrevanjaTP.MaxLength = 32767
+        Me.txtNacinOgrevanjaTP.MyBackColor = System.Drawing.Color.White
+        Me.txtNacinOgrevanjaTP.MyForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtNacinOgrevanjaTP.MyReadOnly = True
+        Me.txtNacinOgrevanjaTP.MyText = ""
+        Me.txtNacinOgrevanjaTP.Name = "txtNacinOgrevanjaTP"
+        Me.txtNacinOgrevanjaTP.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtNacinOgrevanjaTP.SelectOnEnter = False
+        Me.txtNacinOgrevanjaTP.Size = New System.Drawing.Size(343, 16)
+        Me.txtNacinOgrevanjaTP.TabIndex = 126
+        Me.txtNacinOgrevanjaTP.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
+        '
+        'txtRazredIzolacijeTP
+        '
+        Me.txtRazredIzolacijeTP.BackColor = System.Drawing.SystemColors.Window
+        Me.txtRazredIzolacijeTP.CheckInput = True
+        Me.txtRazredIzolacijeTP.Enabled = False
+        Me.txtRazredIzolacijeTP.ErrorMessage = "Cona je obvezno vnosno polje"
+        Me.txtRazredIzolacijeTP.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.txtRazredIzolacijeTP.InputFormat = BravoLor.cTextBox.eInputFormat.Niz
+        Me.txtRazredIzolacijeTP.LineColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
+        Me.txtRazredIzolacijeTP.Location = New System.Drawing.Point(184, 48)
+        Me.txtRazredIzolacijeTP.MaxLength = 50
+        Me.txtRazredIzolacijeTP.MyBackColor = System.Drawing.Color.White
+        Me.txtRazredIzolacijeTP.MyForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtRazredIzolacijeTP.MyReadOnly = True
+        Me.txtRazredIzolacijeTP.MyText = ""
+        Me.txtRazredIzolacijeTP.Name = "txtRazredIzolacijeTP"
+        Me.txtRazredIzolacijeTP.SelectOnEnter = False
+        Me.txtRazredIzolacijeTP.Size = New System.Drawing.Size(336, 16)
+        Me.txtRazredIzolacijeTP.TabIndex = 115
+        Me.txtRazredIzolacijeTP.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
+        '
+        'txtVrstaTP
+        '
+        Me.txtVrstaTP.BackColor = System.Drawing.SystemColors.Window
+        Me.txtVrstaTP.CheckInput = True
+        Me.txtVrstaTP.Enabled = False
+        Me.txtVrstaTP.ErrorMessage = "Cona je obvezno vnosno polje"
+        Me.txtVrstaTP.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.txtVrstaTP.InputFormat = BravoLor.cTextBox.eInputFormat.Niz
+        Me.txtVrstaTP.LineColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
+        Me.txtVrstaTP.Location = New System.Drawing.Point(149, 24)
+        Me.txtVrstaTP.MaxLength = 50
+        Me.txtVrstaTP.MyBackColor = System.Drawing.Color.White
+        Me.txtVrstaTP.MyForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtVrstaTP.MyReadOnly = True
+        Me.txtVrstaTP.MyText = ""
+        Me.txtVrstaTP.Name = "txtVrstaTP"
+        Me.txtVrstaTP.SelectOnEnter = False
+        Me.txtVrstaTP.Size = New System.Drawing.Size(371, 16)
+        Me.txtVrstaTP.TabIndex = 110
+        Me.txtVrstaTP.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
+        '
+        'txtNamestitev
+        '
+        Me.txtNamestitev.BackColor = System.Drawing.SystemColors.Window
+        Me.txtNamestitev.CheckInput = True
+        Me.txtNamestitev.Enabled = False
+        Me.txtNamestitev.ErrorMessage = "Naziv je obvezno vnosno polje"
+        Me.txtNamestitev.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.txtNamestitev.InputFormat = BravoLor.cTextBox.eInputFormat.Niz
+        Me.txtNamestitev.LineColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
+        Me.txtNamestitev.Location = New System.Drawing.Point(207, 0)
+        Me.txtNamestitev.MaxLength = 50
+        Me.txtNamestitev.MyBackColor = System.Drawing.Color.White
+        Me.txtNamestitev.MyForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtNamestitev.MyReadOnly = False
+        Me.txtNamestitev.MyText = ""
+        Me.txtNamestitev.Name = "txtNamestitev"
+        Me.txtNamestitev.SelectOnEnter = False
+        Me.txtNamestitev.Size = New System.Drawing.Size(313, 16)
+        Me.txtNamestitev.TabIndex = 106
+        Me.txtNamestitev.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
+        '
+        'cGTOnly_4
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.Controls.Add(Me.pnlBottom)
+        Me.Controls.Add(Me.pickRazredIzolacijeTP)
+        Me.Controls.Add(Me.txtRazredIzolacijeTP)
+        Me.Controls.Add(Me.lblRazredIzolacijeTP)
+        Me.Controls.Add(Me.pickVrstaTP)
+        Me.Controls.Add(Me.txtVrstaTP)
+        Me.Controls.Add(Me.pickNamestitev)
+        Me.Controls.Add(Me.lblVrstaTP)
+        Me.Controls.Add(Me.lblNamestitev)
+        Me.Controls.Add(Me.txtNamestitev)
+        Me.Name = "cGTOnly_4"
+        Me.Padding = New System.Windows.Forms.Padding(8, 0, 8, 0)
+        Me.Size = New System.Drawing.Size(544, 380)
+        Me.pnlBottom.ResumeLayout(False)
+        CType(Me.gridInput, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.pnlGrid.ResumeLayout(False)
+        Me.pnlGrid.PerformLayout()
+        Me.pnlNacinOgrHra.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents pickRazredIzolacijeTP As Syncfusion.Windows.Forms.ButtonAdv
+    Friend WithEvents txtRazredIzolacijeTP As BravoLor.cTextBox
+    Friend WithEvents lblRazredIzolacijeTP As System.Windows.Forms.Label
+    Friend WithEvents pickVrstaTP As Syncfusion.Windows.Forms.ButtonAdv
+    Friend WithEvents txtVrstaTP As BravoLor.cTextBox
+    Friend WithEvents pickNamestitev As Syncfusion.Windows.Forms.ButtonAdv
+    Friend WithEvents lblVrstaTP As System.Windows.Forms.Label
+    Friend WithEvents lblNamestitev As System.Windows.Forms.Label
+    Friend WithEvents txtNamestitev As BravoLor.cTextBox
+    Friend WithEvents lblNacinOgrevanjaTP As System.Windows.Forms.Label
+    Friend WithEvents pickNacinOgrevanjaTP As Syncfusion.Windows.Forms.ButtonAdv
+    Friend WithEvents txtNacinOgrevanjaTP As BravoLor.cTextBox
+    Friend WithEvents pnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents pnlNacinOgrHra As System.Windows.Forms.Panel
+    Friend WithEvents pnlGrid As System.Windows.Forms.Panel
+    Friend WithEvents cbPrivzete As System.Windows.Forms.CheckBox
+    Friend WithEvents gridInput As C1.Win.C1FlexGrid.C1FlexGrid
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class cKonstrukcijaTla
+    Inherits System.Windows.Forms.UserControl
+
+End Class
