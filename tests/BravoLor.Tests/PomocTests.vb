@@ -1,0 +1,29 @@
+' The zone helpers for intermittent heating and internal gains (jobs 22-23).
+Public Class PomocTests
+
+    <Fact>
+    Public Sub EquivalentTemperatureWeighsDayAndNightHours()
+        Using f As New BravoLor.CalcPomoc
+            f.Type = BravoLor.CalcPomoc.CalcType.Temperatura
+            f.SetZacetneVrednosti(12, 22, 20)
+            f.Show()
+            f.bntOK.PerformClick()
+            ' 12 h at 22 and 12 h at 18 (the night value that keeps the average 20)
+            Assert.Equal(20.0, f.CalculateValue, 6)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InternalGainsOfHousingAreCappedAtFour()
+        Using f As New BravoLor.CalcPomoc
+            f.SifraNamembnosti = "111"
+            f.Type = BravoLor.CalcPomoc.CalcType.Viri
+            f.SetZacetneVrednosti(24, 6, 6)
+            f.Show()
+            f.bntOK.PerformClick()
+            Assert.Equal(4.0, f.CalculateValue, 6)
+            Assert.Equal(4.0, f.DanTemp, 6)
+        End Using
+    End Sub
+
+End Class
