@@ -168,7 +168,8 @@ Namespace Global.System.Data.OleDb
                 Case OleDbType.Double : Return CDbl(Value)
                 Case OleDbType.VarChar, OleDbType.LongVarWChar : Return CStr(Value)
                 Case OleDbType.Date, OleDbType.DBTimeStamp : Return CDate(Value)
-                Case OleDbType.Guid : Return If(TypeOf Value Is Guid, Value, New Guid(CStr(Value)))
+                ' As text, the way the shipped script writes GUIDs, so the two compare equal.
+                Case OleDbType.Guid : Return If(TypeOf Value Is Guid, DirectCast(Value, Guid), New Guid(CStr(Value))).ToString()
             End Select
             Return Value
         End Function

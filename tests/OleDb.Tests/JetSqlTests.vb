@@ -52,6 +52,7 @@ Public Class JetSqlTests
         Assert.True(rdr.Read())
         Assert.Equal({"12", True, False}, {rdr.GetValue(0), rdr.GetValue(1), rdr.GetValue(2)})
         rdr.Close()
+        Assert.Equal(1, Ukaz("SELECT count(*) FROM TipOkno WHERE unid = '" & g.ToString() & "'").ExecuteScalar())   ' as a script writes it
         Assert.Equal("3 4", Ukaz("SELECT idCona || ' ' || idProjekt FROM ZunanjiOvoj").ExecuteScalar())
     End Sub
 
