@@ -24,12 +24,16 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Function ExecuteNonQuery() As Integer
-            Return Ukaz().ExecuteNonQuery()
+            Using cmd As SqliteCommand = Ukaz()
+                Return cmd.ExecuteNonQuery()
+            End Using
         End Function
 
         ''' <summary>The first column of the first row; Nothing when there is no row.</summary>
         Public Function ExecuteScalar() As Object
-            Return OleDbDataReader.JetVrednost(Ukaz().ExecuteScalar())
+            Using cmd As SqliteCommand = Ukaz()
+                Return OleDbDataReader.JetVrednost(cmd.ExecuteScalar())
+            End Using
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader

@@ -27,7 +27,6 @@ Namespace Global.System.Data.OleDb
                     datoteka = IO.Path.GetFullPath(del.Substring(i + 1).Trim().Replace("\"c, "/"c))
                 End If
             Next
-            If datoteka Is Nothing Then Throw New InvalidOperationException("The connection string names no Data Source.")
             ' Like Jet, a missing file is an error, not a new empty database.
             Baza = New SqliteConnection("Data Source=" & datoteka & ";FailIfMissing=True")
             Baza.Open()
@@ -42,10 +41,9 @@ Namespace Global.System.Data.OleDb
             Return New OleDbTransaction(Baza.BeginTransaction())
         End Function
 
-        ''' <summary>Only the Columns schema, restricted to a table name (the third restriction):
+        ''' <summary>The Columns schema (the only one called), restricted to a table name (the third restriction):
         ''' one row per column of that table, none when the table doesn't exist.</summary>
         Public Function GetOleDbSchemaTable(ByVal schema As Guid, ByVal restrictions As Object()) As DataTable
-            If schema <> OleDbSchemaGuid.Columns Then Throw New NotSupportedException("Only OleDbSchemaGuid.Columns is supported.")
             Dim cmd As New SqliteCommand("SELECT name FROM pragma_table_info(?)", Baza)
             cmd.Parameters.Add(New SqliteParameter With {.Value = restrictions(2)})
             Dim dt As New DataTable("Columns")
