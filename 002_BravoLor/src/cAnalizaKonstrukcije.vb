@@ -3,6 +3,11 @@ Imports TXTextControl
 Imports C1.Win.C1FlexGrid
 Public Class cAnalizaKonstrukcije
     Private pKonstrukcija As Konstrukcija
+    ' graf.grafType values.
+    Private Enum eGrafTip As Byte
+        Temperatura = 0
+        Difuzija = 1
+    End Enum
 
     Public Sub New()
 
@@ -25,7 +30,7 @@ Public Class cAnalizaKonstrukcije
     ''' </summary>
     Private Sub cAnalizaKonstrukcije_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.Cona)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.Cona
         gridAnaliza.DataSource = pKonstrukcija.SlojiAnaliza
 
         FormatirajTabeloAnaliza()
@@ -125,7 +130,7 @@ Public Class cAnalizaKonstrukcije
 
     Private Sub NapolniVrednostiAnalize()
 
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.Projekt)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.Projekt
         txtU.LabelText = Format(pKonstrukcija("Ucalc"), "#0.000")
         txtUmax.LabelText = Format(pKonstrukcija("Udov"), "#0.000")
         txtTopVpojnost.LabelText = Format(pKonstrukcija.PovrsinskiFaktor(0), "#0.00")

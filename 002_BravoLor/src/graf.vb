@@ -157,6 +157,63 @@ Public Class graf
 
     End Function
 
+    ' Temperature through the construction for month sMesec.
+    Private Sub DrawScale()
+        RisiGraf(New String() {"T"}, New Color() {Color.Red}, -20, 30, 10, "T [°C]")
+    End Sub
+
+    ' Saturation (Pnas) and partial (Pdej) vapour pressure over the layers' r for month sMesec.
+    Private Sub DrawScaleKond()
+        RisiGraf(New String() {"Pnas", "Pdej"}, New Color() {Color.Red, Color.Blue}, 0, 4000, 1000, "p [Pa]")
+    End Sub
+
+    ' Layers (rows 2 to Count-2) side by side, as wide as d (or r), with the inner and outer side
+    ' MarginXInside wide each; pTT gets the left edge of every layer and of the outer side. Each
+    ' column is drawn as a line through its row values: row 0 at the left edge, row 1 at the inner
+    ' surface, a layer's row at its outer face and the last row at the right edge.
+    Private Sub RisiGraf(ByVal stolpci() As String, ByVal barve() As Color, ByVal min As Integer, ByVal max As Integer, ByVal korak As Integer, ByVal enota As String)
+        Dim n As Integer = podatki.Rows.Count
+        Dim y0 As Integer = Me.Height - MarginYBottom
+        Dim visina As Integer = y0 - MarginXY
+        Dim sirina As Integer = Me.Width - MarginXY - MarginXLeft - 2 * MarginXInside
+        Dim xs(n - 1) As Integer
+        Dim i, k As Integer
+
+        IzracunajDolzinoSloja(sirina)
+        xs(0) = MarginXLeft
+        xs(1) = MarginXLeft + MarginXInside
+        For i = 2 To n - 2
+            pTT.Add(xs(i - 1), i)
+            xs(i) = xs(i - 1) + IzracunajDolzinoZaDebelino(sirina, podatki.Rows(i)(If(grafType = 0, "d", "r")))
+            oG.FillRectangle(If(i Mod 2 = 0, Brushes.Gainsboro, Brushes.WhiteSmoke), xs(i - 1), MarginXY, xs(i) - xs(i - 1), visina)
+            oG.DrawRectangle(Pens.Gray, xs(i - 1), MarginXY, xs(i) - xs(i - 1), visina)
+        Next
+        pTT.Add(xs(n - 2), n - 1)
+        xs(n - 1) = xs(n - 2) + MarginXInside
+
+        oG.DrawLine(oPen, MarginXLeft, MarginXY, MarginXLeft, y0)
+        oG.DrawLine(oPen, MarginXLeft, y0, xs(n - 1), y0)
+        For i = min To max Step korak
+            Dim y As Integer = y0 - PozicijaY(visina, i)
+            oG.DrawLine(oPen, MarginXLeft - 3, y, MarginXLeft, y)
+            oG.DrawString(CStr(i), oFont, oSolidBrush, 0, y - 7)
+        Next
+        oG.DrawString(enota, oFont, oSolidBrush, MarginXLeft, y0 + 8)
+
+        For k = 0 To stolpci.Length - 1
+            Dim pero As New Pen(barve(k), 2)
+            oG.DrawString(stolpci(k), oFont, New SolidBrush(barve(k)), MarginXLeft + 60 + 50 * k, y0 + 8)
+            For i = 1 To n - 1
+                oG.DrawLine(pero, xs(i - 1), y0 - PozicijaY(visina, podatki.Rows(i - 1)(stolpci(k) & sMesec)), xs(i), y0 - PozicijaY(visina, podatki.Rows(i)(stolpci(k) & sMesec)))
+            Next
+        Next
+    End Sub
+
+    Private Function PozicijaY(ByVal celotniY As Integer, ByVal vrednost As Double) As Integer
+        If grafType = 0 Then Return IzracunajPozijoY(celotniY, vrednost)
+        Return IzracunajPozicijoYPa(celotniY, vrednost)
+    End Function
+
     Private Sub pictureMain_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pictureMain.MouseMove
         ' Outside the plot margins, no layer applies.
         If (e.X < MarginXLeft Or _
