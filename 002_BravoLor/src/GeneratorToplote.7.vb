@@ -521,6 +521,12 @@ Partial Public Class GeneratorToplote
             Return 0
         End If
     End Function
+    ' Values are the second generator's idNacinDelovanja, as SistemOgrevanja.3 passes it (2 solo, 3 VZ).
+    Public Enum nPratiloDelovanja
+        PrioritetnoDelovanje = 2
+        MultivalentnoDelovanje = 3
+    End Enum
+
     ''' <summary>
     ''' Definira potreben delež kotla če je multivalentno delovanje kotel - TC 
     ''' </summary>

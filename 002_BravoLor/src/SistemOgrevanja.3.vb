@@ -1,4 +1,3 @@
-Imports BravoLor.Utils
 Imports TXTextControl
 
 Partial Public Class SistemOgrevanja

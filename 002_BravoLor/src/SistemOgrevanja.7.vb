@@ -163,7 +163,7 @@ Partial Public Class SistemOgrevanja
         End Try
     End Sub
 
-    Public Sub BrisiSistemCona(ByVal idCona As Short)
+    Public Overloads Sub BrisiSistemCona(ByVal idCona As Short)
         Dim sqlQuery As String = "Delete FROM SistemCona WHERE idSistem = ? and idCona = ?"
         Dim cmd As New OleDb.OleDbCommand(sqlQuery, con)
         Dim param1 As OleDb.OleDbParameter

@@ -48,6 +48,12 @@ Imports BravoLor.Skupni
             pKonstrukcijaId = Value
         End Set
     End Property
+    ' The Status values KonstrukcijaTla.ShraniSloje acts on.
+    Public Enum eStatus As Byte
+        Shranjen = 1
+        Popravljen = 2
+        Izbrisan = 3
+    End Enum
     Public Property Status() As Byte
         Get
             Status = pStatus

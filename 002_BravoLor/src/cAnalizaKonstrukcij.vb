@@ -1,6 +1,5 @@
 Imports System.Linq
 Imports C1.Win.C1FlexGrid
-Imports BravoLor.Enumi
 
 Public Class cAnalizaKonstrukcij
     Private curGridForFormating As C1FlexGrid
@@ -43,7 +42,7 @@ Public Class cAnalizaKonstrukcij
     End Sub
 
     Private Sub Cona_ValueChanged()
-        skupni.NaslovnaVrstica(skupni.eNaslovTip.ConaPick) = Me
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.ConaPick
         ' Zone code "000" or an empty code hides the grid and both print buttons, and nothing is
         ' reloaded.
         If skupni.izbranaCona("SifraN") = "000" Or skupni.izbranaCona("SifraN") = "" Then

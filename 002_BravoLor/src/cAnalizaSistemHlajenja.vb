@@ -6,6 +6,10 @@ Imports BravoLor.skupni
 Public Class cAnalizaSistemHlajenja
     Inherits System.Windows.Forms.UserControl
 
+    ' TipVnosa 0: no system type chosen, values are entered by hand.
+    Private Enum eTipVnosa
+        ManualColdar = 0
+    End Enum
     Private curGridForFormating As C1.Win.C1FlexGrid.C1FlexGrid
     Private s, naslovOrange, naslovBlue, pisavaBlue, pisavaOrange As C1.Win.C1FlexGrid.CellStyle
     Private Meseci() As String = {"Jan", "Feb", "Mar", "Apr", "Maj", "Jun", "Jul", "Avg", "Sep", "Okt", "Nov", "Dec"}
@@ -42,7 +46,7 @@ Public Class cAnalizaSistemHlajenja
     End Sub
 
     Private Sub cAnalizaSistemHlajenja_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.Projekt)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.Projekt
         ' These styles must exist before PrikaziAnalizo, because FormatirajSeznam applies them.
         s = gridAnaliza.Styles.Add("sTwoDecimal")
         s.Format = "#,##0.00"

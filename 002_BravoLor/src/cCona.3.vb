@@ -273,7 +273,7 @@ Partial Public Class cCona
     ''' PodatkiOgrevana and PodatkiNeogrevana both toggle the net volume label, box and unit. The
     ''' call passing True must come last, or those controls end up hidden.
     ''' </summary>
-    Private Sub txtNamembnost_ValueChanged(ByVal sender As DorvinoSifranti.cTextBox) Handles txtNamembnost.ValueChanged
+    Private Sub txtNamembnost_ValueChanged(ByVal sender As cTextBox) Handles txtNamembnost.ValueChanged
         If j IsNot Nothing Then
             Select Case CStr(j("SifraN"))
                 Case ""
@@ -535,7 +535,7 @@ Partial Public Class cCona
         p.Show()
     End Sub
 
-    Private Sub txtPrezracevanje_ValueChanged(ByVal sender As DorvinoSifranti.cTextBox) Handles txtPrezracevanje.ValueChanged
+    Private Sub txtPrezracevanje_ValueChanged(ByVal sender As cTextBox) Handles txtPrezracevanje.ValueChanged
 
         If j IsNot Nothing Then
             ' Ventilation fields apply only to zones with a purpose other than "000". Each case

@@ -75,8 +75,10 @@ Partial Public Class cKonstrukcijaTla
         End If
     End Sub
 
+    Private Const DolocenaConaPriZapiranju As String = "000"
+
     Public Sub PrikaziKonstrukcije()
-        skupni.NaslovnaVrstica = Me
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.ConaPick
         ' When the zone code equals DolocenaConaPriZapiranju, the list and its buttons are hidden
         ' instead of loaded.
         If izbranaCona.Item("SifraN") <> DolocenaConaPriZapiranju Then

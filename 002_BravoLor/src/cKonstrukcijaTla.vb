@@ -27,6 +27,10 @@ Partial Public Class cKonstrukcijaTla
     ''' Byte limits this to 0 through 255 and starts at 0.
     ''' </summary>
     Private pNacin As Byte
+    Private Enum enuNacinVnosa As Byte
+        Uredi = 0
+        Novo = 1
+    End Enum
     Private imgStatus As Hashtable
     ''' <summary>
     ''' The kind stays Nedolocena until it is explicitly set.

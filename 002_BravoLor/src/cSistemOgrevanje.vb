@@ -11,6 +11,14 @@ Public Class cSistemOgrevanje
         O = 3
         HT = 4
     End Enum
+    ' wizOg2.InputType values.
+    Private Enum eInputType
+        Sistem = 0
+        Generator = 1
+        RS = 2
+        Hranilnik = 3
+        Ogrevalo = 4
+    End Enum
 
     Private sistemi As SistemiOgrevanja
     Private pAnalizaStavba As AnalizaStavba

@@ -150,6 +150,13 @@ Public Module skupni
         Pravilnik2010 = 1
         Pravilnik2002 = 2
     End Enum
+    Public Enum eServisTemperatura
+        Ogrevanje = 0
+    End Enum
+    ' TipVnosa 0: no system type chosen, values are entered by hand.
+    Public Enum tipVnosa
+        IzPreglednice = 0
+    End Enum
 
     Public Delegate Sub RefreshPodatkiDelegate(ByVal Id As Integer, ByVal naziv As String)
     Public Delegate Sub RefreshPodatkiMultiDelegate(ByVal Ids As String, ByVal nazivi As String)
