@@ -330,7 +330,7 @@ Public Class AnalizaKonstOvoj
         ' it in place. Because of that, the Hashtable's iteration order does not affect the row
         ' order.
         For Each x In ht
-            k = New Konstrukcija(pProjekt, pCona, x.Key)
+            k = New Konstrukcija(pProjekt, pCona, CInt(x.Key))
             k.AnalizirajKonstrukcije()
             x.Value("Difuzija") = k.UstreznostDifuzije
             ' Difstatus is "1" only when the text is exactly "Ustreza".

@@ -1115,7 +1115,7 @@ Public Class AnalizaStavba
         Dim izracunM As Short
 
         For izracunT = 0 To cCone.Rows.Count - 1
-            cona = New Cona(pProjekt, cCone.Rows(izracunT).Item(0))
+            cona = New Cona(pProjekt, CInt(cCone.Rows(izracunT).Item(0)))
             ' Gives each zone its 1-based position in this run.
             cona("zapExport") = izracunT + 1
 

@@ -205,7 +205,7 @@ Public Class ElaboratUre
         'oblikuj seznam con
         For i As Short = 0 To tCone.Rows.Count - 1
             'cona
-            c = New Cona(pProjekt, tCone.Rows(i).Item(0))
+            c = New Cona(pProjekt, CInt(tCone.Rows(i).Item(0)))
             c.Pridobi()
             pListCone.Add(c)
 
@@ -258,7 +258,7 @@ Public Class ElaboratUre
             tKonstrukcije.PridobiVseTipe()
             'oblikuj seznam konstrukcij
             For i = 0 To tKonstrukcije.Rows.Count - 1
-                k = New Konstrukcija(pProjekt, c, tKonstrukcije.Rows(i).Item(0))
+                k = New Konstrukcija(pProjekt, c, CInt(tKonstrukcije.Rows(i).Item(0)))
                 k.Pridobi()
                 pListKonstrukcije.Add(k)
             Next i
@@ -280,7 +280,7 @@ Public Class ElaboratUre
             tKonstrukcije.Pridobi()
             'oblikuj seznam konstrukcij
             For i = 0 To tKonstrukcije.Rows.Count - 1
-                k = New Konstrukcija(pProjekt, c, tKonstrukcije.Rows(i).Item(0))
+                k = New Konstrukcija(pProjekt, c, CInt(tKonstrukcije.Rows(i).Item(0)))
                 k.Pridobi()
                 pListKonstrukcije.Add(k)
             Next i
@@ -302,7 +302,7 @@ Public Class ElaboratUre
             tKonstrukcijeTla.Pridobi()
             'oblikuj seznam konstrukcij
             For i = 0 To tKonstrukcijeTla.Rows.Count - 1
-                k = New KonstrukcijaTla(pProjekt, c, tKonstrukcijeTla.Rows(i).Item(0))
+                k = New KonstrukcijaTla(pProjekt, c, CInt(tKonstrukcijeTla.Rows(i).Item(0)))
                 k.Pridobi()
                 pListKonstrukcijeTla.Add(k)
             Next i

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class Energent
     Private p_Lastnosti As New Hashtable
-    Public Property Item(ByVal ime As String) As Object
+    Default Public Property Item(ByVal ime As String) As Object
         Get
             Return p_Lastnosti(ime)
         End Get
@@ -68,7 +68,7 @@ End Class
 
 Public Class EnergentSO
     Private p_Lastnosti As New Hashtable
-    Public Property Item(ByVal ime As String) As Object
+    Default Public Property Item(ByVal ime As String) As Object
         Get
             Return p_Lastnosti(ime)
         End Get

@@ -757,9 +757,9 @@ Public Class GeneratorTV
                     ' Type 6, or type 18 with no storage (StHra 0), is sized as a heater rather
                     ' than a boiler.
                     If pPodatki("idVrstaGTV") = 6 OrElse (pPodatki("idVrstaGTV") = 18 AndAlso pSistem("StHra") = 0) Then
-                        tempMocKotla = Math.Max(tempMocKotla, InfGenTV.MocGrelnika(pSistem.SistemTVCone.Rows(i)("stStanovanj")))
+                        tempMocKotla = Math.Max(tempMocKotla, skupni.InfGenTV.MocGrelnika(pSistem.SistemTVCone.Rows(i)("stStanovanj")))
                     Else
-                        tempMocKotla = Math.Max(tempMocKotla, InfGenTV.MocKotla(pSistem.SistemTVCone.Rows(i)("stStanovanj")))
+                        tempMocKotla = Math.Max(tempMocKotla, skupni.InfGenTV.MocKotla(pSistem.SistemTVCone.Rows(i)("stStanovanj")))
                     End If
                 Else
                     Dim tempQwp As Double = pSistem.Qw(False) / 365
@@ -847,7 +847,7 @@ Public Class GeneratorTV
                         ' The division by DwmT and the multiplication by DwmT cancel, so the
                         ' result is (Fhs - izk100) / izk100 × qw. The two guards above only keep
                         ' the division from being by zero.
-                        pPodatki("Qwgl") = (Tabela23.Fhs(pPodatki("idTabela23")) - pPodatki("izk100")) _
+                        pPodatki("Qwgl") = (skupni.Tabela23.Fhs(pPodatki("idTabela23")) - pPodatki("izk100")) _
                         / pPodatki("izk100") * qw / DwmT * DwmT
                         Return pPodatki("Qwgl")
                     Case Else 'Brez vpliva ogrevanja
@@ -874,14 +874,14 @@ Public Class GeneratorTV
         If pPodatki("izk100") = 0 Then Return 0
         Dim DwmT As Double = Dwm(mesec)
         If DwmT = 0 Then Return 0
-        Return (Tabela23.Fhs(pPodatki("idTabela23")) - pPodatki("izk100")) /
+        Return (skupni.Tabela23.Fhs(pPodatki("idTabela23")) - pPodatki("izk100")) /
                pPodatki("izk100") * qw / DwmT
     End Function
 
     Private Function QwglP0(ByVal mesec As Double, ByVal qw As Double) As Double
         'Qwgl za vrednosti stopnje delovanja kotla 0%
         Return QwgO(mesec) * pPodatki("mocKotla") / pPodatki("izk100") * _
-               (Twd() - Tw100(mesec, qw)) * Tabela23.Fhs(pPodatki("idTabela23"))
+               (Twd() - Tw100(mesec, qw)) * skupni.Tabela23.Fhs(pPodatki("idTabela23"))
     End Function
 
     Private Function Twd() As Double
@@ -895,7 +895,7 @@ Public Class GeneratorTV
 
     Private Function QwgO(ByVal mesec As Double) As Double
         'Qwgl za stopnjo delovanja kotla 0%
-        Return Tabela24.qwg70(pPodatki("idTabela24"), pPodatki("mocKotla")) * _
+        Return skupni.Tabela24.qwg70(pPodatki("idTabela24"), pPodatki("mocKotla")) * _
             ((Owgm() - pPodatki("NotranjaTempKotel")) / 50)
     End Function
 

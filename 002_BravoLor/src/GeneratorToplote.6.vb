@@ -5,7 +5,7 @@ Partial Public Class GeneratorToplote
     'Qwg70
     Private Function QwgO(ByVal mesec As Double) As Double
         'Zunanja temperatura pri kateri poteka oskrba s toploto pri 70°C
-        Return (Tabela24.qwg70(pPodatki("idTabela24"), pPodatki("mocGT")) * ((Owgm() - pPodatki("NotranjaTempKotel")) / 50))
+        Return (skupni.Tabela24.qwg70(pPodatki("idTabela24"), pPodatki("mocGT")) * ((Owgm() - pPodatki("NotranjaTempKotel")) / 50))
     End Function
 
     Private Function Owgm() As Double
@@ -42,7 +42,7 @@ Partial Public Class GeneratorToplote
             Dim mocFrac As Double = 0
             For i As Integer = 0 To pSistem.SistemCone.Rows.Count - 1
                 If pSistem.SistemCone.Rows(i).Item("PrikazVConi") = 3 Then
-                    mocFrac = Math.Max(mocFrac, InfGenTV.MocKotla(pSistem.SistemCone.Rows(i).Item("stStanovanj")))
+                    mocFrac = Math.Max(mocFrac, skupni.InfGenTV.MocKotla(pSistem.SistemCone.Rows(i).Item("stStanovanj")))
                 Else
                     Dim tmpQC As Double = pSistem.Qw(False) / 365
                     mocFrac = Math.Max(mocFrac, tmpQC / 6)

@@ -190,7 +190,7 @@ Public Class HranilnikToploteTV
             Dim i As Int16
             Dim gen As GeneratorTV
             For i = 0 To gens.Rows.Count - 1
-                gen = New GeneratorTV(pSistem, gens.Rows(i)("idGTV"))
+                gen = New GeneratorTV(pSistem, CInt(gens.Rows(i)("idGTV")))
                 tmp = gen.InformativneIzgubeHranilnika(pPodatki("volAku"), pPodatki("NotranjaTempHranilnik"))
                 If tmp > rez Then
                     rez = tmp

@@ -125,7 +125,7 @@ Public Class Projekt
             ' The table is built once and cached. korekcija only matters on the first call; later
             ' calls return the cached table whatever they pass, until SetTCNNothing. IIf evaluates
             ' both arguments, so the January temperature is read even when korekcija is False.
-            If pTCN Is Nothing Then pTCN = InfoTCN.PrepareNew(IIf(korekcija, MesecnaTemperatura(1), -1))
+            If pTCN Is Nothing Then pTCN = skupni.InfoTCN.PrepareNew(IIf(korekcija, MesecnaTemperatura(1), -1))
             Return pTCN
         End Get
     End Property
@@ -482,7 +482,7 @@ Public Class Projekt
 
         Dim j As Short
         For j = 0 To cone.Rows.Count - 1
-            cona = New Cona(Me, cone.Rows(j).Item(0))
+            cona = New Cona(Me, CInt(cone.Rows(j).Item(0)))
             cona.Brisi()
         Next
 
@@ -494,7 +494,7 @@ Public Class Projekt
         Dim sprez As SistemPrezrac
         sp.Pridobi()
         For i = 0 To sp.Rows.Count - 1
-            sprez = New SistemPrezrac(Me, sp.Rows(i).Item(0))
+            sprez = New SistemPrezrac(Me, CInt(sp.Rows(i).Item(0)))
             sprez.Brisi()
         Next
 
@@ -502,7 +502,7 @@ Public Class Projekt
         Dim sog As SistemOgrevanja
         sogr.Pridobi()
         For i = 0 To sogr.Rows.Count - 1
-            sog = New SistemOgrevanja(Me, sogr.Rows(i).Item(0))
+            sog = New SistemOgrevanja(Me, CInt(sogr.Rows(i).Item(0)))
             sog.Brisi()
         Next
 
@@ -518,7 +518,7 @@ Public Class Projekt
         Dim s As SistemOve
         sove.Pridobi()
         For i = 0 To sove.Rows.Count - 1
-            s = New SistemOve(Me, sove.Rows(i).Item(0))
+            s = New SistemOve(Me, CInt(sove.Rows(i).Item(0)))
             s.Brisi()
         Next
 
@@ -526,7 +526,7 @@ Public Class Projekt
         Dim shl As SistemHlajenja
         shlajenja.Pridobi()
         For i = 0 To shlajenja.Rows.Count - 1
-            shl = New SistemHlajenja(Me, shlajenja.Rows(i).Item(0))
+            shl = New SistemHlajenja(Me, CInt(shlajenja.Rows(i).Item(0)))
             shl.Brisi()
         Next
 
@@ -534,7 +534,7 @@ Public Class Projekt
         Dim stvi As SistemTV
         stv.Pridobi()
         For i = 0 To stv.Rows.Count - 1
-            stvi = New SistemTV(Me, stv.Rows(i).Item(0))
+            stvi = New SistemTV(Me, CInt(stv.Rows(i).Item(0)))
             stvi.Brisi()
         Next
     End Sub
@@ -827,7 +827,7 @@ Public Class Projekt
             conet.PridobiSamoNegrevane()
 
             For s = 0 To conet.Rows.Count - 1
-                cor = New Cona(Me, conet.Rows(s).Item(0))
+                cor = New Cona(Me, CInt(conet.Rows(s).Item(0)))
                 cor.Pridobi()
                 povcona = cor.Item("idPovezanaCona").ToString
                 cor.Item("idPovezanaCona") = skupni.coneIdMirror(povcona)
@@ -907,7 +907,7 @@ Public Class Projekt
         Dim cona As Cona
 
         For i = 0 To cone.Rows.Count - 1
-            cona = New Cona(Me, cone.Rows(i).Item(0))
+            cona = New Cona(Me, CInt(cone.Rows(i).Item(0)))
             cona.NewExport(eds)
         Next
 
@@ -917,7 +917,7 @@ Public Class Projekt
         sp.Pridobi()
 
         For i = 0 To sp.Rows.Count - 1
-            sprez = New SistemPrezrac(Me, sp.Rows(i).Item(0))
+            sprez = New SistemPrezrac(Me, CInt(sp.Rows(i).Item(0)))
             sprez.NewExport(eds)
         Next
 
@@ -936,7 +936,7 @@ Public Class Projekt
         Dim sog As SistemOgrevanja
         sogr.Pridobi()
         For i = 0 To sogr.Rows.Count - 1
-            sog = New SistemOgrevanja(Me, sogr.Rows(i).Item(0))
+            sog = New SistemOgrevanja(Me, CInt(sogr.Rows(i).Item(0)))
             sog.NewExport(eds)
         Next
 
@@ -945,7 +945,7 @@ Public Class Projekt
         Dim stvi As SistemTV
         stv.Pridobi()
         For i = 0 To stv.Rows.Count - 1
-            stvi = New SistemTV(Me, stv.Rows(i).Item(0))
+            stvi = New SistemTV(Me, CInt(stv.Rows(i).Item(0)))
             stvi.NewExport(eds)
         Next
 
@@ -954,7 +954,7 @@ Public Class Projekt
         Dim shl As SistemHlajenja
         shlajenja.Pridobi()
         For i = 0 To shlajenja.Rows.Count - 1
-            shl = New SistemHlajenja(Me, shlajenja.Rows(i).Item(0))
+            shl = New SistemHlajenja(Me, CInt(shlajenja.Rows(i).Item(0)))
             shl.NewExport(eds)
         Next
 
@@ -963,7 +963,7 @@ Public Class Projekt
         Dim s As SistemOve
         sove.Pridobi()
         For i = 0 To sove.Rows.Count - 1
-            s = New SistemOve(Me, sove.Rows(i).Item(0))
+            s = New SistemOve(Me, CInt(sove.Rows(i).Item(0)))
             s.NewExport(eds)
         Next
 
@@ -1017,13 +1017,13 @@ Public Class Projekt
         Dim okno As Okno
 
         For i = 0 To cone.Rows.Count - 1
-            cona = New Cona(Me, cone.Rows(i).Item(0))
+            cona = New Cona(Me, CInt(cone.Rows(i).Item(0)))
 
             kv = New Konstrukcije(Me, cona)
             kv.PridobiZaCono()
 
             For ii = 0 To kv.Rows.Count - 1
-                konstrukcije = New Konstrukcija(Me, cona, kv.Rows(ii).Item(0))
+                konstrukcije = New Konstrukcija(Me, cona, CInt(kv.Rows(ii).Item(0)))
                 konstrukcije.AzurirajPoPravilniku()
             Next
 
@@ -1031,7 +1031,7 @@ Public Class Projekt
             kt.PridobiZaCono()
 
             For ii = 0 To kt.Rows.Count - 1
-                konstrukcijat = New KonstrukcijaTla(Me, cona, kt.Rows(ii).Item(0))
+                konstrukcijat = New KonstrukcijaTla(Me, cona, CInt(kt.Rows(ii).Item(0)))
                 konstrukcijat.AzurirajPoPravilniku()
             Next
 
@@ -1039,7 +1039,7 @@ Public Class Projekt
             ok.Pridobi()
 
             For ii = 0 To ok.Rows.Count - 1
-                okno = New Okno(Me, cona, ok.Rows(ii).Item(0))
+                okno = New Okno(Me, cona, CInt(ok.Rows(ii).Item(0)))
                 okno.AzurirajPoPravilniku()
             Next
         Next

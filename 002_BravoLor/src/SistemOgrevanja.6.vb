@@ -408,11 +408,11 @@ Partial Public Class SistemOgrevanja
             genToplote.CalculatePovezaniHranilnikiSamoZaTV()
         Next
 
-        Dim rs As RazvodniSistemi = RS(True)
+        Dim rs As RazvodniSistemi = Me.RS(True)
         pObjRS = rs.ToObjectCollection()
 
 
-        Dim rstv As RazvodniSistemi = RStv(True)
+        Dim rstv As RazvodniSistemi = Me.RStv(True)
         pObjRSTV = rstv.ToObjectCollection()
 
         ogs = Ogrevala(True)
@@ -481,7 +481,7 @@ Partial Public Class SistemOgrevanja
             pObjH.Add(ht)
         Next
 
-        Dim rs As RazvodniSistemi = RS(True)
+        Dim rs As RazvodniSistemi = Me.RS(True)
         pObjRS = rs.ToObjectCollection()
 
         ogs = Ogrevala(True)

@@ -152,7 +152,7 @@ Public Class SistemRazsvet
     End Property
 
 
-    Default Public Property Podatek(ByVal ime As String) As Object
+    Default Public Property Item(ByVal ime As String) As Object
         Get
             Return pPodatki(ime)
         End Get

@@ -58,7 +58,7 @@ Public Class SistemiPrezrac
                     row(1) = readercmd.GetValue(1)  'naziv
                     ' idTip is converted to text here. A NULL idTip makes CInt throw, and that
                     ' reaches the caller as the wrapped exception below.
-                    row(2) = get_TipPrezracevanja(CInt(readercmd.GetValue(2)), False) 'tip
+                    row(2) = TipPrezracevanja(CInt(readercmd.GetValue(2)), False) 'tip
                     Rows.Add(row)
                 Loop
             End If

@@ -175,7 +175,7 @@ Public Class TipOkno
 
 	End Sub
 
-	Public Property Item(ByVal ime As String) As Object
+	Default Public Property Item(ByVal ime As String) As Object
 		Get
 			Return pPodatki.Item(ime)
 		End Get

@@ -58,7 +58,7 @@ Public Class cAnalizaCona
 
     Private Sub Cona_ValueChanged()
 
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.ConaPick)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.ConaPick
 
         ' A SifraN of "000" or empty hides the whole content panel instead of computing an
         ' analysis.

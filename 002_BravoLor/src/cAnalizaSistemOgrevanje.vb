@@ -38,7 +38,7 @@ Public Class cAnalizaSistemOgrevanje
 #End Region
 
     Private Sub cAnalizaSistemOgrevanje_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call set_NaslovnaVrstica(Me, eNaslovTip.Projekt)
+        NaslovnaVrstica(Me) = eNaslovTip.Projekt
         ' The styles are created here, before PrikaziAnalizoKonstrukcij, because FormatirajSeznam
         ' applies them to rows.
         naslovOrange = gridAnaliza.Styles.Add("naslov")

@@ -1,6 +1,9 @@
 Imports C1.Win.C1FlexGrid
 Public Class cAnalizaSistemTV
     Private psistem As SistemTV
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public Sub New(ByVal sistem As SistemTV)
         ' Me.New runs InitializeComponent first, so the grid and labels exist before the system is
         ' stored.

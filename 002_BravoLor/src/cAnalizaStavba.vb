@@ -35,7 +35,7 @@ Public Class cAnalizaStavba
 
     Public Sub NapolniAnalizo()
         ' The title row is set before the data is loaded.
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.Projekt)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.Projekt
 
         LoadIzbranaStavba()
     End Sub

@@ -18,7 +18,7 @@ Partial Public Class cCona
         ' zone selection is cleared before the grid is rebound.
         SkrijPrikaziVsebino()
 
-        set_NaslovnaVrstica(Me, eNaslovTip.Cona)
+        NaslovnaVrstica(Me) = eNaslovTip.Cona
         ' Grid events stay off while the data source is replaced, so AfterSelChange cannot build a
         ' Cona from a half-loaded list or overwrite izbranaCona.
         pgridEventEnabled = False
@@ -55,7 +55,7 @@ Partial Public Class cCona
             PrikaziCone()
         Else
             If Not izbranaCona Is Nothing Then
-                set_NaslovnaVrstica(Me, eNaslovTip.Cona)
+                NaslovnaVrstica(Me) = eNaslovTip.Cona
                 ' Row selection is changed only when it differs, because Select raises
                 ' AfterSelChange, which rebuilds j and reloads every field.
                 If gridCone.Rows(gridCone.RowSel).Item("idCona") <> izbranaCona.Id Then
@@ -64,7 +64,7 @@ Partial Public Class cCona
                     gridCone.Select(gridCone.FindRow(CStr(izbranaCona.Id), 0, 0, False, True, False), 1)
                 End If
             Else
-                set_NaslovnaVrstica(Me, eNaslovTip.Projekt)
+                NaslovnaVrstica(Me) = eNaslovTip.Projekt
             End If
         End If
     End Sub
@@ -100,12 +100,12 @@ Partial Public Class cCona
                     SkrijPrikaziVsebino()
                 End If
                 ' The id in column 0 is the key used to find the matching row in the cone table.
-                j = New Cona(izbraniProjekt, cone.Rows.Find(gridCone.Rows(gridCone.RowSel).Item(0))(0))
+                j = New Cona(izbraniProjekt, CInt(cone.Rows.Find(gridCone.Rows(gridCone.RowSel).Item(0))(0)))
                 PolniPodatkeOConi()
                 ' izbranaCona is set only after the fields are filled from the new zone.
                 izbranaCona = j
 
-                set_NaslovnaVrstica(Me, eNaslovTip.Cona)
+                NaslovnaVrstica(Me) = eNaslovTip.Cona
 
                 If Not btnUredi.Visible Then
                     SkrijPrikaziGumbe(True)
@@ -189,7 +189,7 @@ Partial Public Class cCona
                     txtNacinGradnje.MyText = j.Item("NazivG")
                     txtVlaznost.MyText = j.Item("Vlaznost")
                     Dim prez As Integer = j.Item("idPrezracevanje")
-                    txtPrezracevanje.MyText = get_NacinPrezracevanja(prez)
+                    txtPrezracevanje.MyText = NacinPrezracevanja(prez)
                     ' Each higher ventilation type fills more fields. Type 1 fills air change and
                     ' air quantity, 2 adds n50, location, wind shelter and preheating, and 3 adds
                     ' heat recovery efficiency. Fields a type does not use, and every field for
@@ -208,8 +208,8 @@ Partial Public Class cCona
                             txtKolicinaZraka.MyText = Format(j.Item("KolZraka"), "#0.##")
                             txtKolicinaZrakaP.MyText = Format(j.Item("KolZrakaP"), "#0.##")
                             txtIzmenjavaZraka50.MyText = j.Item("IzmZraka50")
-                            txtLega.MyText = get_LegaStavbe(j.Item("LegaStavbe"))
-                            txtZavetrovanost.MyText = get_Zavetrovanost(j.Item("Zavetrovanost"))
+                            txtLega.MyText = LegaStavbe(j.Item("LegaStavbe"))
+                            txtZavetrovanost.MyText = Zavetrovanost(j.Item("Zavetrovanost"))
                             If j.Item("PredOgrevanje") Then
                                 rbpd.Checked = True
                             Else
@@ -221,8 +221,8 @@ Partial Public Class cCona
                             txtKolicinaZraka.MyText = Format(j.Item("KolZraka"), "#0.##")
                             txtKolicinaZrakaP.MyText = Format(j.Item("KolZrakaP"), "#0.##")
                             txtIzmenjavaZraka50.MyText = j.Item("IzmZraka50")
-                            txtLega.MyText = get_LegaStavbe(j.Item("LegaStavbe"))
-                            txtZavetrovanost.MyText = get_Zavetrovanost(j.Item("Zavetrovanost"))
+                            txtLega.MyText = LegaStavbe(j.Item("LegaStavbe"))
+                            txtZavetrovanost.MyText = Zavetrovanost(j.Item("Zavetrovanost"))
                             If j.Item("PredOgrevanje") Then
                                 rbpd.Checked = True
                             Else

@@ -260,7 +260,7 @@ Public Class cGTVOnly
         ' The old panel is removed and disposed first so only one detail panel exists.
         pnlSub.Controls.Clear()
         If Not subControl Is Nothing Then
-            subControl.Dispose()
+            CType(subControl, UserControl).Dispose()
             subControl = Nothing
         End If
 

@@ -119,7 +119,7 @@ Public Class cHTOnly
             ' Only operating modes above 1 get a reference volume from the dwelling count.
             ' Otherwise column 1 keeps its current value.
             If cHT("idNacinDelovanja") > 1 Then
-                gridInput.Item(1, 1) = InfGenTV(cHT.Sistem.skupnoSteviloStanovanj)
+                gridInput.Item(1, 1) = skupni.InfGenTV(cHT.Sistem.skupnoSteviloStanovanj)
             End If
             ' Column 1 holds the informative values. Its volume is preferred, and the stored
             ' volume is the fallback when it is zero.

@@ -97,7 +97,7 @@ Public Class cIzkazStavbe
     Private Sub cIzkazStavbe_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The four grid styles must exist before NapolniIzkaz, because FormatirajSeznam applies
         ' them.
-        skupni.set_NaslovnaVrstica(Me, eNaslovTip.Projekt)
+        skupni.NaslovnaVrstica(Me) = eNaslovTip.Projekt
 
         naslovOrange = gridToplotaElektrika.Styles.Add("naslov")
         naslovOrange.ForeColor = Color.Black

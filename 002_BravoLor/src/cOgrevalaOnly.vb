@@ -131,7 +131,7 @@ Public Class cOgrevalaOnly
         ' ever in pnlSub.
         pnlSub.Controls.Clear()
         If Not subControl Is Nothing Then
-            subControl.Dispose()
+            CType(subControl, UserControl).Dispose()
             subControl = Nothing
         End If
 

@@ -408,7 +408,7 @@ Public Class cOkno
     End Sub
 
     Sub PrikaziOkna()
-        skupni.NaslovnaVrstica = Me
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.ConaPick
 
         DolociPoljaZaPrikaz()
         NapolniOkna()

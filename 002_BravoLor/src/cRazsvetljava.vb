@@ -29,7 +29,7 @@ Public Class cRazsvetljava
         Else
             sistemi.Projekt = skupni.izbraniProjekt
         End If
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.Projekt)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.Projekt
 
         ' Events stay off while the list is rebound, so AfterSelChange does not load a system for
         ' a row that is about to change.
@@ -189,7 +189,7 @@ Public Class cRazsvetljava
         cSistem.PovrsinaStavbe = pAnalizastavba.PovrsinaOrig
         cSistem.Item("idCona") = cone1.Rows(0).Item(0)
         cSistem.Item("NazivCone") = cone1.Rows(0).Item(1)
-        Dim ppNamembnosti As New NamembnostCone(NamembnostCone.ePrikaz.PrikazBrezDesnihVrednosti_PrikazEsECone_PrikazPovrsinaEsENamembnost)
+        Dim ppNamembnosti As New NamembnostCone(NamembnostCone.ePrikaz.PrikazVRazsvetljavi)
         ppNamembnosti.PridobiZaCono(cSistem.Item("idCona"))
         ' The zone's first use type is taken, so the lookup must return at least one row.
         cSistem.Item("Namembnost") = ppNamembnosti.Rows(0).Item(3)

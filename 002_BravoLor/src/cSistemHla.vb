@@ -20,7 +20,7 @@ Public Class cSistemHla
     Private pNacin As Byte
 
     Public Sub PrikaziSisteme()
-        set_NaslovnaVrstica(Me, eNaslovTip.Projekt)
+        NaslovnaVrstica(Me) = eNaslovTip.Projekt
 
         If sistemi Is Nothing Then
             sistemi = New SistemiHlajenja(izbraniProjekt)

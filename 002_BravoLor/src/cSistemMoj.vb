@@ -17,7 +17,7 @@ Public Class cSistemMoj
 
     Public Sub PrikaziSisteme()
 
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.Projekt)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.Projekt
 
         If sistemi Is Nothing Then
             sistemi = New SistemiPrezrac(skupni.izbraniProjekt)

@@ -18,7 +18,7 @@ Public Class cSistemPrezrac
 
 
     Public Sub PrikaziSisteme()
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.Projekt)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.Projekt
 
         If sistemi Is Nothing Then
             sistemi = New SistemiPrezrac(skupni.izbraniProjekt)

@@ -45,7 +45,7 @@ Public Class cSistemTV
     End Enum
 
     Public Sub PrikaziSisteme()
-        Call skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.Projekt)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.Projekt
         tabSistem.SelectedIndex = 0
         If sistemi Is Nothing Then
             sistemi = New SistemiTV(skupni.izbraniProjekt)
@@ -146,7 +146,7 @@ Public Class cSistemTV
         ' Row 0 is the fixed header row and -1 means no selection, so only rows above 0 hold a
         ' system. Hidden column 0 holds its key.
         If gridSistemi.RowSel > 0 Then
-            cSistem = New SistemTV(skupni.izbraniProjekt, gridSistemi.Rows(gridSistemi.RowSel).Item(0))
+            cSistem = New SistemTV(skupni.izbraniProjekt, CInt(gridSistemi.Rows(gridSistemi.RowSel).Item(0)))
             selectedData = True
         Else
             cSistem = Nothing
@@ -357,7 +357,7 @@ Public Class cSistemTV
         Select Case povezan
             Case ePovezan.GT
                 If gridPovezani.RowSel > 0 Then
-                    cGT = New GeneratorTV(cSistem, gridPovezani.Rows(gridPovezani.RowSel).Item(0))
+                    cGT = New GeneratorTV(cSistem, CInt(gridPovezani.Rows(gridPovezani.RowSel).Item(0)))
                     selectedDataPovezani = True
                 Else
                     cGT = Nothing
@@ -368,7 +368,7 @@ Public Class cSistemTV
                 Call SkrijPrikaziGumbePovezani(selectedDataPovezani)
             Case ePovezan.RS
                 If gridPovezani.RowSel > 0 Then
-                    cRS = New RazvodniSistemTV(cSistem, gridPovezani.Rows(gridPovezani.RowSel).Item(0))
+                    cRS = New RazvodniSistemTV(cSistem, CInt(gridPovezani.Rows(gridPovezani.RowSel).Item(0)))
                     selectedDataPovezani = True
                 Else
                     cRS = Nothing
@@ -379,7 +379,7 @@ Public Class cSistemTV
                 Call SkrijPrikaziGumbePovezani(selectedDataPovezani)
             Case ePovezan.HT
                 If gridPovezani.RowSel > 0 Then
-                    cHT = New HranilnikToploteTV(cSistem, gridPovezani.Rows(gridPovezani.RowSel).Item(0))
+                    cHT = New HranilnikToploteTV(cSistem, CInt(gridPovezani.Rows(gridPovezani.RowSel).Item(0)))
                     selectedDataPovezani = True
                 Else
                     cHT = Nothing

@@ -8,7 +8,7 @@ Public Class cSolarniSistem
         selectedData = False
         cSistem = New SolarniSistem(izbraniProjekt)
         cSistem.Pridobi()
-        set_NaslovnaVrstica(Me, eNaslovTip.Projekt)
+        NaslovnaVrstica(Me) = eNaslovTip.Projekt
         PolniPodatkeOsistemu()
     End Sub
 

@@ -111,7 +111,7 @@ Public Class cToplotniMost
         If pToplotniMostovi.PovecanjeToplotnePrehodnosti Then
             SkrijSeznam()
             ' In single-record mode, row 0 column 0 is that record's id.
-            Dim tm As New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, pToplotniMostovi.Rows(0)(0))
+            Dim tm As New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, CInt(pToplotniMostovi.Rows(0)(0)))
             tm.Pridobi()
             If tm.Item("Prehodnost") > 0 Then
                 ' Checking this runs rbPovecanje_CheckedChanged. No new record is created because
@@ -426,7 +426,7 @@ Public Class cToplotniMost
     End Sub
 
     Public Sub PrikaziToplotneMostove()
-        skupni.set_NaslovnaVrstica(Me, skupni.eNaslovTip.ConaPick)
+        skupni.NaslovnaVrstica(Me) = skupni.eNaslovTip.ConaPick
         ' Zones with SifraN "000" show no thermal-bridge controls.
         If skupni.izbranaCona.Item("SifraN") <> "000" Then
             NapolniToplotneMostove()
@@ -467,7 +467,7 @@ Public Class cToplotniMost
         ' single-record mode deletes that record (row 0) before the list is shown.
         If rbDolocitev.Checked Then
             If pToplotniMostovi.PovecanjeToplotnePrehodnosti Then
-                tm = New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, pToplotniMostovi.Rows(0).Item(0))
+                tm = New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, CInt(pToplotniMostovi.Rows(0).Item(0)))
                 tm.Brisi()
                 pToplotniMostovi.Rows.RemoveAt(0)
                 skupni.izbranaCona.setStanje(pVrstaKonstrukcije - 1, False)
@@ -501,7 +501,7 @@ Public Class cToplotniMost
             ' This branch also runs when the radio is unchecked. When coming from the undefined
             ' option, the existing record is rewritten as the increase.
             If currentNedefiniran Then
-                tm = New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, pToplotniMostovi.Rows(0).Item(0))
+                tm = New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, CInt(pToplotniMostovi.Rows(0).Item(0)))
                 tm.Pridobi()
                 tm.Item("Naziv") = "Povečanje toplotne prehodnosti ovoja stavbe za " & pPrehodnost.ToString & pPrehodnostEnota
                 tm.Item("Prehodnost") = pPrehodnost
@@ -532,7 +532,7 @@ Public Class cToplotniMost
             SkrijSeznam()
         Else
             If currentPovecanje Then
-                tm = New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, pToplotniMostovi.Rows(0).Item(0))
+                tm = New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, CInt(pToplotniMostovi.Rows(0).Item(0)))
                 tm.Pridobi()
                 tm.Item("Naziv") = rbNedefinirano.Text
                 tm.Item("Prehodnost") = 0
@@ -651,7 +651,7 @@ Public Class cToplotniMost
                     SkrijPrikaziVsebino()
                 End If
                 Try
-                    cTM = New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, pToplotniMostovi.Rows.Find(gridTM.Rows(gridTM.RowSel)(0)).Item(0))
+                    cTM = New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, CInt(pToplotniMostovi.Rows.Find(gridTM.Rows(gridTM.RowSel)(0)).Item(0)))
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try

@@ -32,7 +32,7 @@ Public Class cZunanjiOvoj
 
 #Region "Public metode"
     Public Sub NapolniZunanjiOvoj()
-        set_NaslovnaVrstica(Me, eNaslovTip.ConaPick)
+        NaslovnaVrstica(Me) = eNaslovTip.ConaPick
         pZunanjiOvoj = New ZunanjiOvoj(izbraniProjekt, izbranaCona)
         If pZunanjiOvoj.Nov Then
             lblZunanjiOvoj.LabelText = "     Zunanji ovoj (<ŠE NI DOLOČEN>)"
@@ -180,7 +180,7 @@ Public Class cZunanjiOvoj
     End Sub
 
     Private Sub cZunanjiOvoj_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Me.Visible Then skupni.set_NaslovnaVrstica(Me, eNaslovTip.ConaPick)
+        If Me.Visible Then skupni.NaslovnaVrstica(Me) = eNaslovTip.ConaPick
     End Sub
 
 #End Region

@@ -1,3 +1,4 @@
+Imports BravoLor.pretvorbe
 ''' <summary>
 ''' Fills the certificate template with the data of pIzkazStavbe and the project, embeds the
 ''' generated scale and pie images, and writes the register XML.

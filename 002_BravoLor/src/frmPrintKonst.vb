@@ -25,7 +25,7 @@ Public Class frmPrintKonst
 
         '''''''' OVOJNE KONSTRUKCIJE
         For i = 0 To parentC.tKonstOvoj.TabelaIzpis.Count - 1
-            cona = New Konstrukcija(skupni.izbraniProjekt, skupni.izbranaCona, parentC.tKonstOvoj.TabelaIzpis(i))
+            cona = New Konstrukcija(skupni.izbraniProjekt, skupni.izbranaCona, CInt(parentC.tKonstOvoj.TabelaIzpis(i)))
             Call PolniPoljaNaRTFTempKonst(cona)
             ' Must follow the fill, because the saved bytes are what goes into the report. Each
             ' save overwrites data.
@@ -38,7 +38,7 @@ Public Class frmPrintKonst
 
         ''''''''''' TLA
         For i = 0 To parentC.tKonstOvoj.TabelaIzpisTla.Count - 1
-            coneTla = New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, parentC.tKonstOvoj.TabelaIzpisTla(i))
+            coneTla = New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, CInt(parentC.tKonstOvoj.TabelaIzpisTla(i)))
             Call PolniPoljaNaRTFTempKonstTla(coneTla)
             tmpRT.Save(data, TXTextControl.BinaryStreamType.RichTextFormat)
             txPrint.Selection.Load(data, TXTextControl.BinaryStreamType.RichTextFormat)
@@ -50,7 +50,7 @@ Public Class frmPrintKonst
         '''''''' NOTRANJE
 
         For i = 0 To parentC.tKonstNotranje.Rows.Count - 1
-            cona = New Konstrukcija(skupni.izbraniProjekt, skupni.izbranaCona, parentC.tKonstOvoj.TabelaIzpis(i))
+            cona = New Konstrukcija(skupni.izbraniProjekt, skupni.izbranaCona, CInt(parentC.tKonstOvoj.TabelaIzpis(i)))
             Call PolniPoljaNaRTFTempKonst(cona)
             tmpRT.Save(data, TXTextControl.BinaryStreamType.RichTextFormat)
             txPrint.Selection.Load(data, TXTextControl.BinaryStreamType.RichTextFormat)

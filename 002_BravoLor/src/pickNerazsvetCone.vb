@@ -77,7 +77,7 @@ Public Class pickNerazsvetCone
           ' With no fixed rows, RowSel indexes data rows directly; row 0 is "Vse cone".
           .cSistem("idCona") = Grid.Rows(Grid.RowSel)(0)
           .txtCona.MyText = Grid.Rows(Grid.RowSel)(1)
-          Dim nam As New NamembnostCone()
+          Dim nam As New NamembnostCone(NamembnostCone.ePrikaz.PrikazVRazsvetljavi)
           nam.PridobiZaCono(.cSistem("idCona"))
           .cSistem("Namembnost") = nam.Rows(0)(3)
           .cSistem("idNamembnost") = nam.Rows(0)(0)

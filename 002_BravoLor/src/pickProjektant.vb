@@ -75,11 +75,11 @@ Public Class pickProjektant
                     'Add
                     If f.ShowDialog() = DialogResult.Yes Then
                         pKraj.txtProjektant.MyText = f.Podatki("ImePriimek")
-                        pKraj.model("idProjektant") = f.Id
+                        pKraj.m("idProjektant") = f.Id
                     End If
                 Else
                     pKraj.txtProjektant.MyText = projektantiGrid.Rows(projektantiGrid.RowSel).Item(2)
-                    pKraj.model("idProjektant") = projektantiGrid.Rows(projektantiGrid.RowSel).Item(0)
+                    pKraj.m("idProjektant") = projektantiGrid.Rows(projektantiGrid.RowSel).Item(0)
                 End If
             End If
         End If

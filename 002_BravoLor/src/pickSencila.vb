@@ -89,12 +89,12 @@ Public Class pickSencila
                 If Me.pNacin = eNacin.Notranji Then
                     ' Rows are read from pSencila by grid index, which lines up while sorting
                     ' stays disabled.
-                    cOkno.model("idSencilaZnotraj") = pSencila.Rows(Grid.RowSel).Item(0)
-                    cOkno.model("FcZnotraj") = pSencila.Rows(Grid.RowSel).Item(2)
+                    cOkno.l("idSencilaZnotraj") = pSencila.Rows(Grid.RowSel).Item(0)
+                    cOkno.l("FcZnotraj") = pSencila.Rows(Grid.RowSel).Item(2)
                     cOkno.txtSencilaZnotraj.MyText = pSencila.Rows(Grid.RowSel).Item(kolona)
                 Else
-                    cOkno.model("idSencilaZunaj") = pSencila.Rows(Grid.RowSel).Item(0)
-                    cOkno.model("FcZunaj") = pSencila.Rows(Grid.RowSel).Item(3)
+                    cOkno.l("idSencilaZunaj") = pSencila.Rows(Grid.RowSel).Item(0)
+                    cOkno.l("FcZunaj") = pSencila.Rows(Grid.RowSel).Item(3)
                     cOkno.txtSencilaZunaj.MyText = pSencila.Rows(Grid.RowSel).Item(kolona)
                 End If
                 cOkno.IzracunajFo()

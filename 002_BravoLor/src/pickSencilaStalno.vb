@@ -63,11 +63,11 @@ Public Class pickSencilaStalno
 
                 ' Any row other than 0 or 1 stores SpuscenaNikoli.
                 If Grid.RowSel = 0 Then
-                    c.model("SencilaStalno") = Okno.SencilaEnum.SpuscenaStalno
+                    c.l("SencilaStalno") = Okno.SencilaEnum.SpuscenaStalno
                 ElseIf Grid.RowSel = 1 Then
-                    c.model("SencilaStalno") = Okno.SencilaEnum.SpuscenaPoleti
+                    c.l("SencilaStalno") = Okno.SencilaEnum.SpuscenaPoleti
                 Else
-                    c.model("SencilaStalno") = Okno.SencilaEnum.SpuscenaNikoli
+                    c.l("SencilaStalno") = Okno.SencilaEnum.SpuscenaNikoli
                 End If
 
 
