@@ -30,6 +30,11 @@ Public Class AutomaticUpdater
     Private pUpdateStepOn As UpdateStepOn = UpdateStepOn.Nothing
     Private preklicano As Boolean
 
+    Public Sub New()
+        ' The start screen gives it a transparent background over its picture.
+        SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
+    End Sub
+
     Public ReadOnly Property UpdateStepOn As UpdateStepOn
         Get
             Return pUpdateStepOn
