@@ -35,6 +35,7 @@ Namespace Windows.Forms.Tools
         ''' <summary>How each row sits between the margins.</summary>
         Public Property Alignment As FlowAlignment = FlowAlignment.Center
         Public Property TopMargin As Integer
+        ''' <summary>Held only: rows run down from TopMargin, and the container scrolls past the last.</summary>
         Public Property BottomMargin As Integer
         Public Property HorzNearMargin As Integer
         Public Property HorzFarMargin As Integer
