@@ -1,4 +1,3 @@
-Imports Syncfusion.Windows.Forms
 Imports C1.Win.C1FlexGrid
 
 Partial Public Class cKonstrukcija

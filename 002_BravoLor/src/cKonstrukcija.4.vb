@@ -1,5 +1,3 @@
-Imports C1.Win.C1FlexGrid
-
 Partial Public Class cKonstrukcija
     Inherits System.Windows.Forms.UserControl
 

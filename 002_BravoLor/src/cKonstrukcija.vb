@@ -1,5 +1,3 @@
-Imports C1.Win.C1FlexGrid
-
 ''' <summary>
 ''' Editor of the opaque constructions of the selected zone, one kind at a time (walls, roofs,
 ''' internal walls, partitions): the list, the construction's data and its layers, with the
