@@ -1,0 +1,208 @@
+Imports BravoLor
+
+' The hot-water system (jobs 47-49): saved and read back, analysed, and heating taking the heat
+' its losses leave in the building.
+Public Class SistemTVTests
+
+    ' A system serving one dwelling of 150 m² at 25 kWh/m²a of hot water: 3750 kWh a year.
+    Private Shared Function NovSistem(ByRef p As Projekt, ByRef idCona As Integer) As SistemTV
+        TestDb.Create()
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(SistemTV).Assembly.Location), "infGenTV.xml"), "infGenTV.xml")
+        p = New Projekt(True)
+        p.Shrani()
+        p = New Projekt(skupni.PridobiIdent())
+        Dim c As New Cona(p, True)
+        c("Cona") = "Hiša"
+        c("idNamembnost") = 1
+        c("RefPovrsina") = 150
+        c("BrutoVolumen") = 480
+        c("Dolzina") = 10
+        c("Sirina") = 8
+        c("Visina") = 3
+        c("stEtaz") = 2
+        c.Shrani()
+        idCona = skupni.PridobiIdent()
+
+        Dim s As New SistemTV(p, True)
+        s("Naziv") = "Topla voda"
+        s("idCona") = CStr(idCona)
+        s.UskladiTabeloCone(CStr(idCona))
+        s.setData(0, 4, 25.0)
+        s.Shrani()
+        Return s
+    End Function
+
+    Private Shared Function NovKotel(ByVal s As SistemTV, ByVal prioriteta As String) As GeneratorTV
+        Dim g As New GeneratorTV(s, True)
+        g("naziv") = "G" & prioriteta
+        g("prioriteta") = prioriteta
+        g("idVirEnergije") = 2
+        g("idVrstaGTV") = 2
+        g("idNacinOgrevanja") = 3
+        g("idNamestitev") = 1
+        g("mocKotla") = 20
+        g("izk100") = 0.9
+        g("mocCrpalke") = 40
+        g.Shrani()
+        Return g
+    End Function
+
+    Private Shared Sub NovHranilnik(ByVal s As SistemTV, ByVal g As GeneratorTV, ByVal izgube As Double, ByVal namestitev As Integer)
+        Dim h As New HranilnikToploteTV(s, True)
+        h("naziv") = "H1"
+        h("idNamestitev") = namestitev
+        h("idGTV") = CStr(g.Id)
+        h("volAku") = 200
+        h("topIzgubeAku") = izgube
+        h.Shrani()
+    End Sub
+
+    <Fact>
+    Public Sub SavedSystemReadsBackDropsATakenOffZoneAndDeletesWithItsParts()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+
+        Dim b As New SistemTV(p, s.Id)
+        Assert.Equal("Topla voda", b("Naziv"))
+        Assert.Equal("Hiša", b("NazivCone"))
+        Assert.Equal(25.0, CDbl(b.SistemTVCone.Rows(0)("toplota")))
+        Assert.Equal(365, CInt(b.SistemTVCone.Rows(0)("dni")))
+        Assert.Equal(3750.0, b.Qw(), 6)
+
+        b.setData(0, 5, 73)
+        b.Shrani()
+        Assert.Equal(750.0, New SistemTV(p, s.Id).Qw(), 6)
+
+        b("idCona") = ""
+        b.UskladiTabeloCone("")
+        b.Shrani()
+        Assert.Equal(0, New SistemTV(p, s.Id).SistemTVCone.Rows.Count)
+
+        ' Deleting takes the generators along.
+        NovKotel(b, "1")
+        b.Brisi()
+        Dim sistemi As New SistemiTV(p)
+        sistemi.Pridobi()
+        Assert.Equal(0, sistemi.Rows.Count)
+        Assert.Equal(0, b.GT().Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub InformativeTankVolumeIsTheLargerOfTheDwellingTableAndOneDaysNeed()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        ' 3750 kWh / 365 heated by 45 K is 196 l, more than the 150 l of one dwelling.
+        s.InformativniVolumenHranilnika()
+        Assert.Equal(196.0, CDbl(s("VolH1")))
+        s.setData(0, 4, 10.0)
+        s.InformativniVolumenHranilnika()
+        Assert.Equal(150.0, CDbl(s("VolH1")))
+    End Sub
+
+    <Fact>
+    Public Sub AnalysisBalancesNeedLossesDeliveredAndPrimaryEnergy()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        NovHranilnik(s, NovKotel(s, "1"), 1.5, 1)
+        Dim rs As New RazvodniSistemTV(s, True)
+        rs("naziv") = "R1"
+        rs("idCona") = CStr(idCona)
+        rs("idLegaRazvoda") = 1
+        rs("lv") = 20
+        rs("topPrehHor") = 0.2
+        rs.Shrani()
+
+        Dim a As New SistemTV(p, s.Id)
+        a.AnalizirajSistem()
+        Dim v = Function(ime As String) a.LetnaVr(ime)
+        Assert.Equal(3750.0, v("Qw"), 6)
+        Assert.True(v("Qw,d,l") > 0 AndAlso v("Qw,s,l,H1") > 0 AndAlso v("Qw,g,l,G1") > 0)
+        ' The boiler burns the need plus every loss, less the auxiliary heat returned to the water.
+        Assert.Equal(v("Qw") + v("Qw,d,l") + v("Qw,s,l,H1") - v("Qrww,d,aux") + v("Qw,g,l,G1") - v("Qrww,g,aux,G1") - v("Qrww,s,aux,G1"), v("Qw,f,G1"), 6)
+        Assert.Equal(v("Qw,f,G1"), v("Qf,w"), 6)
+        ' Gas counts 1.1, auxiliary electricity 2.5.
+        Dim pomozna = v("Ww,d,aux") + v("Ww,s,aux,G1") + v("Ww,g,aux,G1")
+        Assert.True(pomozna > 0)
+        Assert.Equal(1.1 * v("Qw,f,G1") + 2.5 * pomozna, v("Qp"), 6)
+
+        ' A leakier tank raises the losses and the primary energy.
+        Dim qp = v("Qp")
+        Dim h As New HranilnikToploteTV(a, CInt(a.HT().Rows(0)("idHTV")))
+        h("topIzgubeAku") = 3.0
+        h.Shrani()
+        a.AnalizirajSistem()
+        Assert.True(a.LetnaVr("Qp") > qp)
+    End Sub
+
+    <Fact>
+    Public Sub HeatPumpLeavesItsBackupShareToTheSecondGenerator()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        s("TempTV") = 60
+        s.Shrani()
+        Dim tc As New GeneratorTV(s, True)
+        tc("naziv") = "G1"
+        tc("prioriteta") = "1"
+        tc("idVirEnergije") = 4
+        tc("idVrstaGTV") = 15
+        tc("idVrstaTC") = 3
+        tc("mocTC") = 3
+        tc("COP10") = 3
+        tc("moc10") = 1
+        tc.Shrani()
+        NovKotel(s, "2")
+
+        Dim a As New SistemTV(p, s.Id)
+        a.AnalizirajSistem()
+        ' Control loss (60 - 55) / (60 - 10) = 0.1 and shortfall (4.5 - 3) / 4.5 of one dwelling's
+        ' informative 4.5 kW go to the boiler; the heat pump covers 3750 × (1 - 0.1 - 1/3).
+        Assert.Equal(2125.0, a.LetnaVr("Qw,f,G1"), 6)
+        Assert.Equal(2125.0 / 3, a.LetnaVr("Etč"), 6)
+        Assert.True(a.LetnaVr("Qw,f,G2") > 1625.0)
+        Assert.Equal(a.LetnaVr("Qw,f,G1") + a.LetnaVr("Qw,f,G2"), a.LetnaVr("Qf,w"), 6)
+    End Sub
+
+    <Fact>
+    Public Sub ExportedSystemImportsWithItsTankOnTheImportedGenerator()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        NovHranilnik(s, NovKotel(s, "1"), 1.5, 1)
+        Dim eds As New DataSet
+        p.NewExport(eds)
+
+        Dim n As New Projekt(True)
+        n.NewImport(eds)
+        Dim sistemi As New SistemiTV(n)
+        sistemi.Pridobi()
+        Dim u As New SistemTV(n, CInt(sistemi.Rows(0)("idSistem")))
+        Assert.NotEqual(s.Id, u.Id)
+        Assert.Equal(3750.0, u.Qw(), 6)
+        Dim idGen = CInt(u.GT().Rows(0)("idGTV"))
+        Dim h As New HranilnikToploteTV(u, CInt(u.HT().Rows(0)("idHTV")))
+        Assert.Equal(CStr(idGen), CStr(h("idGTV")))
+    End Sub
+
+    <Fact>
+    Public Sub HeatingTakesTheHotWaterLossesLeftInTheHeatedSpace()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        ' Tanks at place 2 leave their loss to the building.
+        NovHranilnik(s, NovKotel(s, "1"), 1.5, 2)
+        s.AnalizirajSistem()
+        skupni.izbraniProjekt = p
+        Dim ogr As New SistemOgrevanja(p, True)
+        ogr("Naziv") = "Ogrevanje"
+        ogr("idCona") = CStr(idCona)
+        ogr.Shrani()
+
+        ogr.AnalizirajSistem()
+        Dim vzeto = ogr.AnalizaSistema.Rows.Find("Qrwh")
+        Dim tv = s.AnalizaSistema.Rows.Find("Qrwh")
+        Assert.True(CDbl(vzeto(13)) > 0)
+        For m As Integer = 1 To 12
+            ' A month either has heating and takes the whole of it, or takes none.
+            If CDbl(vzeto(m)) <> 0 Then Assert.Equal(CDbl(tv(m)), CDbl(vzeto(m)), 6)
+        Next
+    End Sub
+
+End Class
