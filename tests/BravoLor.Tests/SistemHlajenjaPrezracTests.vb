@@ -1,0 +1,232 @@
+Imports BravoLor
+
+' Cooling and ventilation systems (jobs 50-53): made by hand and by the wizard, saved, loaded,
+' exported and imported, and analysed month by month on a made-up zone.
+Public Class SistemHlajenjaPrezracTests
+
+    ''' <summary>A project in Ljubljana with one heated zone of 100 m², both saved; gives the zone.</summary>
+    Private Shared Function NovaCona() As Cona
+        TestDb.Create()
+        Dim p As New Projekt(True)
+        p("Stavba") = "Test"
+        p("LokacijaX") = 462500
+        p("LokacijaY") = 101500
+        p.Shrani()
+        p = New Projekt(skupni.PridobiIdent())
+        skupni.izbraniProjekt = p
+        Dim c As New Cona(p, True)
+        c("Naziv") = "Pritličje"
+        c("NetoPovrsina") = 100
+        c("NetoVolumen") = 300
+        c("BrutoVolumen") = 400
+        c("Visina") = 3
+        c.Shrani()
+        c.Id = skupni.PridobiIdent()
+        Return New Cona(p, c.Id)
+    End Function
+
+    ''' <summary>A water cooling system with a chiller (scroll, R410A, cooling tower, frequency
+    ''' control), fan coils and the given flow, for the zone, saved.</summary>
+    Private Shared Function NovoHlajenje(ByVal c As Cona, ByVal idPretok As Integer) As SistemHlajenja
+        Dim s As New SistemHlajenja(c.Projekt, True)
+        s("Naziv") = "Hladilni agregat"
+        s("idCona") = CStr(c.Id)
+        s("idVirEnergije") = 1
+        s("idHladilniSistem") = 4
+        s("idVrstaNaprave") = 3
+        s("idVrstaKomp") = 2
+        s("idHladivo") = 3
+        s("idHlaKond") = 2
+        s("idVrstaRegulacije") = 8
+        s("idPretok") = idPretok
+        s("idVrstaPrenosnika") = 5
+        s("idtpPrim") = 2
+        s("idtpSek") = 1
+        s("CasDelovanja") = "10"
+        s("dodGlusnik") = True
+        s.PridobiParametre()
+        ' the design column as cHlaOnly fills it: power, EER, Fcem, pressure drops, hydraulic powers
+        Dim vrednosti() As Object = {8, 3.6, 0.04, 35, 80, 200, 150}
+        For i As Integer = 1 To 7
+            s.setData(i, 2, vrednosti(i - 1))
+        Next
+        s.Shrani()
+        Return s
+    End Function
+
+    Private Shared Function Vrstica(ByVal t As DataTable, ByVal naziv As String) As DataRow
+        Return t.Select("Naziv = '" & naziv & "'")(0)
+    End Function
+
+    Private Shared Function Letno(ByVal s As SistemHlajenja, ByVal naziv As String) As Double
+        Return CDbl(Vrstica(s.AnalizaSistema, naziv)("Vsota"))
+    End Function
+
+    <Fact>
+    Public Sub CoolingSystemIsSavedLoadedAndUpdated()
+        Dim c = NovaCona()
+        Dim s = NovoHlajenje(c, 2)
+        Assert.True(s.Id > 0)
+
+        Dim n As New SistemHlajenja(c.Projekt, s.Id)
+        Assert.Equal("Hladilni agregat", CStr(n("Naziv")))
+        Assert.Equal("Pritličje", CStr(n("NazivCone")))
+        Assert.Equal(3.6, CDbl(n.getData(2, 2)), 6)
+        Assert.Equal(150.0, CDbl(n.getData(7, 2)), 6)
+        Assert.True(CBool(n("dodGlusnik")))
+        ' names and reference values follow the chosen ids
+        Assert.Equal("Spiralni kompresor", CStr(n("VrstaKomp")))
+        Assert.Equal("Spremenljiv pretok", CStr(n("Pretok")))
+        Assert.Equal(Math.Round(3.0 * 1.15 * 1.0 * 1.0 * 1.3, 2), CDbl(n("EerInf")), 6)
+        Assert.Equal(0.04, CDbl(n("Fcemaux")), 6)
+        Assert.Equal("zmerni", CStr(n("tpPrimNaziv")))
+        Assert.Equal(80.0, CDbl(n("tpSekInfo")), 6)
+
+        n("Naziv") = "Agregat 2"
+        n.setData(2, 2, 4.2)
+        n.Shrani()
+        Dim m As New SistemHlajenja(c.Projekt, s.Id)
+        Assert.Equal("Agregat 2", CStr(m("Naziv")))
+        Assert.Equal(4.2, CDbl(m("EER")), 6)
+        Dim seznam As New SistemiHlajenja(c.Projekt)
+        seznam.Pridobi()
+        Assert.Equal(1, seznam.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub WizardSystemKeepsItsValuesWhenPridobiFillsNamesAndFilter()
+        Dim c = NovaCona()
+        Dim tipi As New TipiTV With {.Vrsta = TipiTV.eVrsta.Hlajenje}
+        tipi.Pridobi()
+        Dim s As New SistemHlajenja(c.Projekt, True)
+        s("TipVnosa") = tipi.Rows(0)("idTipTV")
+        s("idHladilniSistem") = 1
+        s("idVrstaNaprave") = 1
+        s("idVrstaRegulacije") = 2
+        s.PridobiFiltre()
+        s.Pridobi()
+        Assert.Equal(1, CInt(s("idHladilniSistem")))
+        Assert.Equal("Split ali multi-split naprava", CStr(s("VrstaNaprave")))
+        Assert.Equal(Math.Round(3.0 * 1.15, 2), CDbl(s("EerInf")), 6)
+        Assert.NotEqual("", CStr(s("FilterV1")))
+    End Sub
+
+    <Fact>
+    Public Sub CoolingAnalysisFollowsTheZoneNeedAndTheDesignValues()
+        Dim c = NovaCona()
+        Dim s = NovoHlajenje(c, 1)
+        s.AnalizirajSistem()
+        Dim qc = Vrstica(s.AnalizaSistema, "Qc,nd")
+        Dim potreba = CDbl(qc("Vsota"))
+        Assert.True(potreba > 0)
+        Assert.Equal(potreba / 3.6, Letno(s, "Qf,c"), 6)
+        ' rated power: the largest daily need of a month in 10 hours
+        Dim najvec As Double = 0
+        For m As Integer = 1 To 12
+            najvec = Math.Max(najvec, CDbl(qc(m)) / (skupni.stDniMesec(m - 1) * 10))
+        Next
+        Assert.Equal(Math.Round(najvec, 1), s.MocHlajenja(), 6)
+        ' constant flow: the primary pump draws its 200 W in every hour run (Qc,n = 8 kW × hours)
+        Assert.Equal(200 * Letno(s, "Qc,n") / 8 / 1000, Letno(s, "Wc,d,aux,prim"), 6)
+
+        s("EER") = 7.2
+        s("idPretok") = 2
+        s.AnalizirajSistem()
+        Assert.Equal(potreba / 7.2, Letno(s, "Qf,c"), 6)
+        ' variable flow: only the hours the load needs at 8 kW
+        qc = Vrstica(s.AnalizaSistema, "Qc,nd")
+        Dim qn = Vrstica(s.AnalizaSistema, "Qc,n")
+        Dim ure As Double = 0
+        For m As Integer = 1 To 12
+            ure += Math.Min(CDbl(qc(m)), CDbl(qn(m))) / 8
+        Next
+        Assert.Equal(200 * ure / 1000, Letno(s, "Wc,d,aux,prim"), 6)
+
+        ' a direct (split) system has no pumps
+        s("idHladilniSistem") = 1
+        s.AnalizirajSistem()
+        Assert.Equal(0.0, Letno(s, "Wc,d,aux,prim"))
+        Assert.Equal(0.0, Letno(s, "Wc,d,aux,sek"))
+    End Sub
+
+    <Fact>
+    Public Sub CoolingSystemIsExportedAndImportedWithTheNewZoneIds()
+        Dim c = NovaCona()
+        Dim s = NovoHlajenje(c, 1)
+        Dim eds As New DataSet
+        s.NewExport(eds)
+        skupni.coneIdMirror(CStr(c.Id)) = 99
+        Dim uvoz As New SistemHlajenja(c.Projekt, True)
+        uvoz.NewImport(eds, 0)
+        Dim n As New SistemHlajenja(c.Projekt, uvoz.Id)
+        Assert.NotEqual(s.Id, uvoz.Id)
+        Assert.Equal("99", CStr(n("idCona")))
+        Assert.Equal(3.6, CDbl(n("EER")), 6)
+
+        uvoz.Brisi()
+        Dim seznam As New SistemiHlajenja(c.Projekt)
+        seznam.Pridobi()
+        Assert.Equal(1, seznam.Rows.Count)
+    End Sub
+
+    Private Shared Function NovoPrezracevanje(ByVal c As Cona) As SistemPrezrac
+        Dim s As New SistemPrezrac(c.Projekt, True)
+        s("Naziv") = "Rekuperator"
+        s("idCona") = CStr(c.Id)
+        s("idTip") = 1
+        s("EnakihNaprav") = "2"
+        s("CeloLeto") = False
+        For i As Short = 1 To 4
+            s.setData(i, 2, {500, 100, 150, 20}(i - 1))
+        Next
+        s.Shrani()
+        Return s
+    End Function
+
+    <Fact>
+    Public Sub VentilationSystemIsSavedLoadedAndUpdated()
+        Dim c = NovaCona()
+        Dim s = NovoPrezracevanje(c)
+
+        Dim n As New SistemPrezrac(c.Projekt, s.Id)
+        Assert.Equal("Rekuperator", CStr(n("Naziv")))
+        Assert.Equal("Pritličje", CStr(n("NazivCone")))
+        Assert.Equal(2, CInt(n("EnakihNaprav")))
+        Assert.Equal(150.0, CDbl(n.getData(3, 2)), 6)
+        Assert.False(CBool(n("CeloLeto")))
+
+        n("CeloLeto") = True
+        n.setData(1, 2, 800)
+        n.Shrani()
+        Dim m As New SistemPrezrac(c.Projekt, s.Id)
+        Assert.True(CBool(m("CeloLeto")))
+        Assert.Equal(800.0, CDbl(m("Volumen")), 6)
+        Dim seznam As New SistemiPrezrac(c.Projekt)
+        seznam.Pridobi()
+        Assert.Equal(1, seznam.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub VentilationAnalysisCountsTheFansOfTheHoursRun()
+        Dim c = NovaCona()
+        Dim s = NovoPrezracevanje(c)
+        s.AnalizirajSistem()
+        Dim ventilatorji = Vrstica(s.AnalizaSistema, "Energija ventilatorjev")
+        ' January is in the heating season: 2 units × (100 + 150 W) × 31 days × the zone's hours
+        Dim ure = 31 * CDbl(c("UrDanPrezrac"))
+        Assert.Equal(2 * 250 * ure / 1000, CDbl(ventilatorji(1)), 6)
+        Assert.Equal(2 * 20 * ure / 1000, CDbl(Vrstica(s.AnalizaSistema, "Energija naprav")(1)), 6)
+        Assert.Equal(c.Projekt.MesecnaTemperatura(1), CDbl(Vrstica(s.AnalizaSistema, "Zunanja temp.")(1)), 6)
+        ' not the whole year: nothing in July
+        Assert.Equal(0.0, CDbl(ventilatorji(7)))
+
+        s("CeloLeto") = True
+        s("idTip") = 0
+        s.AnalizirajSistem()
+        ventilatorji = Vrstica(s.AnalizaSistema, "Energija ventilatorjev")
+        ' exhaust only: the supply fan no longer counts, but the summer months do
+        Assert.Equal(2 * 100 * ure / 1000, CDbl(ventilatorji(1)), 6)
+        Assert.True(CDbl(ventilatorji(7)) > 0)
+    End Sub
+
+End Class
