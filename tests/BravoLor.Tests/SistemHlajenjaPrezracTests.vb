@@ -1,5 +1,3 @@
-Imports BravoLor
-
 ' Cooling and ventilation systems (jobs 50-53): made by hand and by the wizard, saved, loaded,
 ' exported and imported, and analysed month by month on a made-up zone.
 Public Class SistemHlajenjaPrezracTests
