@@ -60,7 +60,7 @@ Partial Public Class AnalizaCona
 
     ''' <summary>
     ''' servis picks the inside temperature for both seasons: Ogrevanje the heating one
-    ''' (NotranjaTemp), Hlajenje the cooling one (NotranjaTempP).
+    ''' (NotranjaTemp), any other value the cooling one (NotranjaTempP).
     ''' </summary>
     Public Sub New(ByVal projekt As Projekt, ByVal cona As Cona, ByVal sezona As skupni.eSezonaTip, ByVal servis As skupni.eServisTemperatura, ByVal pravilnik As skupni.PravilnikEnum)
         Me.New(projekt, cona, sezona, pravilnik)

@@ -146,13 +146,6 @@ Public Module skupni
         Zima = 0
         Poletje = 1
     End Enum
-    ''' <summary>
-    ''' Which inside temperature a zone analysis uses, whatever its season.
-    ''' </summary>
-    Public Enum eServisTemperatura
-        Ogrevanje = 0
-        Hlajenje = 1
-    End Enum
     Public Enum PravilnikEnum
         Pravilnik2010 = 1
         Pravilnik2002 = 2
