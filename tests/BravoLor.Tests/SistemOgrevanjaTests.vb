@@ -1,0 +1,156 @@
+' The heating system (jobs 42-46): stored and loaded back, and its monthly analysis.
+Public Class SistemOgrevanjaTests
+
+    ''' <summary>The template project with one heated zone of 100 m2.</summary>
+    Private Shared Function Projekt(ByRef idCona As Integer) As BravoLor.Projekt
+        Dim mapa = TestDb.Create()
+        ' the heat-pump climate classes are read from the current folder, as beside the exe
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(TestDb).Assembly.Location), "infoTCN.xml"), Path.Combine(mapa, "infoTCN.xml"))
+        Dim p As New BravoLor.Projekt(1)
+        BravoLor.skupni.izbraniProjekt = p
+        Dim c As New BravoLor.Cona(p, True)
+        c("Cona") = "Stanovanje"
+        c("NetoPovrsina") = 100
+        c("RefPovrsina") = 100
+        c("NetoVolumen") = 250
+        c("BrutoVolumen") = 300
+        c("idNamembnost") = 1
+        c.Shrani()
+        idCona = BravoLor.skupni.PridobiIdent()
+        Return p
+    End Function
+
+    ''' <summary>A system with one generator (set by nastavi), a distribution and 55/45 radiators.</summary>
+    Private Shared Function Sistem(p As BravoLor.Projekt, idCona As Integer, nastavi As Action(Of BravoLor.GeneratorToplote)) As BravoLor.SistemOgrevanja
+        Dim s As New BravoLor.SistemOgrevanja(p, True)
+        s("Naziv") = "Ogrevanje"
+        s("idCona") = CStr(idCona)
+        s("idVrsta") = 1
+        s.Shrani()
+        Dim g As New BravoLor.GeneratorToplote(s, True)
+        g("naziv") = "G1"
+        g("idNamestitev") = 1
+        nastavi(g)
+        g.Shrani()
+        Dim r As New BravoLor.RazvodniSistem(s, True)
+        r("naziv") = "Razvod"
+        r("idCona") = CStr(idCona)
+        r("idNacinDelovanja") = 1
+        r("idVrstaRS") = 2
+        r("idLegaRazvoda") = 1
+        r("mocCrpalka") = 40
+        r("stCrpalka") = 1
+        r("lv") = 20
+        r("ls") = 10
+        r("lsl") = 30
+        r("topPrehHor") = 0.2
+        r("topPrehDvig") = 0.3
+        r("topPrehPriklj") = 0.3
+        r.Shrani()
+        Dim o As New BravoLor.Ogrevalo(s, True)
+        o("naziv") = "Radiatorji"
+        o("idCona") = CStr(idCona)
+        o("idVrstaOgreval") = 5
+        o("idNacinVgradnje") = 2
+        o("idRegulacijaTemp") = 3
+        o("idSistemTip") = 1
+        o("pokritjeEnergije") = 100
+        o.Shrani()
+        Return New BravoLor.SistemOgrevanja(p, s.Id)
+    End Function
+
+    ''' <summary>A condensing gas boiler of 10 kW with efficiency izk.</summary>
+    Private Shared Function Kotel(izk As Double) As Action(Of BravoLor.GeneratorToplote)
+        Return Sub(g)
+                   g("idVirEnergije") = 2
+                   g("idVrstaGT") = 6
+                   g("idVrstaRK") = 2
+                   g("mocGT") = 10
+                   g("mocGT30") = 3
+                   g("izk100") = izk
+                   g("izk30") = izk
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub SystemIsStoredAndLoadedBackWithItsZones()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Dim s As New BravoLor.SistemOgrevanja(p, True)
+        s("Naziv") = "Radiatorji"
+        s("idCona") = CStr(idCona)
+        s("idVrsta") = 1
+        s("toplaVoda") = True
+        s("StGen") = 2
+        s.UskladiTabeloCone(CStr(idCona))
+        s.setData(0, 4, 12.5)
+        s.Shrani()
+
+        Dim l As New BravoLor.SistemOgrevanja(p, s.Id)
+        Assert.Equal("Radiatorji", l("Naziv"))
+        Assert.Equal(2, CInt(l("StGen")))
+        Assert.True(l.ToplaVoda)
+        Assert.Equal("Radiatorsko ogrevanje", l("Vrsta"))
+        Assert.Equal("Stanovanje", l("NazivCone"))
+        Assert.Equal(12.5, CDbl(l.SistemCone.Rows(0)("toplota")))
+
+        ' an edited zone value is written on the next save
+        l.setData(0, 4, 20.0)
+        l.Shrani()
+        Assert.Equal(20.0, CDbl(New BravoLor.SistemOgrevanja(p, s.Id).SistemCone.Rows(0)("toplota")))
+
+        l.Brisi()
+        Dim sistemi As New BravoLor.SistemiOgrevanja(p)
+        sistemi.Pridobi()
+        Assert.Equal(0, sistemi.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BoilerCoversDemandAndLossesAndDependsOnItsEfficiency()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Dim dober = Sistem(p, idCona, Kotel(0.95))
+        dober.AnalizirajSistem()
+        Dim qnh = dober.LetnaVr("QNH,1")
+        Dim qfh = dober.LetnaVr("Qf,h")
+        Assert.True(qnh > 0)
+        ' delivered heat is the demand with emission, distribution and generation losses
+        Assert.True(qfh > qnh)
+        Assert.True(dober.LetnaVr("Qh,d,l") > 0)
+        Assert.True(dober.LetnaVr("Wf,h") > 0)
+        Assert.True(dober.primarnaEnergijaLeto > qfh)
+        Dim mesecno = Enumerable.Range(1, 12).Sum(Function(m) CDbl(dober.AnalizaSistema.Rows.Find("Qf,h")(m)))
+        Assert.Equal(qfh, mesecno, 3)
+
+        Dim slab = Sistem(p, idCona, Kotel(0.8))
+        slab.AnalizirajSistem()
+        Assert.Equal(qnh, slab.LetnaVr("QNH,1"), 3)
+        Assert.True(slab.LetnaVr("Qf,h") > qfh)
+        Assert.True(slab.primarnaEnergijaLeto > dober.primarnaEnergijaLeto)
+    End Sub
+
+    <Fact>
+    Public Sub HeatPumpTakesItsElectricityFromTheCurve()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Dim s = Sistem(p, idCona, Sub(g)
+                                      g("idVirEnergije") = 4
+                                      g("idVrstaGT") = 13
+                                      g("idVrstaTC") = 2
+                                      g("idIzdelavaTC") = 1
+                                      g("idDelovanjeTC") = 4
+                                      g("tempIzstop") = 35
+                                      g("mocTC") = 8
+                                      g("bivalentnaTocka") = -7
+                                      ' the COP and power curve of the chosen kind, as the generator panel takes it
+                                      g.PridobiVrednostiTabelaTC()
+                                  End Sub)
+        s.AnalizirajSistem()
+        Dim qhf = s.LetnaVr("Qh,f,G1")
+        Dim etc = s.LetnaVr("Etč")
+        Assert.True(qhf > s.LetnaVr("QNH,1"))
+        ' brine/water: the COP of the curve is well above 1
+        Assert.True(etc > 0 AndAlso etc < qhf / 2)
+    End Sub
+
+End Class
