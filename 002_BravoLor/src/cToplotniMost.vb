@@ -13,7 +13,7 @@ Public Class cToplotniMost
     Public cTM As ToplotniMost
     Private oldRowSel As Int16
     Private pNacin As Byte
-    Private pDir As String = My.Application.Info.DirectoryPath & "\"
+    Private pDir As String = My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar
     Private pFormatSeznamDone As Boolean = False
     Private pVrstaKonstrukcije As cKonstrukcija.eVrstaKonstrukcije = cKonstrukcija.eVrstaKonstrukcije.Nedolocena
     Private selectedData As Boolean = False
@@ -635,7 +635,7 @@ Public Class cToplotniMost
         p.parControl = Me
         p.idTipTM = cTM.Item("idTipTM")
         ' -1 tells the picker that no catalogue entry is chosen yet.
-        p.IdKatalogTMIn = IIf(IsDBNull(cTM.Item("IdKatalogTM")), -1, cTM.Item("IdKatalogTM"))
+        p.IdKatalogTMIn = IIf(IsDBNull(cTM.Item("idKatalogTM")), -1, cTM.Item("idKatalogTM"))
         p.Location = IzracunjaPozicijoZaPick(pboxTip)
         p.Width = txtTip.Width + pickTip.Width
         p.Show()
