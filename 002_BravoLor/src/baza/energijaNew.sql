@@ -720,9 +720,12 @@ INSERT INTO Projekt (idProjekt, Stavba, Investitor, Kraj, StCon, Datum, idKatast
 INSERT INTO Konstrukcija (idKonstrukcija, idProjekt, idCona, idPovezanaCona, Naziv, Opis, Prezracevana, Povrsina,
  Temp, Vlaznost, Smer, idTipKonstrukcije, Status, Ucalc, AnalizaOK, b, idNacinGradnje, Difuzija, idTP) VALUES
  (1,1,0,-1,'Opečna stena z EPS 15 cm','Malta 1,5 cm, opečni blok 29 cm, EPS 15 cm, zaključni sloj 0,5 cm',0,1,20,65,
-  'J',1,1,0.203,1,1,2,'',0),
+  'J',1,1,0.209,1,1,2,'',0),
  (2,1,0,-1,'Ravna streha z mineralno volno 25 cm','AB plošča 20 cm, mineralna volna 2 x 12,5 cm',0,1,20,65,'',3,1,
-  0.135,1,1,3,'',0);
+  0.136,1,1,3,'',0);
+UPDATE Konstrukcija SET Temp01=20, Temp02=20, Temp03=20, Temp04=20, Temp05=20, Temp06=20, Temp07=20, Temp08=20,
+ Temp09=20, Temp10=20, Temp11=20, Temp12=20, Vlaznost01=65, Vlaznost02=65, Vlaznost03=65, Vlaznost04=65, Vlaznost05=65,
+ Vlaznost06=65, Vlaznost07=65, Vlaznost08=65, Vlaznost09=65, Vlaznost10=65, Vlaznost11=65, Vlaznost12=65;
 INSERT INTO KonstrukcijaTla (idKonstrukcijaTla, idProjekt, idCona, Naziv, Opis, Povrsina, Status, idTipKonstrukcije,
  Obseg, DebelinaZidu, PrevodnostTal, GlobinaIzolacije, DebelinaIzolacije, PrevodnostIzolacije, GlobinaKleti, TempMedij,
  Ucalc, b, idLinkKonstrukcija, AnalizaOK) VALUES
