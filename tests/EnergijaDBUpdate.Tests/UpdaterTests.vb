@@ -11,13 +11,13 @@ Public Class UpdaterTests
                                     <record name="staro"><type>INSERT</type><sql>INSERT INTO Nikjer VALUES (1)</sql></record>
                                 </Update>
                                 <Update version="1.1.0.0">
-                                    <record name="tabela"><type>INSERT</type><sql>CREATE TABLE Energenti (Id INTEGER PRIMARY KEY AUTOINCREMENT, Energent TEXT)</sql></record>
-                                    <record name="plin"><type>INSERT</type><sql>INSERT INTO Energenti (Energent) VALUES ('plin')</sql></record>
+                                    <record name="tabela"><type>INSERT</type><sql>CREATE TABLE Goriva (Id INTEGER PRIMARY KEY AUTOINCREMENT, Gorivo TEXT)</sql></record>
+                                    <record name="plin"><type>INSERT</type><sql>INSERT INTO Goriva (Gorivo) VALUES ('plin')</sql></record>
                                 </Update>
                             </DBupdates>)
             Assert.Contains("Table Verzija does not exist", log)
             Assert.Contains("Succesfully updated to version 1.1.0.0", log)
-            Assert.Equal("plin", u.Sql("SELECT group_concat(Energent) FROM Energenti"))
+            Assert.Equal("plin", u.Sql("SELECT group_concat(Gorivo) FROM Goriva"))
             Assert.Equal(FileVersionInfo.GetVersionInfo(Path.Combine(u.Folder, "BravoLor.exe")).FileVersion, u.Sql("SELECT DBversion FROM Verzija"))
             Assert.Equal("<DBupdates LatestVersion = ""2.0.0.0"">" & vbCrLf & "</DBupdates>", File.ReadAllText(Path.Combine(u.Folder, "DBUpdate.xml")).TrimEnd())
         End Using
@@ -26,14 +26,14 @@ Public Class UpdaterTests
     <Fact>
     Public Sub CheckSqlSkipsARecordAndScopeSqlGivesItsId()
         Using u As New UpdaterRun
-            u.Sql("UPDATE Verzija SET DBversion = '1.0.0.0'; CREATE TABLE Energenti (Id INTEGER PRIMARY KEY AUTOINCREMENT, Energent TEXT); INSERT INTO Energenti (Energent) VALUES ('plin'), ('olje')")
+            u.Sql("UPDATE Verzija SET DBversion = '1.0.0.0'; CREATE TABLE Goriva (Id INTEGER PRIMARY KEY AUTOINCREMENT, Gorivo TEXT); INSERT INTO Goriva (Gorivo) VALUES ('plin'), ('olje')")
             u.Run(<DBupdates LatestVersion="1.1.0.0">
                       <Update version="1.1.0.0">
-                          <record name="ni"><type>DELETE</type><checkSql>SELECT count(*) FROM Energenti WHERE Energent = 'les'</checkSql><sql>DELETE FROM Energenti</sql></record>
-                          <record name="id"><type>UPDATE</type><scopeSql>SELECT Id FROM Energenti WHERE Energent = 'olje'</scopeSql><sql>UPDATE Energenti SET Energent = 'kurilno olje' WHERE Id = #id#</sql></record>
+                          <record name="ni"><type>DELETE</type><checkSql>SELECT count(*) FROM Goriva WHERE Gorivo = 'les'</checkSql><sql>DELETE FROM Goriva</sql></record>
+                          <record name="id"><type>UPDATE</type><scopeSql>SELECT Id FROM Goriva WHERE Gorivo = 'olje'</scopeSql><sql>UPDATE Goriva SET Gorivo = 'kurilno olje' WHERE Id = #id#</sql></record>
                       </Update>
                   </DBupdates>)
-            Assert.Equal("plin,kurilno olje", u.Sql("SELECT group_concat(Energent) FROM Energenti"))
+            Assert.Equal("plin,kurilno olje", u.Sql("SELECT group_concat(Gorivo) FROM Goriva"))
         End Using
     End Sub
 
