@@ -71,6 +71,7 @@ Public Class C1FlexGrid
         ShowCellToolTips = False
         BackColor = SystemColors.Window
         MyBase.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        AddHandler VerticalScrollBar.VisibleChanged, Sub() FitLastCol()
         SetRowCount(1)
     End Sub
 
@@ -547,6 +548,12 @@ Public Class C1FlexGrid
         End Set
     End Property
 
+    ''' <summary>A closed form's grid stops following a table that lives on (e.g. a shared code list).</summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso pView IsNot Nothing Then RemoveHandler pView.ListChanged, AddressOf View_ListChanged
+        MyBase.Dispose(disposing)
+    End Sub
+
     Private Sub BindColumns()
         If pView Is Nothing Then
             For Each c As Column In pCols
@@ -693,7 +700,7 @@ Public Class C1FlexGrid
         Dim last As Integer = pRows.Count - 1
         Dim r As Integer = If(pRow > last, If(last >= FixedRows, last, -1), pRow)
         Dim rs As Integer = If(pRowSel > last, r, pRowSel)
-        SetSelection(r, If(r < 0, -1, pCol), rs, If(rs < 0, -1, pColSel), True)
+        SetSelection(r, pCol, rs, pColSel, True)
     End Sub
 
     ''' <summary>Every move of the view's current cell passes here; the user's moves can be cancelled.</summary>
