@@ -170,7 +170,7 @@ Namespace Global.System.Data.OleDb
                 Case OleDbType.SmallInt : Return CShort(Value)
                 Case OleDbType.Integer : Return CInt(Value)
                 Case OleDbType.Double : Return CDbl(Value)
-                Case OleDbType.VarChar, OleDbType.LongVarWChar : Return CStr(Value)
+                Case OleDbType.VarChar, OleDbType.LongVarChar, OleDbType.LongVarWChar : Return CStr(Value)
                 Case OleDbType.Date, OleDbType.DBTimeStamp : Return CDate(Value)
                 ' As text, the way the shipped script writes GUIDs, so the two compare equal.
                 Case OleDbType.Guid : Return If(TypeOf Value Is Guid, DirectCast(Value, Guid), New Guid(CStr(Value))).ToString()
@@ -187,6 +187,7 @@ Namespace Global.System.Data.OleDb
         [Double]
         Guid
         [Integer]
+        LongVarChar
         LongVarWChar
         SmallInt
         TinyInt

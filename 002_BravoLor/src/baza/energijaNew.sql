@@ -33,7 +33,7 @@ CREATE TABLE Cona (
   RefPovrsina DOUBLE, PredOgrevanje BIT, Prekinitve BIT, NotranjaTemp DOUBLE, NotranjaTempP DOUBLE,
   NotranjiViri DOUBLE, NotranjiViriP DOUBLE, UrDanTemp TINYINT, UrDanTempP TINYINT, UrDanViri TINYINT,
   UrDanViriP TINYINT, DanViri DOUBLE, idNamembnost INTEGER, idNacinGradnje INTEGER, idPovezanaCona INTEGER,
-  Vlaznost TINYINT, Tesnost DOUBLE, idFasada DOUBLE, idPrezracevanje INTEGER, StanjeKonstrukcij VARCHAR(10) COLLATE NOCASE,
+  Vlaznost TINYINT, Tesnost DOUBLE, idFasada DOUBLE, idPrezracevanje INTEGER, StanjeKonstrukcij VARCHAR(10) COLLATE NOCASE DEFAULT '0000000000',
   UrDanPrezrac TINYINT, UrDanPrezracP TINYINT, IzmZraka DOUBLE, IzmZrakaP DOUBLE, KolZraka DOUBLE, KolZrakaP DOUBLE,
   IzmZraka50 DOUBLE, LegaStavbe VARCHAR(1) COLLATE NOCASE, Zavetrovanost VARCHAR(1) COLLATE NOCASE, IzkVracTop DOUBLE,
   Vc DOUBLE, VcP DOUBLE, MocRazsvetljava DOUBLE, MocNaprave DOUBLE, MocStLjudi INTEGER,
@@ -44,7 +44,6 @@ CREATE TABLE Cona (
   PHl07 DOUBLE, PHl08 DOUBLE, PHl09 DOUBLE, PHl10 DOUBLE, PHl11 DOUBLE, PHl12 DOUBLE, PHlProcent DOUBLE,
   stStanovanj INTEGER, stEtaz INTEGER);
 
--- Konstrukcija: class written elsewhere; columns from Konstrukcije.vb, Cona.vb and the analyses.
 CREATE TABLE Konstrukcija (
   idKonstrukcija INTEGER PRIMARY KEY AUTOINCREMENT, idProjekt INTEGER, idCona INTEGER, idPovezanaCona INTEGER,
   Naziv VARCHAR(50) COLLATE NOCASE, Opis MEMO COLLATE NOCASE, Prezracevana TINYINT, Povrsina DOUBLE, Temp DOUBLE,
@@ -130,8 +129,7 @@ CREATE TABLE Ogrevalo (
   mocCrpalka DOUBLE, mocVentilator DOUBLE, mocRegulator DOUBLE, stDodCrpalka INTEGER, stVentilator INTEGER,
   stRegulator INTEGER, idSistemTip INTEGER);
 
--- Hot water. SistemTV (class written elsewhere): columns from the keys cTVOnly, cSistemTV and
--- GeneratorTV use; SistemTVCona mirrors SistemCona for the zones of a hot-water system.
+-- Hot water. SistemTVCona mirrors SistemCona for the zones of a hot-water system.
 CREATE TABLE SistemTV (
   idSistem INTEGER PRIMARY KEY AUTOINCREMENT, idProjekt INTEGER, Naziv VARCHAR(255) COLLATE NOCASE,
   idCona VARCHAR(255) COLLATE NOCASE, StGen INTEGER, StHra INTEGER, TipVnosa INTEGER, privzeteVrednosti BIT,
@@ -164,12 +162,11 @@ CREATE TABLE RazvodniSistemTV (
   delezVNP DOUBLE, cirkulacija BIT, izoliraniCevovodi BIT, idLegaRazvoda INTEGER, lv DOUBLE, ls DOUBLE, lsl DOUBLE,
   topPrehHor DOUBLE, topPrehDvig DOUBLE, topPrehPriklj DOUBLE, privzeteVrednosti BIT);
 
--- Ventilation and cooling (classes written elsewhere): columns from the keys of cPrezracOnly,
--- cHlaOnly, cSistemHla and wizHla2; the last columns hold the rows of their input grids.
+-- Ventilation and cooling: the last columns hold the rows of their input grids.
 CREATE TABLE SistemPrezrac (
-  idSistem INTEGER PRIMARY KEY AUTOINCREMENT, idProjekt INTEGER, Naziv VARCHAR(255) COLLATE NOCASE, idTip INTEGER,
-  idCona VARCHAR(255) COLLATE NOCASE, Volumen DOUBLE, EnakihNaprav INTEGER, CeloLeto BIT,
-  KolZraka DOUBLE, MocOdvod DOUBLE, MocDovod DOUBLE, MocDodatno DOUBLE);
+  idSistem INTEGER PRIMARY KEY AUTOINCREMENT, idProjekt INTEGER, Naziv VARCHAR(255) COLLATE NOCASE,
+  idCona VARCHAR(255) COLLATE NOCASE, idTip INTEGER, EnakihNaprav INTEGER, CeloLeto BIT,
+  Volumen DOUBLE, MocVentilator DOUBLE, MocVentilator2 DOUBLE, MocNaprava DOUBLE);
 CREATE TABLE SistemHlajenja (
   idSistem INTEGER PRIMARY KEY AUTOINCREMENT, idProjekt INTEGER, Naziv VARCHAR(255) COLLATE NOCASE,
   idCona VARCHAR(255) COLLATE NOCASE, TipVnosa INTEGER, privzeteVrednosti BIT, idVirEnergije INTEGER,
@@ -300,8 +297,9 @@ INSERT INTO KatastrskaObcina VALUES (0,'',''),(1,'Bežigrad','1736'),(2,'Center'
 
 -- idVrstaKonstrukcije: 1 external walls, 2 roofs, 3 ground, 6 internal, 7 partition walls,
 -- 9 envelope of an unheated zone. Udov: U limit (W/m2K); Udov1 = 1 lists the type in the pickers.
--- Opcije flags: 1 calculation, 2 ventilation, 4 orientation, 8 borders a zone. Ground ids carry
--- their formulas (8,9 / 10 / 17 / 18 / 19,23 / 20 / 21,22 floor heating); 5 = between heated zones.
+-- Opcije flags: 1 indoor temperature and humidity, 2 ventilation, 4 orientation (Smer), 8 borders
+-- a zone. Ground ids carry their formulas (8,9 / 10 / 17 / 18 / 19,23 / 20 / 21,22 floor heating);
+-- 5 = between heated zones.
 CREATE TABLE TipKonstrukcije (
   idTipKonstrukcije INTEGER PRIMARY KEY, idVrstaKonstrukcije INTEGER, Naziv VARCHAR(255) COLLATE NOCASE,
   Opcije TINYINT, Rai DOUBLE, Rae DOUBLE, Udov DOUBLE, Udov1 DOUBLE, PotSlika VARCHAR(255) COLLATE NOCASE);
@@ -521,10 +519,10 @@ INSERT INTO VrstaGTV VALUES (0,'',0,0,0,0,0),(1,'Kotel na kurilno olje',1,1,1,2,
  (20,'Toplotna postaja, toplota iz obnovljivih virov',5,0,0,0,0),
  (21,'Toplotna postaja, toplota iz soproizvodnje',5,0,0,0,0);
 
--- Installation room; Temp = its temperature. Id 1 = inside the heated envelope.
+-- Installation room; Temp = its temperature. Id 2 = inside the heated envelope (its losses are
+-- recoverable for heating), 1 = an unheated room.
 CREATE TABLE NamestitevGT (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, Temp DOUBLE);
-INSERT INTO NamestitevGT VALUES (0,'',20),(1,'V ogrevanem prostoru',20),(2,'V neogrevanem prostoru',13),
- (3,'Zunaj stavbe',5);
+INSERT INTO NamestitevGT VALUES (0,'',20),(1,'V neogrevanem prostoru',13),(2,'V ogrevanem prostoru',20);
 
 -- Boiler control (Tabela12.TempFc: 1 constant temperature, 2 weather-compensated).
 CREATE TABLE Tabela12 (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
@@ -532,9 +530,9 @@ INSERT INTO Tabela12 VALUES (0,''),(1,'Konstantna temperatura kotla'),(2,'Drsna 
 CREATE TABLE Tabela13 (Id INTEGER PRIMARY KEY, Temp DOUBLE);
 INSERT INTO Tabela13 VALUES (1,50),(2,35),(3,20);
 CREATE TABLE Tabela14 (Id INTEGER PRIMARY KEY, Temp DOUBLE, Fcor DOUBLE);
-INSERT INTO Tabela14 VALUES (1,70,0.04),(2,70,0.04),(3,70,0.2);
+INSERT INTO Tabela14 VALUES (1,70,0.0004),(2,70,0.0004),(3,70,0.002);
 CREATE TABLE Tabela15 (Id INTEGER PRIMARY KEY, Temp DOUBLE, Fcor DOUBLE);
-INSERT INTO Tabela15 VALUES (1,50,0.05),(2,40,0.05),(3,30,0.2);
+INSERT INTO Tabela15 VALUES (1,50,0.0005),(2,40,0.0005),(3,30,0.002);
 CREATE TABLE Tabela17 (Id INTEGER PRIMARY KEY, MocP0 DOUBLE);
 INSERT INTO Tabela17 VALUES (1,0.015),(2,0.015),(3,0.02),(4,0.015),(5,0.015),(6,0.01),(7,0.01),(8,0.01),
  (9,0.015),(10,0.015),(11,0.015);
@@ -632,31 +630,40 @@ CREATE TABLE OveNacinVgradnje (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLAT
 INSERT INTO OveNacinVgradnje VALUES (0,'',0),(1,'Dobro prezračevani moduli',0.8),(2,'Zmerno prezračevani moduli',0.75),
  (3,'Neprezračevani moduli',0.7);
 
--- Cooling. Devices 1-2 belong to system 1, 3-4 to the others; control types by device.
+-- Cooling. Systems 1 direct, 2-3 air, 4-6 water; devices 1-2 belong to system 1, 3-4 to the
+-- others; control types by device. EER, fEER, Fcemaux, fAux, tpPrim/tpSek (kPa): reference values.
 CREATE TABLE HlaVirEnergije (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
 INSERT INTO HlaVirEnergije VALUES (1,'Električna energija'),(2,'Zemeljski plin'),(3,'Daljinska toplota');
 CREATE TABLE HlaHladilniSistem (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
-INSERT INTO HlaHladilniSistem VALUES (1,'Neposredni (split) sistem'),(2,'Sistem s hladilno vodo'),
- (3,'Sistem s hladilno vodo in zračnim hlajenjem');
-CREATE TABLE HlaVrstaNaprave (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
-INSERT INTO HlaVrstaNaprave VALUES (1,'Enota split'),(2,'Enota multi-split'),(3,'Kompresorski hladilni agregat'),
- (4,'Absorpcijski hladilni agregat');
-CREATE TABLE HlaVrstaRegulacije (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, idHlaVrstaNaprave INTEGER);
-INSERT INTO HlaVrstaRegulacije VALUES (1,'Vklop/izklop',1),(2,'Invertersko krmiljenje',1),(3,'Vklop/izklop',2),
- (4,'Invertersko krmiljenje',2),(5,'Vklop/izklop',3),(6,'Stopenjska regulacija',3),(7,'Zvezna regulacija',3),
- (8,'Frekvenčna regulacija',3),(9,'Regulacija z drsnikom',3),(10,'Regulacija z vodilnimi lopaticami',3),
- (11,'Vklop/izklop',4),(12,'Stopenjska regulacija',4),(13,'Zvezna regulacija',4);
-CREATE TABLE HlaVrstaPrenosnika (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
-INSERT INTO HlaVrstaPrenosnika VALUES (1,'Ventilatorski konvektorji'),(2,'Hladilni stropi'),(3,'Zračno hlajenje');
-CREATE TABLE HlaVrstaKompresorja (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
-INSERT INTO HlaVrstaKompresorja VALUES (1,'Batni kompresor'),(2,'Spiralni kompresor'),(3,'Vijačni kompresor'),
- (4,'Turbokompresor');
-CREATE TABLE HlaHladivo (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
-INSERT INTO HlaHladivo VALUES (1,'R410A'),(2,'R134a'),(3,'R32');
-CREATE TABLE HlaKond (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
-INSERT INTO HlaKond VALUES (1,'Zračno hlajen kondenzator'),(2,'Vodno hlajen kondenzator');
+INSERT INTO HlaHladilniSistem VALUES (1,'Neposredni sistem (split, multi-split, VRF)'),
+ (2,'Zračni sistem s konstantnim pretokom zraka'),(3,'Zračni sistem s spremenljivim pretokom zraka'),
+ (4,'Vodni sistem z ventilatorskimi konvektorji'),(5,'Vodni sistem s hladilnimi stropi'),(6,'Kombinirani sistem zrak-voda');
+CREATE TABLE HlaVrstaNaprave (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, EER DOUBLE);
+INSERT INTO HlaVrstaNaprave VALUES (1,'Split ali multi-split naprava',3.0),(2,'Naprava VRF',3.4),
+ (3,'Hladilni agregat za hladilno vodo',3.0),(4,'Kompaktna hladilna naprava',2.7);
+CREATE TABLE HlaVrstaRegulacije (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, idHlaVrstaNaprave INTEGER,
+  fEER DOUBLE);
+INSERT INTO HlaVrstaRegulacije VALUES (1,'Vklop/izklop',1,0.9),(2,'Inverterska regulacija',1,1.15),
+ (3,'Vklop/izklop',2,0.9),(4,'Inverterska regulacija',2,1.15),(5,'Vklop/izklop',3,0.9),
+ (6,'Stopenjska regulacija',3,1.0),(7,'Obvod vročih plinov',3,0.8),(8,'Frekvenčna regulacija',3,1.15),
+ (9,'Regulacija z drsnikom',3,1.0),(10,'Regulacija z vodilnimi lopaticami',3,1.05),
+ (11,'Vklop/izklop',4,0.9),(12,'Stopenjska regulacija',4,1.0),(13,'Regulacija z drsnikom',4,1.0);
+CREATE TABLE HlaVrstaPrenosnika (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, Fcemaux DOUBLE);
+INSERT INTO HlaVrstaPrenosnika VALUES (1,'Stenska notranja enota',0.03),(2,'Stropna kasetna enota',0.035),
+ (3,'Kanalska notranja enota',0.05),(4,'Vpihovalni elementi zračnega sistema',0),
+ (5,'Ventilatorski konvektorji',0.04),(6,'Hladilni stropi',0);
+CREATE TABLE HlaVrstaKompresorja (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, fEER DOUBLE);
+INSERT INTO HlaVrstaKompresorja VALUES (1,'Batni kompresor',0.9),(2,'Spiralni kompresor',1.0),
+ (3,'Vijačni kompresor',1.05),(4,'Turbokompresor',1.15);
+CREATE TABLE HlaHladivo (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, fEER DOUBLE);
+INSERT INTO HlaHladivo VALUES (1,'R134a',1.0),(2,'R407C',0.95),(3,'R410A',1.0),(4,'R717 (amonijak)',1.1);
+CREATE TABLE HlaKond (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, fEER DOUBLE, fAux DOUBLE);
+INSERT INTO HlaKond VALUES (1,'Zračno hlajen kondenzator',1.0,0),
+ (2,'Vodno hlajen kondenzator s hladilnim stolpom',1.3,0.02),(3,'Vodno hlajen kondenzator s podtalnico',1.45,0.01);
 CREATE TABLE HlaPretok (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
 INSERT INTO HlaPretok VALUES (1,'Konstanten pretok'),(2,'Spremenljiv pretok');
+CREATE TABLE HlaTlacniPadec (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, tpPrim DOUBLE, tpSek DOUBLE);
+INSERT INTO HlaTlacniPadec VALUES (1,'veliki',50,80),(2,'zmerni',35,50),(3,'majhni',20,30);
 
 -- Wizard types. Bands: 1-99 hot water, 101-199 heating, 201-299 heating and hot water,
 -- 301-399 cooling. GenCodes: ';'-separated entries "code,column=value,..." (0 system, 1 generator,
@@ -684,11 +691,18 @@ INSERT INTO TipTV VALUES
   '0,StGen=1,StHra=1,idVrsta=1,Vezava=1,TempTV=55,TempHV=10;1,idVirEnergije=2,idVrstaGT=6,idNamestitev=1,idVrstaRK=2,idNacinDelovanja=3,idNacinOgrevanja=3,Prioriteta="1";2,idNacinDelovanja=1,idVrstaRS=2,idLegaRazvoda=1;2,idNacinDelovanja=2,idVrstaRS=1,idLegaRazvoda=1;3,idNamestitev=1,idNacinDelovanja=2;4',
   '/slike/TV/201.png',1,'2','2,3','6','13,18'),
  (301,'Split sistem',
-  '0,idHladilniSistem=1,idVirEnergije=1,idVrstaNaprave=1,idVrstaRegulacije=2,CasDelovanja=10',
-  '/slike/TV/301.png',1,'1','1','',''),
+  '0,idHladilniSistem=1,idVirEnergije=1,idVrstaNaprave=1,idVrstaRegulacije=2,idVrstaPrenosnika=1,CasDelovanja=10',
+  '/slike/TV/301.png',1,'1','','',''),
  (302,'Hladilni agregat z ventilatorskimi konvektorji',
-  '0,idHladilniSistem=2,idVirEnergije=1,idVrstaNaprave=3,idVrstaPrenosnika=1,CasDelovanja=10',
-  '/slike/TV/302.png',2,'2,3','2,3','','');
+  '0,idHladilniSistem=4,idVirEnergije=1,idVrstaNaprave=3,idVrstaKomp=2,idHladivo=3,idHlaKond=1,idVrstaRegulacije=8,idPretok=1,idVrstaPrenosnika=5,CasDelovanja=10',
+  '/slike/TV/302.png',2,'4,5,6','','','');
+-- The wizards look up the name of each id they set in the table named after it (idNamestitev in
+-- Namestitev; for cooling "Hla" and the rest, idHlaKond in HlaHlaKond).
+CREATE VIEW Namestitev AS SELECT Id, Naziv FROM NamestitevGT;
+CREATE VIEW VrstaRK AS SELECT Id, Naziv FROM Tabela12;
+CREATE VIEW NacinOgrevanja AS SELECT Id, Naziv FROM NacinOgrevanjaTV;
+CREATE VIEW HlaVrstaKomp AS SELECT Id, Naziv FROM HlaVrstaKompresorja;
+CREATE VIEW HlaHlaKond AS SELECT Id, Naziv FROM HlaKond;
 CREATE TABLE SistemSlike (Kljuc VARCHAR(255) COLLATE NOCASE PRIMARY KEY, PotSlika VARCHAR(255) COLLATE NOCASE);
 
 -- Energy carriers of the measured certificate: filter 1 carriers, 2 cogeneration, 3 both.
