@@ -1,0 +1,4 @@
+@header
+* {1}
+Stavba: {2}
+@body

@@ -1,0 +1,4 @@
+@header
+* IZPIS KONSTRUKCIJ
+Stavba: {1}   Cona: {2}
+@body

@@ -1,0 +1,4 @@
+@header
+* IZPIS KONSTRUKCIJE
+Stavba: {1}   Cona: {2}
+@body
