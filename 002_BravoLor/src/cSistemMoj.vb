@@ -222,8 +222,9 @@ Public Class cSistemMoj
         cAnaliza.Name = "Analiza sistema prezračevanja"
         cAnaliza.TabIndex = 0
 
-        My.Forms.Osnovni.pnlBody.Controls.Clear()
-        My.Forms.Osnovni.pnlBody.Controls.Add(cAnaliza)
+        Dim osn As Osnovni = Me.ParentForm
+        osn.pnlBody.Controls.Clear()
+        osn.pnlBody.Controls.Add(cAnaliza)
 
     End Sub
 
