@@ -1,0 +1,131 @@
+' The main windows (issue 11): the session start on load, the sections the navigation puts into
+' the body, the title bar and its zone picker, and the measured-certificate window's list.
+Public Class OsnovniTests
+
+    ''' <summary>The test database, and the help-video list the program reads from the current folder.</summary>
+    Private Shared Sub NovaBaza()
+        Dim mapa = TestDb.Create()
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(TestDb).Assembly.Location), "videoURL.xml"), Path.Combine(mapa, "videoURL.xml"))
+    End Sub
+
+    ''' <summary>A project with a heated zone "Pritličje" and then an unheated one "Klet" (use "000").</summary>
+    Private Shared Function NovProjekt() As Projekt
+        NovaBaza()
+        Dim p As New Projekt(True)
+        p("Stavba") = "Hiša"
+        p("LokacijaX") = 462500
+        p("LokacijaY") = 101500
+        p.Shrani()
+        p = New Projekt(skupni.PridobiIdent())
+        Dim ogrevana As New Cona(p, True)
+        ogrevana("Cona") = "Pritličje"
+        ogrevana.Shrani()
+        Dim klet As New Cona(p, True)
+        klet("Cona") = "Klet"
+        klet("idNamembnost") = 5
+        klet.Shrani()
+        Return p
+    End Function
+
+    ''' <summary>Raises a protected On… method of a control, as a user's click does.</summary>
+    Private Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(metoda, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    Private Shared Sub Klik(ByVal postavka As cLabel)
+        Sprozi(postavka, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+    End Sub
+
+    <Fact>
+    Public Sub LoadStartsTheSessionAndShowsTheProjects()
+        NovaBaza()
+        skupni.izbraniProjekt = Nothing
+        skupni.izbranaCona = Nothing
+        Dim prej = skupni.con
+        skupni.idProjektTERMO = 0
+        Using f As New Osnovni
+            f.Show()
+            Assert.NotSame(prej, skupni.con)
+            Assert.Equal(CInt(skupni.sTermo), skupni.idProjektTERMO)
+            ' the projects, read through the new connection, with the template
+            Dim projekti As cProjekt = f.pnlBody.Controls.Cast(Of Control).Single()
+            Assert.Equal("Predloge konstrukcij", projekti.gridProjekti(1, 1))
+            Assert.True(f.lblProjekt.Selected)
+            Assert.False(f.lblCona.Enabled)
+            Assert.Equal(skupni.omogociSisteme, f.lblOgrevanje.Visible)
+            Assert.Equal(skupni.devMode, f.lblDorvinoPanel.Visible)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AProjectChosenInProjektOpensTheSectionsOfItsZone()
+        Dim p = NovProjekt()
+        Using f As New Osnovni
+            f.Show()
+            Dim projekti As cProjekt = f.pnlBody.Controls(0)
+            projekti.gridProjekti.Select(projekti.gridProjekti.FindRow("Hiša", 1, 1, False), 1)
+            Assert.Equal("Projekt: Hiša", f.lblNaslovProjekt.Text)
+            Assert.True(f.lblCona.Enabled AndAlso f.lblKonstrukcije.Enabled)
+
+            Klik(f.lblStrehe)
+            Assert.Same(f.comKonstrukcije, f.pnlBody.Controls(0))
+            Assert.Equal(cKonstrukcija.eVrstaKonstrukcije.Strehe, f.comKonstrukcije.VrstaKonstrukcije)
+            Assert.Equal("Cona: Pritličje", f.lblNaslovCona.Text)
+            Assert.True(f.btnCona.Visible)
+            Assert.True(f.lblStrehe.Selected AndAlso Not f.lblProjekt.Selected)
+
+            ' the zone list starts with no zone chosen, so the zone sections close
+            Klik(f.lblCona)
+            Assert.IsType(Of cCona)(f.pnlBody.Controls(0))
+            Assert.False(f.lblKonstrukcije.Enabled)
+            Assert.False(f.btnCona.Visible)
+
+            Klik(f.lblOgrevanje)
+            Assert.Same(f.comOgrevanje, f.pnlBody.Controls(0))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheZonePickerSwitchesTheZoneOfTheSectionShown()
+        Dim p = NovProjekt()
+        Using f As New Osnovni
+            f.Show()
+            Dim zone As New cone(p)
+            zone.Pridobi()
+            skupni.izbraniProjekt = p
+            skupni.izbranaCona = New Cona(p, CInt(zone.Rows(0)(0)))
+            Klik(f.lblOkna)
+            Dim okna As cOkno = f.pnlBody.Controls(0)
+            Assert.Equal(cKonstrukcija.eVrstaKonstrukcije.OknaInVrata, okna.VrstaKonstrukcije)
+
+            f.btnCona.PerformClick()
+            Dim pick = Application.OpenForms.OfType(Of pickCone)().Single()
+            pick.Grid.Select(pick.Grid.FindRow(CStr(zone.Rows(1)(0)), 0, 0, False, True), 1)
+            Sprozi(pick.Grid, "OnClick", EventArgs.Empty)
+
+            Assert.Equal("Klet", skupni.izbranaCona("Cona"))
+            Assert.Equal("Klet", okna.Cona)
+            Assert.Equal("Cona: Klet", f.lblNaslovCona.Text)
+            ' an unheated zone has windows in its partition wall
+            Assert.Equal(cKonstrukcija.eVrstaKonstrukcije.OknaInVrataVpredelnemZidu, okna.VrstaKonstrukcije)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheMeasuredCertificateWindowListsTheCertificates()
+        TestDb.Create()
+        Dim m As New MEI(True)
+        m("Stavba") = "Šola"
+        m.Shrani()
+        Using f As New OsnovniMEI
+            f.Show()
+            Assert.Same(f, f.comMEI.Parent.Parent)
+            Assert.Equal("Šola", f.comMEI.gridMEI(1, 1))
+            f.Close()
+        End Using
+    End Sub
+
+End Class
