@@ -2,6 +2,10 @@
 ' through the program's own class and gives the values the calculations look up.
 Public Class DataFilesTests
 
+    Public Sub New()
+        TestDb.Create()
+    End Sub
+
     <Fact>
     Public Sub HotWaterTableGivesVolumeAndPowerByDwellings()
         Dim t As New BravoLor.InfGenTV

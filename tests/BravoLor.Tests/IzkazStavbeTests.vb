@@ -8,7 +8,6 @@ Public Class IzkazStavbeTests
     ''' <summary>The house; its walls hold izolacija cm of EPS.</summary>
     Private Shared Function NovProjekt(ByVal izolacija As Double) As Projekt
         TestDb.Create()
-        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(Projekt).Assembly.Location), "infGenTV.xml"), "infGenTV.xml")
         Dim p As New Projekt(True)
         p("Stavba") = "Hiša"
         p("LokacijaX") = 462650

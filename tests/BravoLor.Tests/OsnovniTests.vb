@@ -5,7 +5,6 @@ Public Class OsnovniTests
     ''' <summary>The test database, and the help-video list the program reads from the current folder.</summary>
     Private Shared Sub NovaBaza()
         Dim mapa = TestDb.Create()
-        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(TestDb).Assembly.Location), "videoURL.xml"), Path.Combine(mapa, "videoURL.xml"))
     End Sub
 
     ''' <summary>A project with a heated zone "Pritličje" and then an unheated one "Klet" (use "000").</summary>

@@ -5,7 +5,6 @@ Public Class SistemOgrevanjaTests
     Private Shared Function Projekt(ByRef idCona As Integer) As BravoLor.Projekt
         Dim mapa = TestDb.Create()
         ' the heat-pump climate classes are read from the current folder, as beside the exe
-        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(TestDb).Assembly.Location), "infoTCN.xml"), Path.Combine(mapa, "infoTCN.xml"))
         Dim p As New BravoLor.Projekt(1)
         BravoLor.skupni.izbraniProjekt = p
         Dim c As New BravoLor.Cona(p, True)

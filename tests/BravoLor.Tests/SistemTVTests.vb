@@ -7,7 +7,6 @@ Public Class SistemTVTests
     ' A system serving one dwelling of 150 m² at 25 kWh/m²a of hot water: 3750 kWh a year.
     Private Shared Function NovSistem(ByRef p As Projekt, ByRef idCona As Integer) As SistemTV
         TestDb.Create()
-        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(SistemTV).Assembly.Location), "infGenTV.xml"), "infGenTV.xml")
         p = New Projekt(True)
         p.Shrani()
         p = New Projekt(skupni.PridobiIdent())

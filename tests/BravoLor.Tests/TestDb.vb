@@ -3,10 +3,10 @@ Imports Mono.Data.Sqlite
 ' The database for tests that need it, as the program uses it.
 Public Module TestDb
 
-    ''' <summary>Makes a temporary folder with baza/energijaNew.mdb built from the shipped script and
-    ''' makes it the current folder (the program's sConStr names the database relative to it). Once
-    ''' skupni is in the build, opens skupni.con on it as the program's own OleDbConnection and loads
-    ''' Nastavitve when Nastavitve.xml is beside BravoLor.exe. Gives the folder.</summary>
+    ''' <summary>Makes a temporary folder like the program's own (baza/energijaNew.mdb built from the
+    ''' shipped script, the data files, print and slike beside it), makes it the current folder (the
+    ''' program names its files relative to it), opens skupni.con on it as the program's own
+    ''' OleDbConnection and loads Nastavitve. Gives the folder.</summary>
     Public Function Create() As String
         Dim mapa = Path.Combine(Path.GetTempPath(), "bravolor" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(mapa, "baza"))
@@ -15,18 +15,21 @@ Public Module TestDb
             Dim cmd As New SqliteCommand(File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(TestDb).Assembly.Location), "energijaNew.sql")), con)
             cmd.ExecuteNonQuery()
         End Using
+        Dim izvor = Path.GetDirectoryName(GetType(TestDb).Assembly.Location)
+        For Each f In Directory.GetFiles(izvor, "*.xml")
+            File.Copy(f, Path.Combine(mapa, Path.GetFileName(f)))
+        Next
+        For Each f In Directory.GetFiles(izvor, "*.*", SearchOption.AllDirectories).Where(Function(x) x.StartsWith(Path.Combine(izvor, "print")) OrElse x.StartsWith(Path.Combine(izvor, "slike")))
+            Directory.CreateDirectory(Path.GetDirectoryName(mapa & f.Substring(izvor.Length)))
+            File.Copy(f, mapa & f.Substring(izvor.Length))
+        Next
         Environment.CurrentDirectory = mapa
 
-        ' Reached by name: skupni does not compile yet.
-        Dim skupni = Type.GetType("BravoLor.skupni, BravoLor")
-        If skupni IsNot Nothing Then
-            Dim con = Activator.CreateInstance(skupni.Assembly.GetType("System.Data.OleDb.OleDbConnection"), skupni.GetField("sConStr").GetValue(Nothing))
-            con.Open()
-            skupni.GetField("con").SetValue(Nothing, con)
-            If File.Exists(Path.Combine(Path.GetDirectoryName(skupni.Assembly.Location), "Nastavitve.xml")) Then
-                skupni.GetMethod("NaloziNastavitve")?.Invoke(Nothing, Nothing)
-            End If
-        End If
+        ' The program's own OleDbConnection: the name alone is ambiguous with Mono's System.Data here.
+        Dim povezava = Activator.CreateInstance(GetType(BravoLor.skupni).Assembly.GetType("System.Data.OleDb.OleDbConnection"), BravoLor.skupni.sConStr)
+        povezava.Open()
+        BravoLor.skupni.con = povezava
+        BravoLor.skupni.NaloziNastavitve()
         Return mapa
     End Function
 
