@@ -13,7 +13,7 @@ Public Class SistemHlajenjaPrezracTests
         p = New Projekt(skupni.PridobiIdent())
         skupni.izbraniProjekt = p
         Dim c As New Cona(p, True)
-        c("Naziv") = "Pritličje"
+        c("Cona") = "Pritličje"
         c("NetoPovrsina") = 100
         c("NetoVolumen") = 300
         c("BrutoVolumen") = 400
