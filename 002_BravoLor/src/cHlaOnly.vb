@@ -189,13 +189,14 @@ Public Class cHlaOnly
         gridInput.Item(7, 1) = CInt(1000 * cHla.Item("tpSek") * q / 3600)
     End Sub
     ''' <summary>
-    ''' Default Y positions of the stacked panels, 24 pixels apart, matching the designer layout.
+    ''' Default Y positions of the stacked panels, one panel height apart below pnlVrstaKomp (which
+    ''' never moves), matching the designer layout at any scale of the form.
     ''' </summary>
     Private Sub initPanelPos()
-        cht("pnlVrstaKomp") = 134
-        cht("pnlVrstaReg") = 158
-        cht("pnlKondenzator") = 182
-        cht("pnlPrenosnik") = 206
+        cht("pnlVrstaKomp") = pnlVrstaKomp.Top
+        cht("pnlVrstaReg") = pnlVrstaKomp.Top + pnlVrstaKomp.Height
+        cht("pnlKondenzator") = pnlVrstaKomp.Top + 2 * pnlVrstaKomp.Height
+        cht("pnlPrenosnik") = pnlVrstaKomp.Top + 3 * pnlVrstaKomp.Height
     End Sub
     Private Sub pridobiMocHlajenja()
 
