@@ -227,4 +227,129 @@ Public Class SistemHlajenjaPrezracTests
         Assert.True(CDbl(ventilatorji(7)) > 0)
     End Sub
 
+    ' Through the program's windows: the sections as the main window opens them, the pick lists
+    ' clicked as a user clicks them.
+
+    ''' <summary>Raises a protected On… method of a control, as a user's click does.</summary>
+    Private Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(metoda, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>The main window with the test project chosen and the given section opened.</summary>
+    Private Shared Function OdpriSekcijo(ByVal f As Osnovni, ByVal sekcija As cLabel) As Control
+        f.Show()
+        Dim projekti As cProjekt = f.pnlBody.Controls(0)
+        projekti.gridProjekti.Select(projekti.gridProjekti.FindRow("Test", 1, 1, False), 1)
+        Sprozi(sekcija, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Return f.pnlBody.Controls(0)
+    End Function
+
+    ''' <summary>Ticks the first zone in the zone list the button opens and confirms.</summary>
+    Private Shared Sub IzberiCono(ByVal gumb As Button)
+        gumb.PerformClick()
+        Dim pick = Application.OpenForms.OfType(Of pickConeMulti)().Single()
+        pick.clbCone.SetItemChecked(0, True)
+        pick.btnPotrdi.PerformClick()
+    End Sub
+
+    ''' <summary>Clicks the row with the given id in the pick list the button opens.</summary>
+    Private Shared Sub Izberi(ByVal gumb As Button, ByVal id As Integer)
+        gumb.PerformClick()
+        Dim pick As Form = Application.OpenForms.Cast(Of Form).Last()
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = pick.Controls.OfType(Of C1.Win.C1FlexGrid.C1FlexGrid)().Single()
+        grid.Select(grid.FindRow(CStr(id), 0, 0, False, True), grid.Cols.Count - 1)
+        Sprozi(grid, "OnClick", EventArgs.Empty)
+        Assert.True(pick.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub CoolingSystemIsEnteredByHandAndAnalysed()
+        NovaCona()
+        Using f As New Osnovni
+            Dim s As cSistemHla = OdpriSekcijo(f, f.lblHlajenje)
+            s.mnuRocni.PerformClick()
+            Dim h As cHlaOnly = s.pnlForm.Controls(0)
+            h.txtNaziv.MyText = "Split"
+            IzberiCono(h.pickCona)
+            Izberi(h.pickHladilniSistem, 1)
+            ' a direct system has no compressor: the control type takes its place
+            Assert.False(h.pnlVrstaKomp.Visible)
+            Assert.Equal(h.pnlVrstaKomp.Top, h.pnlVrstaReg.Top)
+            Izberi(h.pickVrstaHladilneNaprave, 1)
+            Izberi(h.pickVrstaRegulacije, 2)
+            Izberi(h.pickVrstaPrenosnika, 1)
+            h.cbPrivzete.Checked = True
+            Assert.Equal(3.45, CDbl(h.gridInput(2, 2)), 6)
+            s.btnPotrdi.PerformClick()
+            Assert.Equal("Split", s.gridSistemi(1, 1))
+            Assert.Equal("Pritličje", CStr(s.cSistem("NazivCone")))
+
+            s.btnAnaliza.PerformClick()
+            Dim a As cAnalizaSistemHlajenja = f.pnlBody.Controls(0)
+            Dim potreba = CDbl(a.gridAnaliza(a.gridAnaliza.FindRow("Qc,nd", 1, 0, False), 13))
+            Assert.True(potreba > 0)
+            Assert.Equal(potreba / 3.45, CDbl(a.gridAnaliza(a.gridAnaliza.FindRow("Qf,c", 1, 0, False), 13)), 6)
+            a.btnNazaj.PerformClick()
+            Assert.Same(s, f.pnlBody.Controls(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CoolingWizardMakesASystemOfTheChosenType()
+        NovaCona()
+        Using f As New Osnovni
+            Dim s As cSistemHla = OdpriSekcijo(f, f.lblHlajenje)
+            ' the wizard's two dialogs are modal: the user's clicks come from a timer
+            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick,
+                Sub()
+                    For Each w In Application.OpenForms.OfType(Of wizHla1)().ToList()
+                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = 302).PerformClick()
+                        w.btnNaprej.PerformClick()
+                    Next
+                    For Each w In Application.OpenForms.OfType(Of wizHla2)().ToList()
+                        IzberiCono(w.pnlVsebina.Controls.OfType(Of cHlaOnly)().Single().pickCona)
+                        w.btnNaprej.PerformClick()
+                    Next
+                End Sub
+            t.Start()
+            s.mnuWizard.PerformClick()
+            t.Stop()
+            Assert.Equal("Sistem hlajenja", s.gridSistemi(1, 1))
+            Dim n As New SistemHlajenja(skupni.izbraniProjekt, CInt(s.gridSistemi(1, 0)))
+            Assert.Equal(302, CInt(n("TipVnosa")))
+            Assert.Equal("Hladilni agregat za hladilno vodo", CStr(n("VrstaNaprave")))
+            Assert.Equal("Pritličje", CStr(n("NazivCone")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VentilationSystemIsAddedToTheZoneAndAnalysed()
+        NovaCona()
+        Using f As New Osnovni
+            Dim s As cSistemPrezrac = OdpriSekcijo(f, f.lblPrezracevanje)
+            s.btnNov.PerformClick()
+            Dim v As cPrezracOnly = s.pnlForm.Controls(0)
+            v.txtNaziv.MyText = "Rekuperator"
+            IzberiCono(v.pickCona)
+            Izberi(v.pickVrsta, 1)
+            ' supply and exhaust: the supply fan's row shows
+            Assert.True(v.gridInput.Rows(3).Visible)
+            For i As Integer = 1 To 4
+                v.gridInput.StartEditing(i, 2)
+                v.gridInput.EditingControl.Text = CStr({500, 100, 150, 20}(i - 1))
+                v.gridInput.EndEdit()
+            Next
+            s.btnPotrdi.PerformClick()
+            Assert.Equal("Dovod in odvod", s.gridSistemi(1, 2))
+
+            s.btnAnaliza.PerformClick()
+            Dim a As cAnalizaSistemPrezrac = f.pnlBody.Controls(0)
+            Dim ventilatorji = a.gridAnaliza.FindRow("Energija ventilatorjev", 1, 0, False)
+            ' January, in the heating season: (100 + 150 W) × 31 days × the zone's hours
+            Dim c As New Cona(skupni.izbraniProjekt, CInt(s.cSistem("idCona")))
+            Assert.Equal(250 * 31 * CDbl(c("UrDanPrezrac")) / 1000, CDbl(a.gridAnaliza(ventilatorji, 1)), 6)
+        End Using
+    End Sub
+
 End Class
