@@ -50,6 +50,15 @@ Partial Public Class cKonstrukcija
             MsgBox("Prezračevanega panela ni mogoče spreminjati", MsgBoxStyle.Information, "Panel")
             Exit Sub
         End If
+        ' The wizard starts from this construction's panel layers (the core without the sheets).
+        For i As Integer = 0 To k.Sloji.DefaultView.Count - 1
+            If k.Sloji.DefaultView(i)("qb") >= 4 Then
+                Dim id As Integer = k.Sloji.DefaultView(i)("idSloj")
+                Dim s As Sloj = k.PridobiSloj(id)
+                If s Is Nothing Then s = New Sloj(k.Id, id)
+                wiz.UpdateSloj(s("idSkupinaMat"), s("idMaterial"), s("Debelina"))
+            End If
+        Next
         If wiz.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         ' The panel's layers are replaced in their order; surplus old ones are deleted.

@@ -162,9 +162,10 @@ Public Class graf
         RisiGraf(New String() {"T"}, New Color() {Color.Red}, -20, 30, 10, "T [°C]")
     End Sub
 
-    ' Saturation (Pnas) and partial (Pdej) vapour pressure over the layers' r for month sMesec.
+    ' Saturation (Pnas) and partial (Pdej) vapour pressure over the layers' r for month sMesec, in
+    ' the colours of cAnalizaKonstrukcije's legend (saturation dark blue, partial red).
     Private Sub DrawScaleKond()
-        RisiGraf(New String() {"Pnas", "Pdej"}, New Color() {Color.Red, Color.Blue}, 0, 4000, 1000, "p [Pa]")
+        RisiGraf(New String() {"Pnas", "Pdej"}, New Color() {Color.DarkBlue, Color.Red}, 0, 4000, 1000, "p [Pa]")
     End Sub
 
     ' Layers (rows 2 to Count-2) side by side, as wide as d (or r), with the inner and outer side

@@ -1144,6 +1144,14 @@ Public Class C1FlexGrid
         Repaint()
     End Sub
 
+    ''' <summary>A form being disposed takes the focus from its grid: no LostFocus then, since the
+    ''' pickers close their form on it (under Mono that closes it again and again).</summary>
+    Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+        Dim f As Form = FindForm()
+        If f IsNot Nothing AndAlso f.Disposing Then Return
+        MyBase.OnLostFocus(e)
+    End Sub
+
     ''' <summary>With KeyActionEnter None, Enter ends an edit and leaves the cursor where it is.</summary>
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
         If keyData = Keys.Enter AndAlso KeyActionEnter = KeyActionEnum.None Then

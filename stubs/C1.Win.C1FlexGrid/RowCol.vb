@@ -426,6 +426,13 @@ Public Class ColumnCollection
         End Get
     End Property
 
+    ''' <summary>The column of that name (a bound column is named after its field).</summary>
+    Default Public ReadOnly Property Item(ByVal name As String) As Column
+        Get
+            Return pGrid.pCols.Find(Function(c) String.Equals(c.pName, name, StringComparison.OrdinalIgnoreCase))
+        End Get
+    End Property
+
     Public ReadOnly Property Count() As Integer
         Get
             Return pGrid.pCols.Count

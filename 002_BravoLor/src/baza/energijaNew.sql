@@ -384,20 +384,20 @@ INSERT INTO DorvinoPaneli VALUES
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>402</idSkupinaMat><idMaterial>402</idMaterial><debelina>10</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>404</idSkupinaMat><idMaterial>401</idMaterial><debelina>0.06</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '</sloji><tip>1</tip><prezracevana>false</prezracevana><debelina>10</debelina>'
-  || '<debeline><string>8</string><string>10</string><string>12</string><string>15</string></debeline></DorvinoPanel>',
+  || '<debeline><string>80</string><string>100</string><string>120</string><string>150</string></debeline></DorvinoPanel>',
   '/slike/TP/101.png',1),
  (201,'Fasadni element s prezračevano oblogo','<DorvinoPanel><sloji>'
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>401</idSkupinaMat><idMaterial>401</idMaterial><debelina>0.05</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>402</idSkupinaMat><idMaterial>402</idMaterial><debelina>12</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>405</idSkupinaMat><idMaterial>401</idMaterial><debelina>0.06</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '</sloji><tip>2</tip><prezracevana>true</prezracevana><debelina>12</debelina>'
-  || '<debeline><string>12</string></debeline></DorvinoPanel>','/slike/TP/201.png',1),
+  || '<debeline><string>120</string></debeline></DorvinoPanel>','/slike/TP/201.png',1),
  (301,'Stenski panel s kameno volno','<DorvinoPanel><sloji>'
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>601</idSkupinaMat><idMaterial>401</idMaterial><debelina>0.05</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>602</idSkupinaMat><idMaterial>602</idMaterial><debelina>15</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>604</idSkupinaMat><idMaterial>401</idMaterial><debelina>0.06</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '</sloji><tip>3</tip><prezracevana>false</prezracevana><debelina>15</debelina>'
-  || '<debeline><string>10</string><string>15</string><string>20</string></debeline></DorvinoPanel>',
+  || '<debeline><string>100</string><string>150</string><string>200</string></debeline></DorvinoPanel>',
   '/slike/TP/301.png',1),
  (501,'Prosojni element, dva kosa','<DorvinoOkno><idVrstePanela>0</idVrstePanela><idDimenzija>2</idDimenzija><visina>1.5</visina><sirina>1.5</sirina><idPropustnost>0</idPropustnost></DorvinoOkno>','/slike/TP/501.png',1),
  (502,'Prosojni element, dva kosa, odpiranje','<DorvinoOkno><idVrstePanela>0</idVrstePanela><idDimenzija>2</idDimenzija><visina>1.5</visina><sirina>1.5</sirina><idPropustnost>1</idPropustnost></DorvinoOkno>','/slike/TP/502.png',2),
@@ -408,7 +408,7 @@ INSERT INTO DorvinoPaneli VALUES
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>607</idSkupinaMat><idMaterial>602</idMaterial><debelina>20</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '<DorvinoPanelSloj><idVrstaMat>4</idVrstaMat><idSkupinaMat>608</idSkupinaMat><idMaterial>401</idMaterial><debelina>0.06</debelina><tip>1</tip></DorvinoPanelSloj>'
   || '</sloji><tip>6</tip><prezracevana>false</prezracevana><debelina>20</debelina>'
-  || '<debeline><string>15</string><string>20</string><string>25</string></debeline></DorvinoPanel>',
+  || '<debeline><string>150</string><string>200</string><string>250</string></debeline></DorvinoPanel>',
   '/slike/TP/601.png',1);
 
 ------------------------------------------------------------------------ climate
