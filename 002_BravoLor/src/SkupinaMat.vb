@@ -238,6 +238,15 @@ Public Class SkupineMat
         ' Cleared before the query, so a failed read leaves the table empty.
         Me.Rows.Clear()
 
+        ' As in Materiali, the placeholder row with id 0 comes first; pickSkupinaMat opens
+        ' frmSkupinaMat for a new group on it.
+        If praznaVrstica Then
+            Dim nVrstica As DataRow = NewRow()
+            nVrstica(0) = 0
+            nVrstica(1) = "<Dodaj skupino>"
+            Rows.Add(nVrstica)
+        End If
+
         Try
             reader = cmd.ExecuteReader()
 

@@ -102,7 +102,7 @@ Partial Public Class cKonstrukcijaTla
         ' AndAlso keeps DBNull from reaching the string comparison. The image path is relative to
         ' the application folder, and Image.FromFile throws if the file is missing.
         If Not IsDBNull(cKonstrukcija.Item("PotSlika")) AndAlso cKonstrukcija.Item("PotSlika") <> "" Then
-            pnlImage.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath + "\" + cKonstrukcija.Item("PotSlika"))
+            pnlImage.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath + IO.Path.DirectorySeparatorChar + cKonstrukcija.Item("PotSlika"))
             If Not pnlImage.Visible Then
                 pnlImage.BringToFront()
                 pnlImage.Visible = True
@@ -247,9 +247,9 @@ Partial Public Class cKonstrukcijaTla
         If pgridEventSlojiEnabled Then
             Dim Ids As Int16
             If gridSloji.RowSel > 0 Then
-                ' Column 0 of the grid holds the key used to find the layer row, whose "Ids" then
+                ' Column 0 of the grid holds the key used to find the layer row, whose idSloj then
                 ' loads the layer. Row 0 is never treated as a layer.
-                Ids = cKonstrukcija.Sloji.Rows.Find(gridSloji.Rows(gridSloji.RowSel)(0))("Ids")
+                Ids = cKonstrukcija.Sloji.Rows.Find(gridSloji.Rows(gridSloji.RowSel)(0))("idSloj")
                 cSloj = cKonstrukcija.PridobiSloj(Ids)
 
                 ' If PridobiSloj returns Nothing, a Sloj is built for that Ids, so cSloj is never
@@ -363,9 +363,9 @@ Partial Public Class cKonstrukcijaTla
         cInputSloj("SkupinaMat") = txtMatVSkupini.MyText
         cInputSloj("VrstaMat") = txtSkupinaMat.MyText
         ' The order matters: Debelina must be written above before it is used here, and "mi" must
-        ' already come from a material pick. Example: Debelina 0.2 and mi 10 give r = 0.2 * 100 /
-        ' 10 = 2.
-        cInputSloj("r") = cInputSloj("Debelina") * 100 / cInputSloj("mi")
+        ' already come from a material pick. r is sd in m, as Sloji reads it: Debelina 20 and mi 10
+        ' give r = 20 / 100 * 10 = 2.
+        cInputSloj("r") = cInputSloj("Debelina") / 100 * cInputSloj("mi")
         cInputSloj("qb") = 0
     End Sub
 

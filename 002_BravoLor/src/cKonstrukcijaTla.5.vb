@@ -162,12 +162,12 @@ Partial Public Class cKonstrukcijaTla
         End If
 
         cSloj("Pozicija") = s("Pozicija")
-        cSloj.Status = DataRowState.Modified
+        If cSloj.Status <> Sloj.eStatus.Shranjen Then cSloj.Status = Sloj.eStatus.Popravljen
         cKonstrukcija.DodajSloj(cSloj)
         cKonstrukcija.Sloji.AzurirajSlojPozicija(cSloj)
 
         s("Pozicija") = poz
-        s.Status = DataRowState.Modified
+        If s.Status <> Sloj.eStatus.Shranjen Then s.Status = Sloj.eStatus.Popravljen
         cKonstrukcija.DodajSloj(s)
         cKonstrukcija.Sloji.AzurirajSlojPozicija(s)
 
@@ -206,12 +206,12 @@ Partial Public Class cKonstrukcijaTla
         End If
 
         cSloj("Pozicija") = s("Pozicija")
-        cSloj.Status = DataRowState.Modified
+        If cSloj.Status <> Sloj.eStatus.Shranjen Then cSloj.Status = Sloj.eStatus.Popravljen
         cKonstrukcija.DodajSloj(cSloj)
         cKonstrukcija.Sloji.AzurirajSlojPozicija(cSloj)
 
         s("Pozicija") = poz
-        s.Status = DataRowState.Modified
+        If s.Status <> Sloj.eStatus.Shranjen Then s.Status = Sloj.eStatus.Popravljen
         cKonstrukcija.DodajSloj(s)
         cKonstrukcija.Sloji.AzurirajSlojPozicija(s)
 

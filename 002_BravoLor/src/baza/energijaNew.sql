@@ -221,7 +221,7 @@ INSERT INTO VrstaMaterialov VALUES (1,'Gradbeni materiali'),(2,'Toplotne izolaci
 -- 401-405 and 601-608 are the layers of the prefabricated panels (wizTPKonstrukcija).
 CREATE TABLE SkupinaMaterialov (
   idSkupinaMat INTEGER PRIMARY KEY AUTOINCREMENT, Naziv VARCHAR(50) COLLATE NOCASE, idVrstaMat INTEGER,
-  RGB INTEGER, SortOrder INTEGER);
+  RGB INTEGER, SortOrder INTEGER DEFAULT 1);
 INSERT INTO SkupinaMaterialov VALUES
  (1,'Beton in malte',1,12632256,1),(2,'Opečni zidaki',1,8421631,2),(3,'Moji materiali',3,16777088,1),
  (4,'Les in lesne plošče',1,4227327,3),(11,'Ekspandirani polistiren (EPS)',2,16777215,1),
