@@ -290,7 +290,8 @@ Partial Public Class Konstrukcija
         Next
 
         ' Začetni mesec: prvi, v katerem se ob suhi konstrukciji pojavi kondenzacija, v prejšnjem pa
-        ' ne. Če kondenzira vse leto, se začne z januarjem.
+        ' ne; ob več obdobjih kondenzacije tisti za najdaljšim obdobjem brez nje (konstrukcija je
+        ' takrat najbolj suha). Če kondenzira vse leto, se začne z januarjem.
         Dim suha(n) As Boolean
         Dim kondenzira(12) As Boolean
         For m As Integer = 1 To 12
@@ -300,10 +301,17 @@ Partial Public Class Konstrukcija
         Next
         pImaKondenzacijo = kondenzira.Contains(True)
         Dim zacetek As Integer = 1
+        Dim najdaljse As Integer = -1
         For m As Integer = 1 To 12
             If kondenzira(m) AndAlso Not kondenzira(If(m = 1, 12, m - 1)) Then
-                zacetek = m
-                Exit For
+                Dim suhih As Integer = 0
+                While suhih < 11 AndAlso Not kondenzira((m + 10 - suhih) Mod 12 + 1)
+                    suhih += 1
+                End While
+                If suhih > najdaljse Then
+                    zacetek = m
+                    najdaljse = suhih
+                End If
             End If
         Next
 

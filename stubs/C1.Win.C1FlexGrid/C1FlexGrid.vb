@@ -1144,6 +1144,15 @@ Public Class C1FlexGrid
         Repaint()
     End Sub
 
+    ''' <summary>Mono's DataGridView reads the mouse position after raising DoubleClick; a picker that
+    ''' closes its form on DoubleClick has disposed the grid by then.</summary>
+    Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
+        Try
+            MyBase.OnDoubleClick(e)
+        Catch ex As ObjectDisposedException When IsDisposed
+        End Try
+    End Sub
+
     ''' <summary>A form being disposed takes the focus from its grid: no LostFocus then, since the
     ''' pickers close their form on it (under Mono that closes it again and again).</summary>
     Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)

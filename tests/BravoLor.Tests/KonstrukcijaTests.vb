@@ -120,4 +120,55 @@ Public Class KonstrukcijaTests
         Assert.Equal(CDbl(k("Ucalc")), kopija.IzracunajU, 9)
     End Sub
 
+    <Fact>
+    Public Sub DryIndoorAirInJanuaryLetsTheWallDryOutAndTheAnalysisPrintsIt()
+        Dim k As Konstrukcija = Zid(New Object() {"Opeka", 25, 0.5, 8, True}, New Object() {"EPS", 10, 0.04, 40, False}, New Object() {"Omet", 1, 0.7, 500, False})
+        ' the monthly indoor values open at 20 °C and 65 %
+        Using frm As New frmTempVlaznost With {.pkonstrukcija = k}
+            frm.Show()
+            Assert.Equal(New Double() {20, 65}, {CDbl(frm.gridMesec(1, 1)), CDbl(frm.gridMesec(1, 2))})
+        End Using
+        ' dry air in January dries some of December's condensate before February adds more: the
+        ' year is counted from December, after the dry summer, and the wall dries out
+        k.MesecniPodatki.Rows(0)("Vlaznost") = 25
+        k.Shrani()
+        k = New Konstrukcija(pProjekt, pCona, k.Id)
+        Assert.True(k.MaMesec(12) > k.MaMesec(1) AndAlso k.MaMesec(1) > 0 AndAlso k.MaMesec(2) > k.MaMesec(1))
+        Assert.Equal("Nastopi, se izsuši", k.KondenzacijaVKonstrukcijiStr)
+
+        skupni.izbraniProjekt = pProjekt
+        skupni.izbranaCona = pCona
+        Using host As New Form
+            Dim analiza As New cAnalizaKonstrukcije(k)
+            host.Controls.Add(analiza)
+            host.Show()
+            analiza.btnPrint.PerformClick()
+            Application.DoEvents()
+            Using izpis As frmPrint = Application.OpenForms.OfType(Of frmPrint)().Single()
+                Assert.Contains("Nastopi, se izsuši", izpis.txPrint.Text)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AQbissOnePanelIsItsThicknessWithTheCoreBetweenTheSheets()
+        Dim wiz As New wizTPKonstrukcija With {.tip = DorvinoPaneli.eVrstaPanelov.QBISSONE}
+        wiz.Show()
+        CType(wiz.pnlSelectImages.Controls(0), Button).PerformClick()
+        Assert.Equal("100", wiz.txtDebelina.MyText)
+        wiz.btnNaprej.PerformClick()
+        Assert.Equal(New Double() {0.05, 9.89, 0.06}, From s In wiz.IzbraniPanel.sloji Select s.debelina)
+
+        ' the adjustment opens on the construction's layers and gives the same core back
+        Dim popravek As New wizTPKUpdate With {.selectedType = wiz.IzbraniPanel.id, .tip = DorvinoPaneli.eVrstaPanelov.QBISSONE}
+        Assert.True(popravek.Init())
+        For Each s As DorvinoPanelSloj In wiz.IzbraniPanel.sloji
+            popravek.UpdateSloj(s.idSkupinaMat, s.idMaterial, s.debelina)
+        Next
+        popravek.Show()
+        Assert.Equal("100", popravek.txtDebelina.MyText)
+        popravek.btnNaprej.PerformClick()
+        Assert.Equal(9.89, popravek.IzbraniPanel.sloji(1).debelina, 9)
+    End Sub
+
 End Class
