@@ -1144,6 +1144,15 @@ Public Class C1FlexGrid
         Repaint()
     End Sub
 
+    ''' <summary>Mono's DataGridView reads the mouse position after raising DoubleClick; a picker that
+    ''' closes its form on DoubleClick has disposed the grid by then.</summary>
+    Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
+        Try
+            MyBase.OnDoubleClick(e)
+        Catch ex As ObjectDisposedException When IsDisposed
+        End Try
+    End Sub
+
     ''' <summary>Mono reports the focus loss while the grid's form is being disposed; the pick forms
     ''' close themselves on LostFocus, which would close and dispose the form again without end.</summary>
     Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
