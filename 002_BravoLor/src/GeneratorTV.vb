@@ -2041,11 +2041,11 @@ Public Class GeneratorTV
 
     Public Function Co2() As Double
         Select Case CInt(pPodatki("idVirEnergije"))
-            Case 1 'lesni sekanci
+            Case 1 'zemeljski plin
                 Return pPodatki("Qhf") * 0.2
-            Case 2 'lesni peleti
+            Case 2 'kurilno olje
                 Return pPodatki("Qhf") * 0.265
-            Case 3 'elektrika
+            Case 3 'lesna biomasa
                 Return 0
             Case 4
                 Dim Ec As Double = 0
@@ -2092,9 +2092,9 @@ Public Class GeneratorTV
     ''' </summary>
     Public Sub IzracunajIzjeme(ByRef tabIzjeme() As Double)
         Select Case CInt(pPodatki("idVirEnergije"))
-            Case 1 'lesni sekanci
-            Case 2 'lesni peleti
-            Case 3 'elektrika
+            Case 1 'zemeljski plin
+            Case 2 'kurilno olje
+            Case 3 'lesna biomasa
                 tabIzjeme(1) += pPodatki("Qhf")
             Case 4
                 If pPodatki("idVrstaGTV") = 15 Then

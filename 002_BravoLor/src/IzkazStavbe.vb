@@ -28,7 +28,7 @@ Partial Public Class IzkazStavbe
     ''' <summary>
     ''' Energenti id of electricity; the heat pumps' and electric heaters' carrier.
     ''' </summary>
-    Private Const idElektrika As Integer = 3
+    Private Const idElektrika As Integer = MEI.eEnergenti.ElektricnaEnergija
 
     Private pProjekt As Projekt
     Private pAnaliza As AnalizaStavba
@@ -46,7 +46,6 @@ Partial Public Class IzkazStavbe
     Private pIzjeme(5) As Double
     Private pVnosGeneratorjev As Double
     Private pToplotaOkoljaTV As Double
-    Private pElektrikaGeneratorjevTV As Double
     Private pElektrikaOVE As Double
     Private pQp, pCO2 As Double
     ''' <summary>
@@ -144,14 +143,16 @@ Partial Public Class IzkazStavbe
             For Each g As GeneratorToplote In generatorji
                 GeneratorjiToplote.Add(g)
                 Select Case CInt(g("idVirEnergije"))
-                    Case 3, 6
-                        ' Electric heaters are in Wf,h; solar heat is read from the Qsol rows.
+                    Case 6
+                        ' Solar heat is read from the Qsol rows.
                     Case 4
+                        ' Electricity: electric heaters and heat pumps' drive energy are in Wf,h.
                         If g.JeToplotnaCrpalka Then
                             ToplotaCrpalke(g("idVrstaTC"), g.OddajaToplote - g.VnesenaEnergija, g.OddajaToploteTV - g.VnesenaEnergijaTV)
                         End If
                     Case Else
-                        KazalnikEnergenta(CInt(g("idVirEnergije"))).DovedenaEnergija += g.VnesenaEnergija
+                        KazalnikEnergenta(EnergentVira(g("idVirEnergije"), g("idVrstaGT"))).DovedenaEnergija += g.VnesenaEnergija
+                        If g("idVirEnergije") = 3 Then pIzjeme(eIzjemeOVE.TrdnaBiomasa) += g.VnesenaEnergija
                         If g("idVirEnergije") = 5 AndAlso (g("idVrstaGT") = 20 OrElse g("idVrstaGT") = 21) Then
                             pIzjeme(eIzjemeOVE.DaljinskoOgrHla) += g.OddajaToplote
                         End If
@@ -192,17 +193,16 @@ Partial Public Class IzkazStavbe
             For Each g As GeneratorTV In generatorji
                 GeneratorjiTV.Add(g)
                 Select Case CInt(g("idVirEnergije"))
-                    Case 3
-                        ' The system books an electric water heater's energy as heat (Qf,w).
-                        pElektrikaGeneratorjevTV += g.VnesenaEnergija
                     Case 6
                     Case 4
+                        ' Electricity: electric water heaters and heat pumps' drive energy are in Wf,w.
                         If g.JeToplotnaCrpalka Then
                             Dim okolje As Double = g.OddajaToplote - g.VnesenaEnergija
                             ToplotaCrpalke(g("idVrstaTC"), okolje, okolje)
                         End If
                     Case Else
-                        KazalnikEnergenta(CInt(g("idVirEnergije"))).DovedenaEnergija += g.VnesenaEnergija
+                        KazalnikEnergenta(EnergentVira(g("idVirEnergije"), g("idVrstaGTV"))).DovedenaEnergija += g.VnesenaEnergija
+                        If g("idVirEnergije") = 3 Then pIzjeme(eIzjemeOVE.TrdnaBiomasa) += g.VnesenaEnergija
                         If g("idVirEnergije") = 5 AndAlso (g("idVrstaGTV") = 20 OrElse g("idVrstaGTV") = 21) Then
                             pIzjeme(eIzjemeOVE.DaljinskoOgrHla) += g.OddajaToplote
                         End If
@@ -320,7 +320,7 @@ Partial Public Class IzkazStavbe
             Select Case CInt(s("idVirEnergije"))
                 Case 2, 3
                     Pristej(vrQfc, t, "Qf,c")
-                    KazalnikEnergenta(If(CInt(s("idVirEnergije")) = 2, 2, 5)).DovedenaEnergija += CDbl(Vrstica(t, "Qf,c")(13))
+                    KazalnikEnergenta(If(CInt(s("idVirEnergije")) = 2, MEI.eEnergenti.ZemeljskiPlin, MEI.eEnergenti.DaljinskaToplota)).DovedenaEnergija += CDbl(Vrstica(t, "Qf,c")(13))
                 Case Else
                     Pristej(vrWc, t, "Qf,c")
             End Select
@@ -376,6 +376,22 @@ Partial Public Class IzkazStavbe
 #Region "Energenti"
 
     ''' <summary>
+    ''' The Energenti carrier of a generator's VirEnergije (1 gas, 2 oil, 3 wood biomass, 5 district
+    ''' heat, by its kind 20 from renewables, 21 from cogeneration).
+    ''' </summary>
+    Private Shared Function EnergentVira(ByVal idVir As Integer, ByVal idVrsta As Integer) As Integer
+        Select Case idVir
+            Case 1 : Return MEI.eEnergenti.ZemeljskiPlin
+            Case 2 : Return MEI.eEnergenti.ELKO
+            Case 3 : Return MEI.eEnergenti.LesnaBiomasa
+            Case Else
+                If idVrsta = 20 Then Return MEI.eEnergenti.DaljinskaToplotaBiomasa
+                If idVrsta = 21 Then Return MEI.eEnergenti.DaljinskaToplotaKogeneracija
+                Return MEI.eEnergenti.DaljinskaToplota
+        End Select
+    End Function
+
+    ''' <summary>
     ''' The indicators of an Energenti carrier, made with its factors on first use.
     ''' </summary>
     Private Function KazalnikEnergenta(ByVal id As Integer) As KazalnikiSistema
@@ -398,12 +414,12 @@ Partial Public Class IzkazStavbe
     End Function
 
     ''' <summary>
-    ''' Primary energy and CO2 of every carrier. Electricity is what the building uses (Wf and the
-    ''' electric water heaters) less what its photovoltaics give, up to that use.
+    ''' Primary energy and CO2 of every carrier. Electricity is what the building uses (Wf) less
+    ''' what its photovoltaics give, up to that use.
     ''' </summary>
     Private Sub IzracunajEnergente()
         pKazalnikiElektrika = NovEnergent(idElektrika)
-        Dim elektrika As Double = Letno(vrWf) + pElektrikaGeneratorjevTV
+        Dim elektrika As Double = Letno(vrWf)
         pElektrikaOVE = Math.Min(elektrika, Letno(vrWove))
         pKazalnikiElektrika.DovedenaEnergija = elektrika - pElektrikaOVE
 
@@ -432,8 +448,9 @@ Partial Public Class IzkazStavbe
         t.Columns.Add("Naziv", GetType(String))
         t.Columns.Add("Vrednost", GetType(Double))
         t.PrimaryKey = New DataColumn() {t.Columns("Sifra")}
-        ' Energenti id to register code: 1 oil (elko), 2 natural gas (zp), 4 wood (LB), 5 district heat (DT).
-        Dim sifre As New Hashtable From {{"1", 2}, {"2", 1}, {"4", 3}, {"5", 5}}
+        ' Energenti id (MEI.eEnergenti) to register code: 1 natural gas (zp), 2/3 LPG (UNP), 4 oil (elko),
+        ' 5 coal (P), 6-8 district heat (DT), 9 wood biomass (LB).
+        Dim sifre As New Hashtable From {{"1", 1}, {"2", 7}, {"3", 7}, {"4", 2}, {"5", 4}, {"6", 5}, {"7", 5}, {"8", 5}, {"9", 3}}
         For Each vnos As DictionaryEntry In pKazalnikiSistemov
             If sifre.ContainsKey(vnos.Key) Then
                 Dim k As KazalnikiSistema = vnos.Value

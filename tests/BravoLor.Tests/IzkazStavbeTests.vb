@@ -56,7 +56,7 @@ Public Class IzkazStavbeTests
         Dim g As New GeneratorToplote(s, True)
         g("naziv") = "Plinski kotel"
         g("idNamestitev") = 1
-        g("idVirEnergije") = 2
+        g("idVirEnergije") = 1
         g("idVrstaGT") = 6
         g("idVrstaRK") = 2
         g("mocGT") = 10
@@ -98,7 +98,7 @@ Public Class IzkazStavbeTests
         Dim gtv As New GeneratorTV(tv, True)
         gtv("naziv") = "Oljni kotel"
         gtv("prioriteta") = "1"
-        gtv("idVirEnergije") = 1
+        gtv("idVirEnergije") = 2
         gtv("idVrstaGTV") = 1
         gtv("idNacinOgrevanja") = 3
         gtv("idNamestitev") = 1
@@ -151,12 +151,12 @@ Public Class IzkazStavbeTests
         Assert.Equal(qfh + qfw + wf, izkaz.DovedenaEnergija, 6)
 
         ' gas for heating, oil for hot water, electricity for the rest, each with its own factors
-        Dim plin As KazalnikiSistema = izkaz.KazalnikiSistemov("2"), olje As KazalnikiSistema = izkaz.KazalnikiSistemov("1")
+        Dim plin As KazalnikiSistema = izkaz.KazalnikiSistemov("1"), olje As KazalnikiSistema = izkaz.KazalnikiSistemov("4")
         Assert.Equal(qfh, plin.DovedenaEnergija, 6)
         Assert.Equal(qfw, olje.DovedenaEnergija, 6)
         Assert.Equal(wf, izkaz.KazalnikiElektrika.DovedenaEnergija, 6)
-        Assert.Equal(qfh * Faktor(2, "FaktorPrimarna") + qfw * Faktor(1, "FaktorPrimarna") + wf * Faktor(3, "FaktorPrimarna"), izkaz.Qp, 6)
-        Assert.Equal(qfh * Faktor(2, "FaktorCO2") + qfw * Faktor(1, "FaktorCO2") + wf * Faktor(3, "FaktorCO2"), izkaz.CO2, 6)
+        Assert.Equal(qfh * Faktor(1, "FaktorPrimarna") + qfw * Faktor(4, "FaktorPrimarna") + wf * Faktor(10, "FaktorPrimarna"), izkaz.Qp, 6)
+        Assert.Equal(qfh * Faktor(1, "FaktorCO2") + qfw * Faktor(4, "FaktorCO2") + wf * Faktor(10, "FaktorCO2"), izkaz.CO2, 6)
         Assert.Equal(izkaz.Qp / 100, CDbl(izkaz.Kazalniki(5)(2)), 6)
 
         ' the well insulated envelope keeps H't under its limit
@@ -187,7 +187,7 @@ Public Class IzkazStavbeTests
         Assert.True(CDbl(z.Kazalniki(7)(2)) > CDbl(brez.Kazalniki(7)(2)))
         Dim wf = z.LetnaVrToplotaElektrika("Wf - potrebna energija za delovanje stavbe")
         Assert.Equal(wf - Math.Min(wf, wove), z.KazalnikiElektrika.DovedenaEnergija, 6)
-        Assert.Equal(brez.Qp - Math.Min(wf, wove) * Faktor(3, "FaktorPrimarna"), z.Qp, 6)
+        Assert.Equal(brez.Qp - Math.Min(wf, wove) * Faktor(10, "FaktorPrimarna"), z.Qp, 6)
     End Sub
 
     <Fact>
@@ -206,6 +206,11 @@ Public Class IzkazStavbeTests
         Assert.Equal(Math.Round(izkaz.CO2, 1), v("CO2"))
         Assert.Equal(New String() {"energy_zp", "energy_elko", "energy_e"}, x.SelectNodes("//energent/sifra").Cast(Of Xml.XmlNode).Select(Function(n) n.InnerText).ToArray())
         Assert.Equal(1, x.SelectNodes("//rei/cone/cona").Count)
+        ' the boilers' fuels as the catalogue names them: gas for heating, oil for hot water
+        Assert.Equal("Zemeljski plin", x.SelectSingleNode("//energent[sifra='energy_zp']/naziv").InnerText)
+        Assert.Equal("Zemeljski plin", izkaz.GeneratorjiToplote(0)("VirEnergije"))
+        Assert.StartsWith("Zemeljski plin", x.SelectSingleNode("//os_generator_toplote/energ_gt").InnerText)
+        Assert.StartsWith(CStr(izkaz.GeneratorjiTV(0)("VirEnergije")), x.SelectSingleNode("//generator_toplote_tsv/gt_energ").InnerText)
     End Sub
 
     <Fact>

@@ -489,11 +489,12 @@ INSERT INTO UrSmerParameter SELECT u, sm, round(0.1+0.5*a,2), round(0.15+0.7*a,2
 ------------------------------------------------------------------------ system catalogues
 -- Listed by Sifrant ("SELECT Id, Naziv ... where Id > 0"). New components start with every id at 0
 -- and their loads INNER JOIN these tables, so each keeps an Id 0 row.
--- Energy sources: 1 oil, 2 gas, 3 electricity, 4 heat pump, 5 district heating, 6 solar;
+-- Energy sources as the generators' formulas and pretvorbe (virEnergije) number them: 1 gas, 2 oil,
+-- 3 wood biomass, 4 electricity (heat pumps, electric heaters), 5 district heating, 6 solar;
 -- idTabela23 picks the ratio of upper to lower heating value (1 1.06, 2 1.11, 3 1.09, 4 1.08).
 CREATE TABLE VirEnergije (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, idTabela23 INTEGER);
-INSERT INTO VirEnergije VALUES (0,'',0),(1,'Kurilno olje',1),(2,'Zemeljski plin',2),(3,'Električna energija',1),
- (4,'Toplotna črpalka (okolijska toplota)',0),(5,'Daljinsko ogrevanje',0),(6,'Sončna energija',0);
+INSERT INTO VirEnergije VALUES (0,'',0),(1,'Zemeljski plin',2),(2,'Ekstra lahko kurilno olje',1),(3,'Lesna biomasa',4),
+ (4,'Električna energija',1),(5,'Daljinsko ogrevanje',0),(6,'Sončna energija',0);
 
 -- Heating generators: 13 heat pump, 14/20/21 district-heating substation, 15 solar collectors,
 -- 18 electric heater, the rest boilers (idTabela13 1 standard, 2 low-temperature, 3 condensing).
@@ -501,20 +502,20 @@ CREATE TABLE VrstaGT (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE,
   idTabela13 INTEGER, idTabela14 INTEGER, idTabela15 INTEGER, idTabela16 INTEGER, idTabela17 INTEGER,
   idTabela18 INTEGER);
 INSERT INTO VrstaGT VALUES (0,'',0,0,0,0,0,0,0),
- (1,'Standardni kotel',1,1,1,1,1,2,1),(2,'Nizkotemperaturni kotel',1,2,2,2,2,2,2),
- (3,'Kondenzacijski kotel',1,3,3,3,3,3,2),(4,'Standardni plinski kotel',2,1,1,1,1,1,1),
- (5,'Nizkotemperaturni plinski kotel',2,2,2,2,2,1,2),(6,'Kondenzacijski plinski kotel',2,3,3,3,3,6,3),
+ (1,'Standardni kotel',2,1,1,1,1,2,1),(2,'Nizkotemperaturni kotel',2,2,2,2,2,2,2),
+ (3,'Kondenzacijski kotel',2,3,3,3,3,3,2),(4,'Standardni plinski kotel',1,1,1,1,1,1,1),
+ (5,'Nizkotemperaturni plinski kotel',1,2,2,2,2,1,2),(6,'Kondenzacijski plinski kotel',1,3,3,3,3,6,3),
  (13,'Toplotna črpalka',4,0,0,0,0,0,0),(14,'Toplotna postaja',5,0,0,0,0,0,0),
- (15,'Sprejemniki sončne energije',6,0,0,0,0,0,0),(18,'Električni grelnik',3,0,0,0,0,0,0),
+ (15,'Sprejemniki sončne energije',6,0,0,0,0,0,0),(18,'Električni grelnik',4,0,0,0,0,0,0),
  (20,'Toplotna postaja, toplota iz obnovljivih virov',5,0,0,0,0,0,0),
  (21,'Toplotna postaja, toplota iz soproizvodnje',5,0,0,0,0,0,0);
 
 -- Hot-water generators: 15 heat pump, 16/20/21 substations, 17 solar, 6/18 heaters, the rest boilers.
 CREATE TABLE VrstaGTV (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, idVirEnergije INTEGER,
   idTabela13 INTEGER, idTabela16 INTEGER, idTabela17 INTEGER, idTabela24 INTEGER);
-INSERT INTO VrstaGTV VALUES (0,'',0,0,0,0,0),(1,'Kotel na kurilno olje',1,1,1,2,1),(2,'Plinski kotel',2,3,3,6,2),
- (3,'Plinski pretočni grelnik',2,2,2,1,3),(6,'Električni pretočni grelnik',3,0,0,0,5),
- (18,'Električni grelnik v hranilniku',3,0,0,0,7),(15,'Toplotna črpalka',4,0,0,0,0),
+INSERT INTO VrstaGTV VALUES (0,'',0,0,0,0,0),(1,'Kotel na kurilno olje',2,1,1,2,1),(2,'Plinski kotel',1,3,3,6,2),
+ (3,'Plinski pretočni grelnik',1,2,2,1,3),(6,'Električni pretočni grelnik',4,0,0,0,5),
+ (18,'Električni grelnik v hranilniku',4,0,0,0,7),(15,'Toplotna črpalka',4,0,0,0,0),
  (16,'Toplotna postaja',5,0,0,0,0),(17,'Sprejemniki sončne energije',6,0,0,0,0),
  (20,'Toplotna postaja, toplota iz obnovljivih virov',5,0,0,0,0),
  (21,'Toplotna postaja, toplota iz soproizvodnje',5,0,0,0,0);
@@ -541,9 +542,9 @@ INSERT INTO Tabela18 VALUES (1,0.75),(2,0.5),(3,0.5);
 
 -- Hot-water heating modes, listed per energy source; 0, 2 (central) and 6 (local) have own formulas.
 CREATE TABLE NacinOgrevanjaTV (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, idVirEnergije INTEGER);
-INSERT INTO NacinOgrevanjaTV VALUES (0,'',0),(1,'Posredno, prek hranilnika',1),(2,'Centralna priprava',2),
- (3,'Posredno, prek hranilnika',2),(4,'Električni grelnik v hranilniku',3),(5,'Prek toplotne postaje',5),
- (6,'Lokalni grelnik',3),(7,'Prek hranilnika toplotne črpalke',4);
+INSERT INTO NacinOgrevanjaTV VALUES (0,'',0),(1,'Posredno, prek hranilnika',2),(2,'Centralna priprava',1),
+ (3,'Posredno, prek hranilnika',1),(4,'Električni grelnik v hranilniku',4),(5,'Prek toplotne postaje',5),
+ (6,'Lokalni grelnik',4),(7,'Prek hranilnika toplotne črpalke',4);
 
 -- 1 heating, 2 hot water, 3 both.
 CREATE TABLE NacinDelovanja (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
@@ -676,20 +677,20 @@ CREATE TABLE TipTV (
   FilterV2 VARCHAR(255) COLLATE NOCASE, FilterG1 VARCHAR(255) COLLATE NOCASE, FilterG2 VARCHAR(255) COLLATE NOCASE);
 INSERT INTO TipTV VALUES
  (1,'Kotel s hranilnikom tople vode',
-  '0,StGen=1,StHra=1,TempTV=55,TempHV=10;1,idVirEnergije=2,idVrstaGTV=2,idNacinOgrevanja=3,prioriteta="1";2;3',
-  '/slike/TV/1.png',1,'1,2,3','1,2,3','1,2,3,6,18','1,2,3,6,18'),
+  '0,StGen=1,StHra=1,TempTV=55,TempHV=10;1,idVirEnergije=1,idVrstaGTV=2,idNacinOgrevanja=3,prioriteta="1";2;3',
+  '/slike/TV/1.png',1,'1,2,4','1,2,4','1,2,3,6,18','1,2,3,6,18'),
  (2,'Toplotna črpalka s hranilnikom tople vode',
   '0,StGen=1,StHra=1,TempTV=55,TempHV=10;1,idVirEnergije=4,idVrstaGTV=15,prioriteta="1";2;3',
-  '/slike/TV/2.png',2,'4','3','15','18'),
+  '/slike/TV/2.png',2,'4','4','15','18'),
  (101,'Kotel na kurilno olje',
-  '0,StGen=1,StHra=0,idVrsta=1,Vezava=1;1,idVirEnergije=1,idVrstaGT=2,idNamestitev=1,idVrstaRK=2,idNacinDelovanja=1,Prioriteta="1";2,idNacinDelovanja=1,idVrstaRS=2,idLegaRazvoda=1;4',
+  '0,StGen=1,StHra=0,idVrsta=1,Vezava=1;1,idVirEnergije=2,idVrstaGT=2,idNamestitev=1,idVrstaRK=2,idNacinDelovanja=1,Prioriteta="1";2,idNacinDelovanja=1,idVrstaRS=2,idLegaRazvoda=1;4',
   '/slike/TV/101.png',1,'1,2','1,2','1,2,3,4,5,6','1,2,3,4,5,6'),
  (102,'Plinski kondenzacijski kotel s talnim ogrevanjem',
-  '0,StGen=1,StHra=0,idVrsta=2,Vezava=1;1,idVirEnergije=2,idVrstaGT=6,idNamestitev=1,idVrstaRK=2,idNacinDelovanja=1,Prioriteta="1";2,idNacinDelovanja=1,idVrstaRS=2,idLegaRazvoda=1;4',
-  '/slike/TV/102.png',2,'2','2','4,5,6','4,5,6'),
+  '0,StGen=1,StHra=0,idVrsta=2,Vezava=1;1,idVirEnergije=1,idVrstaGT=6,idNamestitev=1,idVrstaRK=2,idNacinDelovanja=1,Prioriteta="1";2,idNacinDelovanja=1,idVrstaRS=2,idLegaRazvoda=1;4',
+  '/slike/TV/102.png',2,'1','1','4,5,6','4,5,6'),
  (201,'Plinski kondenzacijski kotel za ogrevanje in toplo vodo',
-  '0,StGen=1,StHra=1,idVrsta=1,Vezava=1,TempTV=55,TempHV=10;1,idVirEnergije=2,idVrstaGT=6,idNamestitev=1,idVrstaRK=2,idNacinDelovanja=3,idNacinOgrevanja=3,Prioriteta="1";2,idNacinDelovanja=1,idVrstaRS=2,idLegaRazvoda=1;2,idNacinDelovanja=2,idVrstaRS=1,idLegaRazvoda=1;3,idNamestitev=1,idNacinDelovanja=2;4',
-  '/slike/TV/201.png',1,'2','2,3','6','13,18'),
+  '0,StGen=1,StHra=1,idVrsta=1,Vezava=1,TempTV=55,TempHV=10;1,idVirEnergije=1,idVrstaGT=6,idNamestitev=1,idVrstaRK=2,idNacinDelovanja=3,idNacinOgrevanja=3,Prioriteta="1";2,idNacinDelovanja=1,idVrstaRS=2,idLegaRazvoda=1;2,idNacinDelovanja=2,idVrstaRS=1,idLegaRazvoda=1;3,idNamestitev=1,idNacinDelovanja=2;4',
+  '/slike/TV/201.png',1,'1','1,4','6','13,18'),
  (301,'Split sistem',
   '0,idHladilniSistem=1,idVirEnergije=1,idVrstaNaprave=1,idVrstaRegulacije=2,idVrstaPrenosnika=1,CasDelovanja=10',
   '/slike/TV/301.png',1,'1','','',''),
@@ -705,15 +706,19 @@ CREATE VIEW HlaVrstaKomp AS SELECT Id, Naziv FROM HlaVrstaKompresorja;
 CREATE VIEW HlaHlaKond AS SELECT Id, Naziv FROM HlaKond;
 CREATE TABLE SistemSlike (Kljuc VARCHAR(255) COLLATE NOCASE PRIMARY KEY, PotSlika VARCHAR(255) COLLATE NOCASE);
 
--- Energy carriers of the measured certificate: filter 1 carriers, 2 cogeneration, 3 both.
+-- Energy carriers, numbered as MEI.eEnergenti (the statement takes its factors from here too):
+-- filter 1 carriers, 2 cogeneration, 3 both.
 CREATE TABLE Energenti (
   Id INTEGER PRIMARY KEY, Energent VARCHAR(255) COLLATE NOCASE, Enota VARCHAR(50) COLLATE NOCASE, Kurilnost DOUBLE,
   KurilnostEnota VARCHAR(50) COLLATE NOCASE, FaktorPrimarna DOUBLE, FaktorCO2 DOUBLE, OVE DOUBLE,
   KurilnostInput BIT, OVEInput BIT, NazivInput BIT, filter INTEGER);
-INSERT INTO Energenti VALUES (1,'Kurilno olje','l',10,'kWh/l',1.1,0.28,0,0,0,0,1),
- (2,'Zemeljski plin','Sm³',9.5,'kWh/Sm³',1.1,0.2,0,0,0,0,3),(3,'Električna energija','kWh',1,'kWh/kWh',2.5,0.53,0,0,0,0,3),
- (4,'Lesni peleti','kg',4.9,'kWh/kg',0.2,0.04,100,0,0,0,1),(5,'Daljinska toplota','kWh',1,'kWh/kWh',1.2,0.33,0,0,1,0,1),
- (6,'Drug energent','',0,'',1,0,0,1,1,1,3);
+INSERT INTO Energenti VALUES (1,'Zemeljski plin','Sm³',9.5,'kWh/Sm³',1.1,0.2,0,0,0,0,3),
+ (2,'Utekočinjeni naftni plin','m³',25.9,'kWh/m³',1.1,0.23,0,0,0,0,1),(3,'Utekočinjeni naftni plin','kg',12.8,'kWh/kg',1.1,0.23,0,0,0,0,1),
+ (4,'Kurilno olje','l',10,'kWh/l',1.1,0.265,0,0,0,0,1),(5,'Premog','kg',7,'kWh/kg',1.1,0.34,0,0,0,0,1),
+ (6,'Daljinska toplota','kWh',1,'kWh/kWh',1.2,0.33,0,0,1,0,1),(7,'Daljinska toplota iz soproizvodnje','kWh',1,'kWh/kWh',1,0.33,0,0,1,0,1),
+ (8,'Daljinska toplota iz obnovljivih virov','kWh',1,'kWh/kWh',0.1,0,100,0,0,0,1),(9,'Lesna biomasa','kg',4.9,'kWh/kg',0.1,0,100,0,0,0,1),
+ (10,'Električna energija','kWh',1,'kWh/kWh',2.5,0.53,0,0,0,0,3),(11,'Sončna energija (SSE)','kWh',1,'kWh/kWh',0,0,100,0,0,0,1),
+ (12,'Fotovoltaika','kWh',1,'kWh/kWh',0,0,100,0,0,0,1),(13,'Drug energent','',0,'',1,0,0,1,1,1,3);
 
 -- Lighting value pickers (Tip: pSvetilk W/m2, tDan/tNoc h/a, Fd, Fo).
 CREATE TABLE VrednostiSistemov (
