@@ -270,7 +270,7 @@ Public Class frmPrintIzkaznica
         ' 32bppRgb format has no alpha channel.
         g.FillRegion(System.Drawing.Brushes.White, New System.Drawing.Region)
 
-        Dim imgRazred As Image = Image.FromFile(My.Application.Info.DirectoryPath & "\slike\izkaznica\razred.png")
+        Dim imgRazred As Image = Image.FromFile(My.Application.Info.DirectoryPath & "/slike/izkaznica/razred.png")
         Dim pointDown = My.Resources.point_down
         Dim pointUp = My.Resources.point_up
 
@@ -341,7 +341,7 @@ Public Class frmPrintIzkaznica
         Dim g As Graphics = Graphics.FromImage(b)
         g.FillRegion(System.Drawing.Brushes.White, New System.Drawing.Region)
 
-        Dim imgRazred As Image = Image.FromFile(My.Application.Info.DirectoryPath & "\slike\izkaznica\energija.png")
+        Dim imgRazred As Image = Image.FromFile(My.Application.Info.DirectoryPath & "/slike/izkaznica/energija.png")
         Dim pointDown = My.Resources.point_down
 
 
@@ -392,7 +392,7 @@ Public Class frmPrintIzkaznica
         Dim g As Graphics = Graphics.FromImage(b)
         g.FillRegion(System.Drawing.Brushes.White, New System.Drawing.Region)
 
-        Dim imgRazred As Image = Image.FromFile(My.Application.Info.DirectoryPath & "\slike\izkaznica\emisije.png")
+        Dim imgRazred As Image = Image.FromFile(My.Application.Info.DirectoryPath & "/slike/izkaznica/emisije.png")
         Dim pointDown = My.Resources.point_down
 
 

@@ -5,8 +5,8 @@ Imports BravoLor
 ' water, all saved through the program's own classes in a test database.
 Public Class IzkazStavbeTests
 
-    ''' <summary>The house; its walls hold izolacija cm of EPS.</summary>
-    Private Shared Function NovProjekt(ByVal izolacija As Double) As Projekt
+    ''' <summary>The house, its zone of use namembnost; its walls hold izolacija cm of EPS.</summary>
+    Friend Shared Function NovProjekt(ByVal izolacija As Double, Optional ByVal namembnost As Integer = 1) As Projekt
         TestDb.Create()
         Dim p As New Projekt(True)
         p("Stavba") = "Hiša"
@@ -18,7 +18,7 @@ Public Class IzkazStavbeTests
 
         Dim c As New Cona(p, True)
         c("Cona") = "Hiša"
-        c("idNamembnost") = 1
+        c("idNamembnost") = namembnost
         c("NetoPovrsina") = 100
         c("RefPovrsina") = 100
         c("NetoVolumen") = 250
