@@ -20,7 +20,7 @@ Public Class frmKrajPrint
             If Value = "" Then
                 pDt = Today
             Else
-                pDt = Convert.ToDateTime(Value)
+                pDt = Date.ParseExact(Value, "dd.MM.yyyy", Nothing)
             End If
         End Set
     End Property

@@ -61,6 +61,9 @@ Public Class IzpisTests
         Dim f = Odpri(Of frmPrintIzkazStavbe)(panel, panel.btnIzkaz)
         Assert.Equal(String.Format("{0:#0} kWh/a", izkaz.Qp), panel.lblQp.LabelText)
         VsebujeVse(Besedili(f.txPrint), "Hiša", Format(izkaz.Ht, "#0.000"), Format(izkaz.HtMax, "#0.000"), Format(izkaz.Qp, "#0"), Format(izkaz.CO2, "#0"), "Konstrukcija 3", "Okno J")
+        ' the place-and-date dialog of the toolbar takes the print date the panel set
+        Dim kraj As New frmKrajPrint With {.Datum = skupni.izbraniProjekt("IzpisDatum")}
+        Assert.Equal(Now.ToString("dd.MM.yyyy"), kraj.Datum)
     End Sub
 
     ''' <summary>The statement keeps the QNH rows of the building's use and empties the others.</summary>
