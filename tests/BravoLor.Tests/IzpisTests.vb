@@ -131,7 +131,7 @@ Public Class IzpisTests
         Dim izkaz As New IzkazStavbe()
         Dim panel As New cIzkazStavbe()
         Dim f = Odpri(Of frmPrintElaborat)(panel, panel.btnElaborat)
-        VsebujeVse(Besedili(f.txPrint), "Hiša", Format(izkaz.Qp, "#0"), Format(izkaz.Qnh, "#0"), "Konstrukcija 1", "Tla", "0.300")
+        VsebujeVse(Besedili(f.txPrint), "Hiša", Format(izkaz.Qp, "#0"), Format(izkaz.Qnh, "#0"), "Konstrukcija 1", "Tla", Format(0.3, "0.000"))
         ' a row for the zone, one for each construction, under the headings
         Assert.Equal(2, f.txPrint.Tables.GetItem(106).Rows.Count)
         Assert.Equal(4, f.txPrint.Tables.GetItem(107).Rows.Count)
