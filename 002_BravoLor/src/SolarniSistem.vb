@@ -226,6 +226,8 @@ Public Class SolarniSistem
         param1.Value = pId
         Try
             cmd.ExecuteNonQuery()
+            ' No row is left, so adding again in the same view inserts.
+            pNov = True
         Catch ex As Exception
             Throw New Exception("<Briši Solarni sistem>" & vbLf & ex.Message)
         End Try
