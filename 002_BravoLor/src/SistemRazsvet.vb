@@ -12,14 +12,15 @@ Public Class SistemRazsvet
     Private pPovrsinaStavba As Double = 0
 
     ''' <summary>
-    ''' For a system not yet stored: Shrani will insert it. NetoPovrsina stays 0 here until Pridobi
-    ''' runs.
+    ''' For a system not yet stored: Shrani will insert it. NetoPovrsina is the zone's, so the
+    ''' figures follow the inputs before the first save.
     ''' </summary>
     Public Sub New(ByVal projekt As Projekt, ByVal idCona As Integer, ByVal nov As Boolean)
         pNov = nov
         pProjekt = projekt
         pCona = New Cona(projekt, idCona)
         InitVrednosti()
+        PridobiNetoPovrsino()
     End Sub
 
     Public Sub New(ByVal projekt As Projekt, ByVal id As Integer)
