@@ -325,11 +325,12 @@ INSERT INTO TipKonstrukcije VALUES
  (23,3,'Tla nad zunanjim zrakom',1,0.17,0.04,0.2,1,'slike/konstrukcije/tla.png');
 
 -- Windows and doors. Prioriteta >= 1000 are the window elements of the panel wizard (wizTPOkna),
--- hidden from the normal list and found by the code glass/core/frame/transmittance.
+-- hidden from the normal list and found by the code glass/core/frame/transmittance. Types added in the
+-- program (and imported ones) are not given one: they take 0 and are listed.
 CREATE TABLE TipOkno (
   idTipOkno INTEGER PRIMARY KEY AUTOINCREMENT, Naziv VARCHAR(50) COLLATE NOCASE, TopPrehZasteklitve DOUBLE,
   TopPrehOkvirja DOUBLE, EnergPrehZasteklitve DOUBLE, DelezZasteklitve DOUBLE, FaktorS DOUBLE, TopPrehOkna DOUBLE,
-  EnergPrehOkna DOUBLE, Preddefiniran BIT, JeOkno BIT, unid GUID, Prioriteta INTEGER, vrsta VARCHAR(255) COLLATE NOCASE);
+  EnergPrehOkna DOUBLE, Preddefiniran BIT, JeOkno BIT, unid GUID, Prioriteta INTEGER DEFAULT 0, vrsta VARCHAR(255) COLLATE NOCASE);
 INSERT INTO TipOkno (idTipOkno,Naziv,TopPrehZasteklitve,TopPrehOkvirja,EnergPrehZasteklitve,DelezZasteklitve,
  FaktorS,TopPrehOkna,EnergPrehOkna,Preddefiniran,JeOkno,Prioriteta,vrsta) VALUES
  (1,'Dvoslojna zasteklitev',1.1,1.3,0.6,0.7,0.9,1.16,0.42,1,1,1,'PVC okvir'),
