@@ -64,9 +64,10 @@ Public Class cSolarniSistem
         Dim i As Int16
         Dim txt As cTextBox
         Dim uspeh As Boolean = True
-        For i = 0 To pnlVsebina.Controls.Count - 1
-            If pnlVsebina.Controls.Item(i).GetType.Name = "cTextBox" Then
-                txt = pnlVsebina.Controls.Item(i)
+        ' The text boxes sit in pnlInput, which is hidden for a building without a solar system.
+        For i = 0 To pnlInput.Controls.Count - 1
+            If pnlInput.Controls.Item(i).GetType.Name = "cTextBox" Then
+                txt = pnlInput.Controls.Item(i)
                 If txt.Visible And txt.CheckInput Then
                     If Trim(txt.MyText) = "" Then
                         MsgBox(txt.ErrorMessage, MsgBoxStyle.Critical, "Napaka")
@@ -174,7 +175,8 @@ Public Class cSolarniSistem
         'Ko spremenimo vse tri vnosna polja avtomatizirano določimo toplotne dobitke.
 
 
-        cSistem.Item("StStanovanj") = txtStStanovanj.MyText
+        ' A blank (hidden) field is kept as 0, as a new system starts, so the row can be stored.
+        cSistem.Item("StStanovanj") = IIf(txtStStanovanj.MyText = "", 0, txtStStanovanj.MyText)
         ' The cap is 3 m² for idSSE 1, 8 m² for idSSE 2, else 0. For example, 10 entered for
         ' vacuum collectors becomes 8.
         Dim maxPovrsinaSSE As Int16 = 0
@@ -190,7 +192,7 @@ Public Class cSolarniSistem
             End If
         End If
 
-        cSistem.Item("PovrsinaSSE") = txtPovrsinaSSE.MyText
+        cSistem.Item("PovrsinaSSE") = IIf(txtPovrsinaSSE.MyText = "", 0, txtPovrsinaSSE.MyText)
 
         txtToplotniDobitki.MyText = cSistem.ToplotniDobitki
     End Sub
