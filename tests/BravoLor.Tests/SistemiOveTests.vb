@@ -105,12 +105,13 @@ Public Class SistemiOveTests
     End Sub
 
     <Fact>
-    Public Sub SolarGainIsCappedByTheCollectorAndSurvivesADeleteAndReAdd()
+    Public Sub SolarGainIsCappedByTheCollectorAndABuildingWithoutOneIsStoredAfterADelete()
         Dim p = NovProjekt()
         Using f As New Osnovni
             Dim sol As cSolarniSistem = OdpriSekcijo(f, f.lblSolarniSistem)
             sol.btnNov.PerformClick()
             sol.rbSSEVakuumski.Checked = True
+            Assert.Equal("Št. st. enot je obvezno vnosno polje", Sporocilo(Sub() sol.btnPotrdi.PerformClick()))
             sol.txtStStanovanj.MyText = "3"
             sol.txtPovrsinaSSE.MyText = "10"
             ' vacuum collectors count at most 8 m²: 600 × 3 × 8
@@ -121,17 +122,14 @@ Public Class SistemiOveTests
             s.Pridobi()
             Assert.Equal(14400.0, CDbl(s("ToplotniDobitki")))
 
-            ' deleted and added again in the same view, the new system is stored
+            ' deleted and added again in the same view as a building without one, that is stored
             Assert.Equal("Brisali boste solarni sistem. Nadaljujem?", Sporocilo(Sub() sol.btnBrisi.PerformClick(), DialogResult.Yes))
             sol.btnNov.PerformClick()
-            sol.rbSSERavni.Checked = True
-            sol.txtStStanovanj.MyText = "2"
-            sol.txtPovrsinaSSE.MyText = "3"
             sol.btnPotrdi.PerformClick()
             s.Pridobi()
             Assert.True(s.Valid)
-            Assert.Equal(1, CInt(s("idSSE")))
-            Assert.Equal(250.0 * 2 * 3, CDbl(s("ToplotniDobitki")))
+            Assert.Equal(3, CInt(s("idSSE")))
+            Assert.Equal(0.0, CDbl(s("ToplotniDobitki")))
         End Using
     End Sub
 
