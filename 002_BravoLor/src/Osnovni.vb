@@ -152,6 +152,7 @@ Public Class Osnovni
                 If Prikazi(comToplotniMostovi) Then comToplotniMostovi.LoadIzbranaCona()
             Case "lblZunanjiOvoj"
                 If comZunanjiOvoj Is Nothing Then comZunanjiOvoj = New cZunanjiOvoj
+                comZunanjiOvoj.VrstaKonstrukcije = cKonstrukcija.eVrstaKonstrukcije.ZunanjiOvojNeogrevanegaProstora
                 If Prikazi(comZunanjiOvoj) Then comZunanjiOvoj.LoadIzbranaCona()
             Case "lblAnalizaKonstrukcij"
                 If comAnalizaKonstrukcij Is Nothing Then comAnalizaKonstrukcij = New cAnalizaKonstrukcij

@@ -826,8 +826,8 @@ Public Class cOkno
         formP.parControl = Me
         ' This is the form's non-client height (title bar and borders), used to turn the control
         ' position into screen coordinates.
-        Dim vsota As Short = Form.ActiveForm.Height - (Form.ActiveForm.ClientSize.Height + 3)
-        Dim pos As Point = New Point(btnNov.Left + pnlSeznam.Left + Parent.Left + Form.ActiveForm.Left + 4, btnNov.Top + pnlSeznam.Top + Parent.Top + Form.ActiveForm.Top + vsota)
+        Dim vsota As Short = FindForm().Height - (FindForm().ClientSize.Height + 3)
+        Dim pos As Point = New Point(btnNov.Left + pnlSeznam.Left + Parent.Left + FindForm().Left + 4, btnNov.Top + pnlSeznam.Top + Parent.Top + FindForm().Top + vsota)
         ' This raises the picker by its own height so it opens above the Add button.
         pos.Offset(0, -1 * formP.Height)
         formP.Location = pos

@@ -567,9 +567,9 @@ Public Class cToplotniMost
         locTxt = New System.Drawing.Point(txt.Left, txt.Top + txt.Height)
         locPar = par.PointToScreen(locTxt)
 
-        locNaslovnaVrstica = Form.ActiveForm.Height - Form.ActiveForm.ClientSize.Height - 3
+        locNaslovnaVrstica = FindForm().Height - FindForm().ClientSize.Height - 3
 
-        locMainForm = New Drawing.Point(txt.Left + Me.Parent.Left + Form.ActiveForm.Left + 3, txt.Top + txt.Height + pnlVsebina.Top + Me.Parent.Top + Form.ActiveForm.Top + locNaslovnaVrstica)
+        locMainForm = New Drawing.Point(txt.Left + Me.Parent.Left + FindForm().Left + 3, txt.Top + txt.Height + pnlVsebina.Top + Me.Parent.Top + FindForm().Top + locNaslovnaVrstica)
 
         Return locPar
     End Function

@@ -113,6 +113,8 @@ Public Class pickKatalogTM
                     parent.txtPrehodnost.MyText = pKatalogTM.Rows(i).Item("LinijskaPrehodnost")
                 End If
             End If
+            ' Detached so that the focus the list loses while the form closes does not close it again.
+            RemoveHandler listTM.LostFocus, AddressOf listTM_LostFocus
             Me.Close()
         End If
     End Sub

@@ -1144,6 +1144,23 @@ Public Class C1FlexGrid
         Repaint()
     End Sub
 
+    ''' <summary>The focus a grid loses while its form is disposed is no user's move: the pickers
+    ''' close their form on LostFocus, and Mono reports it again from inside that Close.</summary>
+    Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+        Dim f As Form = FindForm()
+        If Disposing OrElse IsDisposed OrElse (f IsNot Nothing AndAlso (f.Disposing OrElse f.IsDisposed)) Then Return
+        MyBase.OnLostFocus(e)
+    End Sub
+
+    ''' <summary>A DoubleClick handler may close the grid's form (the pickers do); Mono's view then
+    ''' still asks the disposed grid where the mouse was.</summary>
+    Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
+        Try
+            MyBase.OnDoubleClick(e)
+        Catch ex As ObjectDisposedException When IsDisposed
+        End Try
+    End Sub
+
     ''' <summary>With KeyActionEnter None, Enter ends an edit and leaves the cursor where it is.</summary>
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
         If keyData = Keys.Enter AndAlso KeyActionEnter = KeyActionEnum.None Then
