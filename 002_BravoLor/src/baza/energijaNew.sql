@@ -364,11 +364,12 @@ CREATE TABLE KatalogTM (
   Prehodnosti VARCHAR(255) COLLATE NOCASE, ToolTip MEMO COLLATE NOCASE);
 INSERT INTO KatalogTM VALUES
  (1,1,'MP1',0.1,'slike/TM/1.png',0,'','','Medetažna plošča, izolacija stene neprekinjena'),
- (2,1,'MP2',0.1,'slike/TM/2.png',1,'80;100;120;150;200','0.12;0.1;0.08;0.07;0.05',
+ -- Prehodnosti are shown to the user as they stand: written as the Slovenian locale reads numbers.
+ (2,1,'MP2',0.1,'slike/TM/2.png',1,'80;100;120;150;200','0,12;0,1;0,08;0,07;0,05',
   'Medetažna plošča s toplotno izolacijo čela plošče; psi je odvisen od debeline izolacije'),
  (3,2,'ST1',0.08,'slike/TM/3.png',0,'','','Venec ravne strehe, izolacija stene sega do strešne izolacije'),
  (4,3,'OS1',0.05,'slike/TM/4.png',0,'','','Okno v ravnini izolacije, špaleta izolirana'),
- (5,3,'OS2',0.15,'slike/TM/5.png',1,'20;30;40','0.15;0.1;0.07',
+ (5,3,'OS2',0.15,'slike/TM/5.png',1,'20;30;40','0,15;0,1;0,07',
   'Okno v ravnini zidu; psi je odvisen od debeline izolacije špalete'),
  (6,4,'BP1',0.45,'slike/TM/6.png',0,'','','Konzolna balkonska plošča brez toplotne prekinitve'),
  (7,4,'BP2',0.15,'slike/TM/7.png',0,'','','Balkonska plošča s toplotno prekinitvenim elementom');
