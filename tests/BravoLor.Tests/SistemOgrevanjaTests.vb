@@ -1,7 +1,7 @@
 ' The heating system (jobs 42-46): stored and loaded back, and its monthly analysis.
 Public Class SistemOgrevanjaTests
 
-    ''' <summary>The template project with one heated zone of 100 m2.</summary>
+    ''' <summary>The template project with one heated zone of 100 m2 losing heat by ventilation.</summary>
     Private Shared Function Projekt(ByRef idCona As Integer) As BravoLor.Projekt
         Dim mapa = TestDb.Create()
         ' the heat-pump climate classes are read from the current folder, as beside the exe
@@ -14,6 +14,9 @@ Public Class SistemOgrevanjaTests
         c("NetoVolumen") = 250
         c("BrutoVolumen") = 300
         c("idNamembnost") = 1
+        ' the air the zone editor works out: the zone's only heat loss
+        c("Vc") = 125
+        c("VcP") = 125
         c.Shrani()
         idCona = BravoLor.skupni.PridobiIdent()
         Return p

@@ -8,6 +8,9 @@ Public Class SistemTVTests
     Private Shared Function NovSistem(ByRef p As Projekt, ByRef idCona As Integer) As SistemTV
         TestDb.Create()
         p = New Projekt(True)
+        ' a place, as the project editor demands: heating reads its climate
+        p("LokacijaX") = 462000
+        p("LokacijaY") = 101000
         p.Shrani()
         p = New Projekt(skupni.PridobiIdent())
         Dim c As New Cona(p, True)
@@ -19,6 +22,9 @@ Public Class SistemTVTests
         c("Sirina") = 8
         c("Visina") = 3
         c("stEtaz") = 2
+        ' the air the zone editor works out: the zone's heat loss
+        c("Vc") = 150
+        c("VcP") = 150
         c.Shrani()
         idCona = skupni.PridobiIdent()
 
