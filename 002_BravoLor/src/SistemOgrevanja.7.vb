@@ -239,7 +239,7 @@ Partial Public Class SistemOgrevanja
             result = CStr(cmd.ExecuteScalar)
             ' For example, "slike\tv1.png" gives ".\slike\tv1_oznake.png". Failures here return ""
             ' instead of being raised.
-            Return ".\" & Path.GetDirectoryName(result) & "\" & Path.GetFileNameWithoutExtension(result) & "_oznake" & Path.GetExtension(result)
+            Return "." & Path.DirectorySeparatorChar & Path.GetDirectoryName(result) & Path.DirectorySeparatorChar & Path.GetFileNameWithoutExtension(result) & "_oznake" & Path.GetExtension(result)
         Catch ex As Exception
             Return ""
         End Try

@@ -924,6 +924,7 @@ Public Class cSistemOgrevanje
                             End If
                         Next
                         Me.cSistem.PridobiFiltre()
+                        Me.cSistem.PridobiTabelaricneVrednosti()
                         arr.Add(Me.cSistem)
                     Case "1", "9"
                         ' ngeni counts both "1" and "9" generators. The first one becomes lastGen,
@@ -942,6 +943,7 @@ Public Class cSistemOgrevanje
                             End If
                         Next
                         Me.cGT.PridobiDelovanjeTC()
+                        Me.cGT.PridobiTabelaricneVrednosti()
                         If ngeni = 1 Then
                             lastGen = Me.cGT
                         Else

@@ -1,6 +1,7 @@
 ' Stands in for Syncfusion's TabControlAdv, TabPageAdv and TabPageAdvCollection
-' (Syncfusion.Tools.Windows): a WinForms TabControl whose pages can be hidden (TabVisible) and
-' disabled (TabEnabled), and whose tabs are drawn in the colours the designers and the code give.
+' (Syncfusion.Tools.Windows): a WinForms TabControl whose pages can be hidden (TabVisible; the
+' pages keep their indices, SelectedIndex among them) and disabled (TabEnabled), and whose tabs are
+' drawn in the colours the designers and the code give.
 Namespace Windows.Forms.Tools
 
     Public Class TabControlAdv
@@ -20,6 +21,17 @@ Namespace Windows.Forms.Tools
             Get
                 Return pTabPages
             End Get
+        End Property
+
+        ''' <summary>The shown page's place among all pages, the hidden ones too: the sections' code
+        ''' numbers its pages so while it hides one (e.g. the tanks' page).</summary>
+        Public Shadows Property SelectedIndex As Integer
+            Get
+                Return strani.IndexOf(TryCast(SelectedTab, TabPageAdv))
+            End Get
+            Set(ByVal value As Integer)
+                If value >= 0 AndAlso value < strani.Count Then SelectedTab = strani(value) Else MyBase.SelectedIndex = value
+            End Set
         End Property
 
         Public Property ActiveTabColor As Color
