@@ -155,4 +155,73 @@ Public Class SistemOgrevanjaTests
         Assert.True(etc > 0 AndAlso etc < qhf / 2)
     End Sub
 
+    <Fact>
+    Public Sub ComponentPagesOpenTheirOwnListsWhileTheTankPageIsHidden()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        ' no tanks (StHra 0): their page is hidden, the pages after it keep their numbers
+        Sistem(p, idCona, Kotel(0.9))
+        Using f As New Form, c As New BravoLor.cSistemOgrevanje
+            f.Controls.Add(c)
+            f.Show()
+            c.PrikaziSisteme()
+            c.gridSistemi.Select(1, 1)
+            Assert.False(c.tpHranilniki.TabVisible)
+            c.tabSistem.SelectedTab = c.tpRazvodni
+            Assert.Equal("Razvodni sistemi", c.gbGrids.Text)
+            Assert.Equal("Razvod", CStr(c.gridPovezani(1, 1)))
+            c.tabSistem.SelectedTab = c.tpOgrevala
+            Assert.Equal("Radiatorji", CStr(c.gridPovezani(1, 1)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WizardBuildsTheSystemOfTheChosenTypeWithItsKindAndBoilerTables()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Dim vrsta As String = Nothing, tabela13 As Integer = -1, sporocilo As String = Nothing
+        Using f As New Form, c As New BravoLor.cSistemOgrevanje
+            f.Controls.Add(c)
+            f.Show()
+            c.PrikaziSisteme()
+            ' the wizard's dialogs are modal: the user's clicks come from a timer
+            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick,
+                Sub()
+                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg1)().ToList()
+                        ' gas condensing boiler with floor heating
+                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = 102).PerformClick()
+                        w.btnNaprej.PerformClick()
+                    Next
+                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg2)().ToList()
+                        If w.InputType = 0 Then
+                            vrsta = CStr(w.cSistem("Vrsta"))
+                            w.cSistem("idCona") = CStr(idCona)
+                        ElseIf w.InputType = 1 Then
+                            tabela13 = CInt(w.cGT("idTabela13"))
+                        End If
+                        w.btnNaprej.PerformClick()
+                    Next
+                    ' a message box would wait for a user: note it and close it
+                    For Each o In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f AndAlso x.Modal AndAlso Not TypeOf x Is BravoLor.wizOg1 AndAlso Not TypeOf x Is BravoLor.wizOg2).ToList()
+                        sporocilo = o.Text
+                        o.Close()
+                    Next
+                End Sub
+            t.Start()
+            c.mnuWizard.PerformClick()
+            t.Stop()
+        End Using
+        Assert.Null(sporocilo)
+        ' the kind's name and the boiler's efficiency tables are there on the wizard's screens
+        Assert.Equal("Ploskovno ogrevanje", vrsta)
+        Assert.Equal(3, tabela13)
+        Dim sistemi As New BravoLor.SistemiOgrevanja(p)
+        sistemi.Pridobi()
+        Dim s As New BravoLor.SistemOgrevanja(p, CInt(sistemi.Rows(0)("idSistem")))
+        Assert.Equal(102, s.TipVnosa)
+        Assert.Equal(1, s.GT().Rows.Count)
+        Assert.Equal(1, s.RSVse().Rows.Count)
+    End Sub
+
 End Class

@@ -210,4 +210,49 @@ Public Class SistemTVTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub WizardBuildsTheSystemOfTheChosenTypeWithGeneratorDistributionAndTank()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        skupni.izbraniProjekt = p
+        Dim sporocilo As String = Nothing
+        Using f As New Form, c As New cSistemTV
+            f.Controls.Add(c)
+            f.Show()
+            c.PrikaziSisteme()
+            ' the wizard's dialogs are modal: the user's clicks come from a timer
+            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick,
+                Sub()
+                    For Each w In Application.OpenForms.OfType(Of wizTV1)().ToList()
+                        ' the first type (buttons are numbered by place): a gas boiler with a tank
+                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = 0).PerformClick()
+                        w.btnNaprej.PerformClick()
+                    Next
+                    For Each w In Application.OpenForms.OfType(Of wizTV2)().ToList()
+                        If w.InputType = 0 Then w.cSistem("idCona") = CStr(idCona)
+                        w.btnNaprej.PerformClick()
+                    Next
+                    ' a message box would wait for a user: note it and close it
+                    For Each o In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f AndAlso x.Modal AndAlso Not TypeOf x Is wizTV1 AndAlso Not TypeOf x Is wizTV2).ToList()
+                        sporocilo = o.Text
+                        o.Close()
+                    Next
+                End Sub
+            t.Start()
+            c.mnuWizard.PerformClick()
+            t.Stop()
+        End Using
+        Assert.Null(sporocilo)
+        Dim sistemi As New SistemiTV(p)
+        sistemi.Pridobi()
+        Dim n As New SistemTV(p, sistemi.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("idSistem"))).Single(Function(id) id <> s.Id))
+        Assert.Equal(1, n.TipVnosa)
+        Assert.Equal("Hiša", n("NazivCone"))
+        Dim g As New GeneratorTV(n, CInt(n.GT().Rows(0)("idGTV")))
+        Assert.Equal(2, CInt(g("idVrstaGTV")))
+        Assert.Equal(1, n.HT().Rows.Count)
+        Assert.Equal(1, n.RS().Rows.Count)
+    End Sub
+
 End Class
