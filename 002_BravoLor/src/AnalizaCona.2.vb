@@ -244,13 +244,13 @@ Partial Public Class AnalizaCona
     End Function
 
     ''' <summary>
-    ''' Supply air temperature: outside air, pre-heated in winter or pre-cooled in summer towards
-    ''' the zone's monthly temperature by its share when the zone has pre-conditioning.
+    ''' Supply air temperature: outside air, raised in winter or lowered in summer by the zone's
+    ''' monthly rise or drop (frmPredgrevanje's grid) times its share when the zone has pre-conditioning.
     ''' </summary>
     Private Function TemperaturaDovoda(ByVal m As Integer, ByVal te As Double, ByVal zima As Boolean) As Double
         If Not pCona.PredOgrevanje Then Return te
-        If zima Then Return te + pCona.DelezZaOgrevanje * Math.Max(0, pCona.MesecnaTemperaturaPredgrevanja(m + 1) - te)
-        Return te - pCona.DelezZaHlajenje * Math.Max(0, te - pCona.MesecnaTemperaturaPredhlajenja(m + 1))
+        If zima Then Return te + pCona.DelezZaOgrevanje * pCona.MesecnaTemperaturaPredgrevanja(m + 1)
+        Return te - pCona.DelezZaHlajenje * pCona.MesecnaTemperaturaPredhlajenja(m + 1)
     End Function
 
     ''' <summary>

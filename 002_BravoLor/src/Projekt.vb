@@ -178,8 +178,8 @@ Public Class Projekt
     End Sub
 
     ''' <summary>
-    ''' Overwrites the defaults in place and leaves any other keys. The Vlaznost and unid keys here
-    ''' are not what VstaviProjekt writes; it uses the monthly table and a new Guid.
+    ''' Overwrites the defaults in place and leaves any other keys. The Vlaznost keys here are not
+    ''' what VstaviProjekt writes; it uses the monthly table.
     ''' </summary>
     Public Sub InitValues()
         pProjekt("Stavba") = ""
@@ -613,10 +613,9 @@ Public Class Projekt
         Next
 
         unid = command.Parameters.Add("unid", OleDbType.Guid)
-        ' A fresh Guid is written on every insert; pProjekt("unid") is not used. An imported
-        ' project therefore gets a new unid, not the one in the file, and PridobiIdPoUNID only
-        ' finds the new one.
-        unid.Value = Guid.NewGuid
+        ' A new project gets its Guid from InitValues; an import keeps the file's unid, or the fresh
+        ' one cProjekt gives a copy, so that PridobiIdPoUNID finds it again.
+        unid.Value = pProjekt.Item("unid")
 
         pravilnik2014 = command.Parameters.Add("pravilnik2014", OleDbType.Boolean)
         pravilnik2014.Value = pProjekt.Item("pravilnik2014")

@@ -10,6 +10,8 @@ Partial Public Class cCona
         Else
             j("KolZraka") = 0
         End If
+        ' Summer starts at the same rate as winter, so with the same airflow.
+        j("KolZrakaP") = j("KolZraka")
         txtIzmenjavaZraka.MyText = Format(CDbl(j("IzmZraka")), "#0.##")
         txtIzmenjavaZrakaP.MyText = Format(CDbl(j("IzmZrakaP")), "#0.##")
         txtKolicinaZraka.MyText = Format(CDbl(j("KolZraka")), "#0.##")

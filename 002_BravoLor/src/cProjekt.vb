@@ -228,9 +228,6 @@ Public Class cProjekt
     End Sub
 
     Private Function IzracunjaPozicijoZaPick(ByVal txt As cTextBox) As Point
-        Dim naslovnaVrstica As Short = Form.ActiveForm.Height - Form.ActiveForm.ClientSize.Height
-        Dim pt As New Point(txt.Left + Me.Parent.Left + Form.ActiveForm.Left + 3, txt.Top + txt.Height + pnlVsebina.Top + Me.Parent.Top + Form.ActiveForm.Top + naslovnaVrstica)
-
         ' Screen point just below the text box, where the non-modal picker is placed.
         Dim ptScreen As Point = txt.Parent.PointToScreen(txt.Location)
         ptScreen.Offset(0, txt.Height)
@@ -563,6 +560,8 @@ Public Class cProjekt
 
             m = Nothing
             skupni.izbraniProjekt = Nothing
+            ' Its zones are gone with it, so the zone sections close as well.
+            skupni.izbranaCona = Nothing
             skupni.OsveziProjekt()
 
             pnlVsebina.Visible = False

@@ -48,10 +48,11 @@ Public Class frmLokacijaInfo
         DodajKraj("Velenje", 135000, 509000)
 
         cbLokacija.DataSource = dtLokacija
-        ' Index 6 is Ljubljana, the seventh town added.
-        cbLokacija.SelectedIndex = 6
         cbLokacija.ValueMember = dtLokacija.Columns(0).Caption
         cbLokacija.DisplayMember = dtLokacija.Columns(1).Caption
+        ' Index 6 is Ljubljana, the seventh town added. Chosen after ValueMember, so that
+        ' SelectedIndexChanged finds its row and the coordinates are set without another choice.
+        cbLokacija.SelectedIndex = 6
         If btnUporabi.Visible = False Then cbLokacija.Enabled = False
     End Sub
 

@@ -1144,6 +1144,14 @@ Public Class C1FlexGrid
         Repaint()
     End Sub
 
+    ''' <summary>Not raised while the grid's form is being disposed: Mono takes the focus away then,
+    ''' and a picker that closes itself on LostFocus would close again without end.</summary>
+    Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+        Dim f As Form = FindForm()
+        If f IsNot Nothing AndAlso (f.Disposing OrElse f.IsDisposed) Then Return
+        MyBase.OnLostFocus(e)
+    End Sub
+
     ''' <summary>With KeyActionEnter None, Enter ends an edit and leaves the cursor where it is.</summary>
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
         If keyData = Keys.Enter AndAlso KeyActionEnter = KeyActionEnum.None Then

@@ -11,20 +11,20 @@ Energija: {10}   {11}   {12}
 Moč: {6}   {7}   {8}
 Energija: {14}   {15}   {16}
 
-#101 17 6 6 6 6 6 6 6 6 6 6 6 6 7 s7
+#101 19 6 6 6 6 6 6 6 6 6 6 6 6 7 s7
 !Ogrevanje [kWh]|Jan|Feb|Mar|Apr|Maj|Jun|Jul|Avg|Sep|Okt|Nov|Dec|Skupaj
 |Transmisijske izgube
 |Prezračevalne izgube
-|Notranji dobitki
-|Sončni dobitki
-|Faktor izkoristka
+|Notranji viri
+|Sončno sevanje
+|Izkoristek dobitkov
 |Potrebna toplota
 
-#102 17 6 6 6 6 6 6 6 6 6 6 6 6 7 s7
+#102 19 6 6 6 6 6 6 6 6 6 6 6 6 7 s7
 !Hlajenje [kWh]|Jan|Feb|Mar|Apr|Maj|Jun|Jul|Avg|Sep|Okt|Nov|Dec|Skupaj
 |Transmisijske izgube
 |Prezračevalne izgube
-|Notranji dobitki
-|Sončni dobitki
-|Faktor izkoristka
+|Notranji viri
+|Sončno sevanje
+|Izkoristek izgub
 |Potrebni hlad
