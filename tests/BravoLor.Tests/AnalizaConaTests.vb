@@ -153,4 +153,56 @@ Public Class AnalizaConaTests
         Assert.True(b(1).MocHlajenja > a(1).MocHlajenja)
     End Sub
 
+    <Fact>
+    Public Sub PreheatedSupplyAirLosesLessByVentilation()
+        Dim p = NovProjekt()
+        Dim c = NovaCona(p, 10, 10)
+        ' 60 % of the air raised by 5 K in January
+        c("PredOgrevanje") = True
+        c("POgProcent") = 60
+        c.MesecniPodatki.Rows(0)("POg") = 5
+        c.Shrani()
+        Dim z = Analizi(p, New Cona(p, c.Id))(0)
+        Assert.Equal(0.34 * 125 * (20 - p.MesecnaTemperatura(1) - 0.6 * 5) * 24 * 31 / 1000, CDbl(z.Rows(1)(1)), 6)
+    End Sub
+
+    ''' <summary>The zone's analysis and the building's, opened and printed as a user does (jobs 40, 41).</summary>
+    <Fact>
+    Public Sub TheZoneAndBuildingAnalysesShowTheNeedsAndPrintThem()
+        Dim p = NovProjekt()
+        Dim z = Analizi(p, NovaCona(p, 10, 10))
+        Dim klik = Sub(l As cLabel) l.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Using f As New Osnovni
+            f.Show()
+            Dim cp As cProjekt = f.pnlBody.Controls(0)
+            cp.gridProjekti.Select(cp.gridProjekti.FindRow("Hiša", 1, 1, False), 1)
+            klik(f.lblAnalizaCona)
+            Dim a As cAnalizaCona = f.pnlBody.Controls(0)
+            Assert.Equal(z(0).RabaEnergije, a.tAnalizaCona.RabaEnergije, 6)
+            Assert.Equal(z(1).RabaEnergije, a.tAnalizaConaP.RabaEnergije, 6)
+
+            ' the report's monthly tables: the analysis's six rows under their own names
+            a.btnIzpis.PerformClick()
+            Using izpis = Application.OpenForms.OfType(Of frmPrintCona)().Single()
+                For s As Integer = 0 To 1
+                    Dim t = izpis.txPrint.Tables.GetItem(101 + s)
+                    For r As Integer = 0 To 5
+                        Assert.Equal(z(s).Rows(r)(0), t.Cells.GetItem(r + 2, 1).Text)
+                    Next
+                    Assert.Equal(String.Format("{0:#0}", z(s).RabaEnergije), t.Cells.GetItem(7, 14).Text)
+                Next
+            End Using
+
+            klik(f.lblAnalizaStavba)
+            Dim b As cAnalizaStavba = f.pnlBody.Controls(0)
+            b.btnIzpis.PerformClick()
+            Using izpis = Application.OpenForms.OfType(Of frmPrintStavba)().Single()
+                Dim t = izpis.txPrint.Tables.GetItem(102)
+                Dim r = Enumerable.Range(2, 4).Single(Function(i) t.Cells.GetItem(i, 1).Text = "Toplota za gretje")
+                Assert.Equal(String.Format("{0:#0 kWh/a}", z(0).RabaEnergije), t.Cells.GetItem(r, 2).Text)
+            End Using
+            f.Close()
+        End Using
+    End Sub
+
 End Class
