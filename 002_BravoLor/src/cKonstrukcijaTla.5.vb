@@ -93,9 +93,9 @@ Partial Public Class cKonstrukcijaTla
 
         ' This is the window's title bar and border height, less 3. It turns client coordinates
         ' into screen coordinates.
-        Dim a As Short = CType(Form.ActiveForm.Height - Form.ActiveForm.ClientSize.Height - 3, Short)
+        Dim a As Short = CType(FindForm().Height - FindForm().ClientSize.Height - 3, Short)
 
-        Dim gLoc As New System.Drawing.Point(Me.btnNov.Left + Me.pnlSeznam.Left + Me.Parent.Left + Form.ActiveForm.Left + 4, Me.btnNov.Bottom + Me.pnlSeznam.Top + Me.Parent.Top + Form.ActiveForm.Top + a)
+        Dim gLoc As New System.Drawing.Point(Me.btnNov.Left + Me.pnlSeznam.Left + Me.Parent.Left + FindForm().Left + 4, Me.btnNov.Bottom + Me.pnlSeznam.Top + Me.Parent.Top + FindForm().Top + a)
         ' The picker is moved up by its own height, so its bottom edge lines up with the bottom of
         ' the New button.
         gLoc.Offset(0, -1 * pick.Height)

@@ -168,10 +168,10 @@ Public Class cRazsvetljava
     Private Function IzracunjaPozicijoZaPick(ByVal x As Integer, ByVal y As Integer) As Point
         Dim windowheadheight As Int16 'višina glave okna
         ' The title bar and border height is the window height minus the client height, for
-        ' example 600 - 570 = 30. Form.ActiveForm is Nothing when the application is not active.
-        windowheadheight = System.Windows.Forms.Form.ActiveForm.Height - System.Windows.Forms.Form.ActiveForm.ClientSize.Height
+        ' example 600 - 570 = 30. The form is the one holding this control.
+        windowheadheight = FindForm().Height - FindForm().ClientSize.Height
         '11.1 neke spremembe zaradi boljšega okvira okna pri različnih emailiranjih okna
-        Dim loc As New Point(x + Me.Parent.Left + System.Windows.Forms.Form.ActiveForm.Left + 3, y + pnlVsebina.Top + Me.Parent.Top + System.Windows.Forms.Form.ActiveForm.Top + windowheadheight)
+        Dim loc As New Point(x + Me.Parent.Left + FindForm().Left + 3, y + pnlVsebina.Top + Me.Parent.Top + FindForm().Top + windowheadheight)
         Return loc
     End Function
 
