@@ -274,4 +274,27 @@ Public Class ConaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AnUnheatedZoneIsStoredWithItsOwnUse()
+        NovProjekt(100)
+        Using f As New Osnovni
+            Dim c = Cone(f)
+            c.btnNov.PerformClick()
+            c.pickNamembnost.PerformClick()
+            Izberi(Application.OpenForms.OfType(Of pickNamembnost)().Single().Grid, "000", 1)
+            c.txtNetoProstor.MyText = "100"
+            c.pickTesnost.PerformClick()
+            Dim g = Application.OpenForms.OfType(Of pickTesnost)().Single().Grid
+            g.Select(g.Rows.Fixed, 1)
+            ProjektTests.Sprozi(g, "OnClick")
+            c.pickCona.PerformClick()
+            Izberi(Application.OpenForms.OfType(Of pickCone)().Single().Grid, "Pritličje", 1)
+            c.btnPotrdi.PerformClick()
+            Dim nova = Shranjena(c)
+            Assert.Equal("000", nova("SifraN"))
+            Assert.Equal(5, CInt(nova("idNamembnost")))
+            f.Close()
+        End Using
+    End Sub
+
 End Class
