@@ -72,7 +72,12 @@ Public Class C1FlexGrid
         BackColor = SystemColors.Window
         MyBase.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         AddHandler VerticalScrollBar.VisibleChanged, Sub() FitLastCol()
-        SetRowCount(1)
+        ' A new grid has 50 rows and 10 columns, one of each fixed, until the designer's settings
+        ' replace them (designers write only the counts that differ; cMEI writes to row 1, column 6
+        ' of a grid whose ColumnInfo comes later).
+        pColColl.pFixed = 1
+        SetColCount(10)
+        SetRowCount(50)
     End Sub
 
 #Region "Settings the designers make"
