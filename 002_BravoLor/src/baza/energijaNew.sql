@@ -728,9 +728,9 @@ INSERT INTO VrednostiSistemov (Tip, Oznaka, Vrednost) VALUES ('pSvetilk','Varčn
 ------------------------------------------------------------------------ template project
 -- Project 1 (the sDorvino setting): its constructions are the templates offered when a stored
 -- construction is reused.
-INSERT INTO Projekt (idProjekt, Stavba, Investitor, Kraj, StCon, Datum, idKatastrskaObcina, idPodnebje, LokacijaX,
- LokacijaY, Pravilnik, pravilnik2014, Status) VALUES
- (1,'Predloge konstrukcij','','Ljubljana',100,'2014-01-01 00:00:00',0,2,462000,101000,1,0,'za PGD');
+INSERT INTO Projekt (idProjekt, Stavba, Investitor, Ulica, Kraj, Parcela, Etaza, StCon, Datum, idKatastrskaObcina,
+ idPodnebje, LokacijaX, LokacijaY, Pravilnik, pravilnik2014, Projektant, Podjetje, StElaborata, Izdelovalec, Status) VALUES
+ (1,'Predloge konstrukcij','','','Ljubljana','','',100,'2014-01-01 00:00:00',0,2,462000,101000,1,0,'','','','','za PGD');
 INSERT INTO Konstrukcija (idKonstrukcija, idProjekt, idCona, idPovezanaCona, Naziv, Opis, Prezracevana, Povrsina,
  Temp, Vlaznost, Smer, idTipKonstrukcije, Status, Ucalc, AnalizaOK, b, idNacinGradnje, Difuzija, idTP) VALUES
  (1,1,0,-1,'Opečna stena z EPS 15 cm','Malta 1,5 cm, opečni blok 29 cm, EPS 15 cm, zaključni sloj 0,5 cm',0,1,20,65,
