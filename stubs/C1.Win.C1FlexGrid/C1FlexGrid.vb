@@ -35,6 +35,7 @@ Public Class C1FlexGrid
     Private pMousePos As Point
     Private pMouseIn As Boolean
     Private pMouseCell As New Point(-1, -1)
+    Private pFocused As Boolean
 
     Private pColumnInfo As String
     Private pStyleInfo As String
@@ -1147,6 +1148,21 @@ Public Class C1FlexGrid
     Protected Overrides Sub OnLeave(ByVal e As EventArgs)
         MyBase.OnLeave(e)
         Repaint()
+    End Sub
+
+    ''' <summary>
+    ''' LostFocus once per GotFocus. Mono sends the focus loss again each time a closing form's
+    ''' windows are destroyed, and the pick forms close themselves on it (Grid_LostFocus: Close).
+    ''' </summary>
+    Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
+        pFocused = True
+        MyBase.OnGotFocus(e)
+    End Sub
+
+    Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+        If Not pFocused Then Return
+        pFocused = False
+        MyBase.OnLostFocus(e)
     End Sub
 
     ''' <summary>With KeyActionEnter None, Enter ends an edit and leaves the cursor where it is.</summary>
