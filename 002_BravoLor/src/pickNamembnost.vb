@@ -112,8 +112,9 @@ Public Class pickNamembnost
                     cc.j("SifraN") = pNamembnost.Rows(Grid.RowSel)(1)
                     ' NazivN always takes column 3, even when the text box shows column 4.
                     cc.j("NazivN") = pNamembnost.Rows(Grid.RowSel)(3)
-                    cc.j("idNamembnost") = pNamembnost.Rows(Grid.RowSel)(0)
+                    ' The text first: its change handler resets an unheated zone's data, id included.
                     cc.txtNamembnost.MyText = pNamembnost.Rows(Grid.RowSel)(kolona)
+                    cc.j("idNamembnost") = pNamembnost.Rows(Grid.RowSel)(0)
                     cc.lblRefPovrsina.Text = pNamembnost.Rows(Grid.RowSel)(6)
                 ElseIf pParControl.GetType().Name = "cRazsvetljava" Then
                     Dim cRazsvetljava As cRazsvetljava = CType(pParControl, cRazsvetljava)
