@@ -87,7 +87,7 @@ Public Class ZacetniEkran
             Dim vProg = Reflection.Assembly.GetExecutingAssembly().GetName().Version
             ' In devMode the database updater always runs, even when the versions already match.
             If devMode OrElse CheckVersion(vProg) = False Then
-                Dim startInfo As New ProcessStartInfo("EnergijaDBUpdate.exe", "DBupdate.xml")
+                Dim startInfo As New ProcessStartInfo("EnergijaDBUpdate.exe", "DBUpdate.xml")
                 startInfo.WindowStyle = ProcessWindowStyle.Hidden
                 Dim aProcess As Process
                 aProcess = Process.Start(startInfo)
