@@ -214,7 +214,7 @@ Partial Public Class IzkazStavbe
     End Property
 
     ''' <summary>
-    ''' Delivered energy by carrier (fuels, district heat, own systems), keyed by the Energenti id or
+    ''' Delivered energy by carrier (fuels, district heat, own systems), keyed by the VirEnergije id or
     ''' "M" and the own system's id.
     ''' </summary>
     Public ReadOnly Property KazalnikiSistemov() As SortedList

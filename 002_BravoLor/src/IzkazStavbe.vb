@@ -26,7 +26,7 @@ Partial Public Class IzkazStavbe
     Private Const vrQnh As Integer = 1, vrQnc As Integer = 2, vrQw As Integer = 3, vrQfh As Integer = 4, vrQfw As Integer = 5, vrQfc As Integer = 6, vrQf As Integer = 7, vrQove As Integer = 8
     Private Const vrWh As Integer = 10, vrWw As Integer = 11, vrWc As Integer = 12, vrWv As Integer = 13, vrWl As Integer = 14, vrWf As Integer = 15, vrWove As Integer = 16
     ''' <summary>
-    ''' Energenti id of electricity; the heat pumps' and electric heaters' carrier.
+    ''' VirEnergije id of electricity; the heat pumps' and electric heaters' carrier.
     ''' </summary>
     Private Const idElektrika As Integer = 3
 
@@ -388,13 +388,27 @@ Partial Public Class IzkazStavbe
 
     Private Shared Function NovEnergent(ByVal id As Integer) As KazalnikiSistema
         Dim k As New KazalnikiSistema
-        Dim e As Hashtable = TipEnergent.Energent(id)
+        Dim e As Hashtable = TipEnergent.Energent(EnergentVira(id))
         If e IsNot Nothing Then
             k.VirEnergije = Stevilo(e("Energent"), "")
             k.FaktorPretvorbeEnergija = Stevilo(e("FaktorPrimarna"))
             k.FaktorPretvorbeCo2 = Stevilo(e("FaktorCO2"))
         End If
         Return k
+    End Function
+
+    ''' <summary>
+    ''' The Energenti id (MEI.eEnergenti) of a VirEnergije id; ambient heat has no carrier (0).
+    ''' </summary>
+    Private Shared Function EnergentVira(ByVal idVir As Integer) As Integer
+        Select Case idVir
+            Case 1 : Return MEI.eEnergenti.ELKO
+            Case 2 : Return MEI.eEnergenti.ZemeljskiPlin
+            Case 3 : Return MEI.eEnergenti.ElektricnaEnergija
+            Case 5 : Return MEI.eEnergenti.DaljinskaToplota
+            Case 6 : Return MEI.eEnergenti.SSE
+        End Select
+        Return 0
     End Function
 
     ''' <summary>

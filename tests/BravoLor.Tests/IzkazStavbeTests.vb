@@ -155,8 +155,8 @@ Public Class IzkazStavbeTests
         Assert.Equal(qfh, plin.DovedenaEnergija, 6)
         Assert.Equal(qfw, olje.DovedenaEnergija, 6)
         Assert.Equal(wf, izkaz.KazalnikiElektrika.DovedenaEnergija, 6)
-        Assert.Equal(qfh * Faktor(2, "FaktorPrimarna") + qfw * Faktor(1, "FaktorPrimarna") + wf * Faktor(3, "FaktorPrimarna"), izkaz.Qp, 6)
-        Assert.Equal(qfh * Faktor(2, "FaktorCO2") + qfw * Faktor(1, "FaktorCO2") + wf * Faktor(3, "FaktorCO2"), izkaz.CO2, 6)
+        Assert.Equal(qfh * Faktor(MEI.eEnergenti.ZemeljskiPlin, "FaktorPrimarna") + qfw * Faktor(MEI.eEnergenti.ELKO, "FaktorPrimarna") + wf * Faktor(MEI.eEnergenti.ElektricnaEnergija, "FaktorPrimarna"), izkaz.Qp, 6)
+        Assert.Equal(qfh * Faktor(MEI.eEnergenti.ZemeljskiPlin, "FaktorCO2") + qfw * Faktor(MEI.eEnergenti.ELKO, "FaktorCO2") + wf * Faktor(MEI.eEnergenti.ElektricnaEnergija, "FaktorCO2"), izkaz.CO2, 6)
         Assert.Equal(izkaz.Qp / 100, CDbl(izkaz.Kazalniki(5)(2)), 6)
 
         ' the well insulated envelope keeps H't under its limit
@@ -187,7 +187,7 @@ Public Class IzkazStavbeTests
         Assert.True(CDbl(z.Kazalniki(7)(2)) > CDbl(brez.Kazalniki(7)(2)))
         Dim wf = z.LetnaVrToplotaElektrika("Wf - potrebna energija za delovanje stavbe")
         Assert.Equal(wf - Math.Min(wf, wove), z.KazalnikiElektrika.DovedenaEnergija, 6)
-        Assert.Equal(brez.Qp - Math.Min(wf, wove) * Faktor(3, "FaktorPrimarna"), z.Qp, 6)
+        Assert.Equal(brez.Qp - Math.Min(wf, wove) * Faktor(MEI.eEnergenti.ElektricnaEnergija, "FaktorPrimarna"), z.Qp, 6)
     End Sub
 
     <Fact>

@@ -705,15 +705,16 @@ CREATE VIEW HlaVrstaKomp AS SELECT Id, Naziv FROM HlaVrstaKompresorja;
 CREATE VIEW HlaHlaKond AS SELECT Id, Naziv FROM HlaKond;
 CREATE TABLE SistemSlike (Kljuc VARCHAR(255) COLLATE NOCASE PRIMARY KEY, PotSlika VARCHAR(255) COLLATE NOCASE);
 
--- Energy carriers of the measured certificate: filter 1 carriers, 2 cogeneration, 3 both.
+-- Energy carriers of the measured certificate: filter 1 carriers, 2 cogeneration, 3 both. Id is
+-- MEI.eEnergenti, by which the certificate tells electricity, district heat and renewables apart.
 CREATE TABLE Energenti (
   Id INTEGER PRIMARY KEY, Energent VARCHAR(255) COLLATE NOCASE, Enota VARCHAR(50) COLLATE NOCASE, Kurilnost DOUBLE,
   KurilnostEnota VARCHAR(50) COLLATE NOCASE, FaktorPrimarna DOUBLE, FaktorCO2 DOUBLE, OVE DOUBLE,
   KurilnostInput BIT, OVEInput BIT, NazivInput BIT, filter INTEGER);
-INSERT INTO Energenti VALUES (1,'Kurilno olje','l',10,'kWh/l',1.1,0.28,0,0,0,0,1),
- (2,'Zemeljski plin','Sm³',9.5,'kWh/Sm³',1.1,0.2,0,0,0,0,3),(3,'Električna energija','kWh',1,'kWh/kWh',2.5,0.53,0,0,0,0,3),
- (4,'Lesni peleti','kg',4.9,'kWh/kg',0.2,0.04,100,0,0,0,1),(5,'Daljinska toplota','kWh',1,'kWh/kWh',1.2,0.33,0,0,1,0,1),
- (6,'Drug energent','',0,'',1,0,0,1,1,1,3);
+INSERT INTO Energenti VALUES (4,'Kurilno olje','l',10,'kWh/l',1.1,0.28,0,0,0,0,1),
+ (1,'Zemeljski plin','Sm³',9.5,'kWh/Sm³',1.1,0.2,0,0,0,0,3),(10,'Električna energija','kWh',1,'kWh/kWh',2.5,0.53,0,0,0,0,3),
+ (9,'Lesni peleti','kg',4.9,'kWh/kg',0.2,0.04,100,0,0,0,1),(6,'Daljinska toplota','kWh',1,'kWh/kWh',1.2,0.33,0,0,1,0,1),
+ (13,'Drug energent','',0,'',1,0,0,1,1,1,3);
 
 -- Lighting value pickers (Tip: pSvetilk W/m2, tDan/tNoc h/a, Fd, Fo).
 CREATE TABLE VrednostiSistemov (
