@@ -259,7 +259,7 @@ Public Class frmPrintMEI
         mPtEnergMap.FillRegion(Drawing.Brushes.White, New Drawing.Region)
 
         'etazni FREE
-        Dim hImage As Drawing.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "\slike\izkaznica\energijaMEI.png")
+        Dim hImage As Drawing.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "/slike/izkaznica/energijaMEI.png")
         Dim hImagePointPosition As Drawing.Image = My.Resources.point_down
         Dim hImagePointPositionR As Drawing.Image = My.Resources.point_up
 
@@ -316,7 +316,7 @@ Public Class frmPrintMEI
         mPtEnergMap.FillRegion(Drawing.Brushes.White, New Drawing.Region)
 
         'etazni FREE
-        Dim hImage As Drawing.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "\slike\izkaznica\energijaMEI.png")
+        Dim hImage As Drawing.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "/slike/izkaznica/energijaMEI.png")
         Dim hImagePointPosition As Drawing.Image = My.Resources.point_down
 
         ' The 58 offset, equal to ValueToPoint(0), shifts marker and label together. The label
@@ -364,7 +364,7 @@ Public Class frmPrintMEI
         mPtEnergMap.FillRegion(Drawing.Brushes.White, New Drawing.Region)
 
         'emisije
-        Dim hImage As Drawing.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "\slike\izkaznica\emisije.png")
+        Dim hImage As Drawing.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "/slike/izkaznica/emisije.png")
         Dim hImagePointPosition As Drawing.Image = My.Resources.point_down
 
         mPtEnergMap.DrawString(String.Format("{0:#0} kWh/m²a", penergija), fontArialB, Drawing.Brushes.Black, location + 58, tableHeadline)
@@ -411,7 +411,7 @@ Public Class frmPrintMEI
         Dim mPtEnergMap As Drawing.Graphics = Drawing.Graphics.FromImage(mEnergMapBit)
         '9. stran obnovljivi viri
         mPtEnergMap.FillRegion(Drawing.Brushes.White, New Drawing.Region)
-        Dim hImage As Drawing.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "\slike\izkaznica\skica_mEI.png")
+        Dim hImage As Drawing.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath + "/slike/izkaznica/skica_mEI.png")
         mPtEnergMap.DrawImage(hImage, 0, 10)
 
         mPtEnergMap.DrawString("Obnovljivi viri energije na stavbi", fontArialSmall, Drawing.Brushes.Black, 10, 50)
