@@ -114,6 +114,30 @@ Public Class OsnovniTests
     End Sub
 
     <Fact>
+    Public Sub AnUnheatedPurposeChosenForANewZoneKeepsItsId()
+        NovaBaza()
+        Dim p As New Projekt(True)
+        p("Stavba") = "Hiša"
+        p("StCon") = 100
+        p.Shrani()
+        Dim id = skupni.PridobiIdent()
+        Using f As New Osnovni
+            f.Show()
+            skupni.izbraniProjekt = New Projekt(id)
+            Klik(f.lblCona)
+            Dim cone As cCona = f.pnlBody.Controls(0)
+            cone.btnNov.PerformClick()
+            cone.pickNamembnost.PerformClick()
+            Dim pick = Application.OpenForms.OfType(Of pickNamembnost)().Single()
+            pick.Grid.Select(pick.Grid.FindRow("5", 0, 0, False, True, False), 2)
+            Sprozi(pick.Grid, "OnClick", EventArgs.Empty)
+            Assert.Equal("Neogrevana cona", cone.txtNamembnost.MyText)
+            Assert.Equal(5, CInt(cone.j("idNamembnost")))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheMeasuredCertificateWindowListsTheCertificates()
         TestDb.Create()
         Dim m As New MEI(True)

@@ -54,6 +54,28 @@ Public Class ZacetniEkranTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' "O programu" opens Avtorji; the web button has the shell open its caption (an address where a
+    ''' browser is set up; here a script that leaves a mark, since the shell opens that too).
+    ''' </summary>
+    <Fact>
+    Public Sub TheButtonsOpenTheAboutBoxAndTheCaption()
+        Dim oznaka = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        File.WriteAllText(oznaka & ".sh", "#!/bin/sh" & vbLf & "touch " & oznaka & vbLf)
+        Process.Start("chmod", "+x " & oznaka & ".sh").WaitForExit()
+        Using f = Preveri("updateserver.xml")
+            f.ButtonAdv2.PerformClick()
+            Application.OpenForms.OfType(Of Avtorji)().Single().Close()
+            f.ButtonAdv3.Text = oznaka & ".sh"
+            f.ButtonAdv3.PerformClick()
+        End Using
+        Dim konec = Date.Now.AddSeconds(10)
+        While Not File.Exists(oznaka) AndAlso Date.Now < konec
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.True(File.Exists(oznaka))
+    End Sub
+
     <Fact>
     Public Sub ThePuresPanelUpdatesAnOlderDatabaseAndOpensOsnovni()
         Dim mapa = TestDb.Create()
