@@ -64,7 +64,7 @@ Public Class SistemOgrevanjaTests
     ''' <summary>A condensing gas boiler of 10 kW with efficiency izk.</summary>
     Private Shared Function Kotel(izk As Double) As Action(Of BravoLor.GeneratorToplote)
         Return Sub(g)
-                   g("idVirEnergije") = 2
+                   g("idVirEnergije") = 1
                    g("idVrstaGT") = 6
                    g("idVrstaRK") = 2
                    g("mocGT") = 10

@@ -41,7 +41,7 @@ Public Class SistemTVTests
         Dim g As New GeneratorTV(s, True)
         g("naziv") = "G" & prioriteta
         g("prioriteta") = prioriteta
-        g("idVirEnergije") = 2
+        g("idVirEnergije") = 1
         g("idVrstaGTV") = 2
         g("idNacinOgrevanja") = 3
         g("idNamestitev") = 1
