@@ -239,7 +239,7 @@ Public Class SistemiOveTests
     Public Sub HotWaterBoilerLossComesFromItsFuelsTable23Factor()
         Dim p = NovProjekt()
         Dim g As New GeneratorTV(New SistemTV(p, True), True)
-        g("idVirEnergije") = 2
+        g("idVirEnergije") = 1
         g("idVrstaGTV") = 2
         g("idNacinOgrevanja") = 2
         g("izk100") = 0.9
