@@ -50,7 +50,10 @@ Public Class MEITests
             Dim shranjena As New MEI(id)
             Assert.Equal("Vrtec", shranjena("Stavba"))
 
-            Assert.Equal({"Brisali boste izbran projekt. Nadaljujem?"}, Sporocila(DialogResult.Yes, Sub() c.btnBrisi.PerformClick()))
+            Using d As New Dialogi(Dialogi.Gumb("Yes"))
+                c.btnBrisi.PerformClick()
+                Assert.Equal({"Brisali boste izbran projekt. Nadaljujem?"}, d.Sporocila)
+            End Using
             Assert.Equal(1, c.gridMEI.Rows.Count)
             Assert.False(New MEI(id).Valid)
             f.Close()
@@ -67,28 +70,30 @@ Public Class MEITests
             c.btnUredi.PerformClick()
             c.tabProjekt.SelectedTab = c.tPageEnergent
             ' 10000, 11000 and 12000 Sm³ of gas: 11000 a year × 9.5 kWh/Sm³, primary factor 1.1, CO2 0.2
-            MedDialogi(Sub() c.btnDodajE.PerformClick(),
-                       Sub(d)
-                           Dim e As frmEnergent = d
-                           IzberiEnergent(e.pickEnergent, MEI.eEnergenti.ZemeljskiPlin)
-                           e.txtLeto1.MyText = "10000"
-                           e.txtLeto2.MyText = "11000"
-                           e.txtLeto3.MyText = "12000"
-                           e.btnPotrdi.PerformClick()
-                       End Sub)
+            Using dialog As New Dialogi(Sub(d)
+                    Dim e As frmEnergent = d
+                    IzberiEnergent(e.pickEnergent, MEI.eEnergenti.ZemeljskiPlin)
+                    e.txtLeto1.MyText = "10000"
+                    e.txtLeto2.MyText = "11000"
+                    e.txtLeto3.MyText = "12000"
+                    e.btnPotrdi.PerformClick()
+                End Sub)
+                c.btnDodajE.PerformClick()
+            End Using
             c.tabProjekt.SelectedTab = c.tPageSoproizvodnja
             ' 5000 kWh of electricity a year into cogeneration: 60 % to heat, 40 % to electricity; 1000 kWh of heat exported
-            MedDialogi(Sub() c.btnDodajESO.PerformClick(),
-                       Sub(d)
-                           Dim e As frmEnergentSO = d
-                           IzberiEnergent(e.pickEnergent, MEI.eEnergenti.ElektricnaEnergija)
-                           e.txtLeto1.MyText = "5000"
-                           e.txtLeto2.MyText = "5000"
-                           e.txtLeto3.MyText = "5000"
-                           e.txtPretvorjenoT.MyText = "60"
-                           e.txtOdvedenaT.MyText = "1000"
-                           e.btnPotrdi.PerformClick()
-                       End Sub)
+            Using dialog As New Dialogi(Sub(d)
+                    Dim e As frmEnergentSO = d
+                    IzberiEnergent(e.pickEnergent, MEI.eEnergenti.ElektricnaEnergija)
+                    e.txtLeto1.MyText = "5000"
+                    e.txtLeto2.MyText = "5000"
+                    e.txtLeto3.MyText = "5000"
+                    e.txtPretvorjenoT.MyText = "60"
+                    e.txtOdvedenaT.MyText = "1000"
+                    e.btnPotrdi.PerformClick()
+                End Sub)
+                c.btnDodajESO.PerformClick()
+            End Using
             Assert.Equal(114950.0, CDbl(c.gridEnergenti(2, 14)))
             Assert.Equal(20900.0, CDbl(c.gridEnergenti(2, 15)))
             Assert.Equal("40", c.oMEI.Energentiso.Rows(0)("PretvorjenoE").ToString())
@@ -114,7 +119,10 @@ Public Class MEITests
             NovaIzkaznica(c, "1200")
             c.btnUredi.PerformClick()
             c.txtPovrsina.MyText = ""
-            Assert.Equal({"Kondicionirana površina mora biti večja od 0"}, Sporocila(DialogResult.OK, Sub() c.btnTiskaj.PerformClick()))
+            Using d As New Dialogi(Dialogi.Gumb("OK"))
+                c.btnTiskaj.PerformClick()
+                Assert.Equal({"Kondicionirana površina mora biti večja od 0"}, d.Sporocila)
+            End Using
             Assert.Empty(Application.OpenForms.OfType(Of frmPrintMEI)())
             c.txtPovrsina.MyText = "1200"
 
@@ -125,14 +133,15 @@ Public Class MEITests
                 Assert.Equal("nestanovanjska", p.txPrint.TextFields.GetItem(103).Text)
 
                 Dim slika As New Bitmap(300, 180)
-                MedDialogi(Sub() GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.tbarPobude, {New ToolBarButtonClickEventArgs(p.btnDatum)}),
-                           Sub(d)
-                               Dim e As dodEI = d
-                               e.txtStIzkaznica.Text = "EI-7"
-                               e.dtIzVeljaDo.Value = #1/15/2030#
-                               e.imgSlika.Image = slika
-                               e.Button1.PerformClick()
-                           End Sub)
+                Using dialog As New Dialogi(Sub(d)
+                        Dim e As dodEI = d
+                        e.txtStIzkaznica.Text = "EI-7"
+                        e.dtIzVeljaDo.Value = #1/15/2030#
+                        e.imgSlika.Image = slika
+                        e.Button1.PerformClick()
+                    End Sub)
+                    GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.tbarPobude, {New ToolBarButtonClickEventArgs(p.btnDatum)})
+                End Using
                 Assert.Equal("EI-7", p.txPrint.TextFields.GetItem(101).Text)
                 Assert.Equal("15.01.2030", p.txPrint.TextFields.GetItem(102).Text)
                 Assert.Equal(#1/15/2030#, c.oMEI("IzVeljaDo"))

@@ -90,7 +90,10 @@ Public Class ZacetniEkranTests
         End Using
 
         Dim f = Preveri("updateserver.xml")
-        Assert.Empty(Sporocila(DialogResult.OK, Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Panel1, {EventArgs.Empty})))
+        Using d As New Dialogi()
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Panel1, {EventArgs.Empty})
+            Assert.Empty(d.Sporocila)
+        End Using
         Assert.True(f.IsDisposed)
         Application.OpenForms.OfType(Of Osnovni)().Single().Close()
         Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(mapa, "baza", "energijaNew.mdb"))
