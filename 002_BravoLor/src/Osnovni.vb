@@ -31,6 +31,9 @@ Public Class Osnovni
     ' Zadnja vrsta naslovne vrstice in kontrolnik, ki jo je nastavil (njemu izbira cone vrne cono).
     Private naslovTip As skupni.eNaslovTip = skupni.eNaslovTip.Prazno
     Private naslovKontrolnik As Control
+    ' Kontrolnik naslovne vrstice, ko je zapustil telo (zamenjala ga je analiza), in njegova vrsta.
+    Private odsotenKontrolnik As Control
+    Private odsotenTip As skupni.eNaslovTip
 
     ''' <summary>
     ''' Začetek seje (tudi za OsnovniMEI): odpre povezavo na bazo, naloži nastavitve, izvede čakajoče
@@ -105,6 +108,20 @@ Public Class Osnovni
         pnlBody.Controls.Add(c)
         Return prikazan
     End Function
+
+    ''' <summary>
+    ''' Kontrolnik, ki pride v telo (iz Prikazi ali z gumbom Nazaj analize), se pokaže, da teče njegov
+    ''' VisibleChanged (Mono ga ob Add ne sproži); razdelek, ki se vrača, dobi nazaj svojo naslovno vrstico.
+    ''' </summary>
+    Private Sub pnlBody_ControlAdded(ByVal sender As Object, ByVal e As ControlEventArgs) Handles pnlBody.ControlAdded
+        If e.Control Is odsotenKontrolnik Then NaslovnaVrsticaSpremenjena(Nothing, Nothing, odsotenTip, e.Control)
+        e.Control.Hide()
+        e.Control.Show()
+    End Sub
+
+    Private Sub pnlBody_ControlRemoved(ByVal sender As Object, ByVal e As ControlEventArgs) Handles pnlBody.ControlRemoved
+        If e.Control Is naslovKontrolnik Then odsotenKontrolnik = e.Control : odsotenTip = naslovTip
+    End Sub
 
     Private Sub Izberi(ByVal p As cLabel)
         If p Is lblDorvinoPanel Then

@@ -113,6 +113,55 @@ Public Class OsnovniTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The envelope registers its title bar when it becomes visible: opened after the bridges, the zone
+    ''' picked in it (Klet) shows its envelope at once, and coming from Cone it offers the zone picker. A
+    ''' section that comes back from its analysis gets its title bar back.
+    ''' </summary>
+    <Fact>
+    Public Sub TheEnvelopeShownAfterAnotherSectionTakesTheZonePicker()
+        Dim p = NovProjekt()
+        Using f As New Osnovni
+            f.Show()
+            Dim zone As New cone(p)
+            zone.Pridobi()
+            Dim pritlicje As New Cona(p, CInt(zone.Rows(0)(0)))
+            skupni.izbraniProjekt = p
+            skupni.izbranaCona = pritlicje
+            Klik(f.lblToplotniMostovi)
+            Klik(f.lblZunanjiOvoj)
+            Dim ovoj As cZunanjiOvoj = f.pnlBody.Controls(0)
+            f.btnCona.PerformClick()
+            Dim pick = Application.OpenForms.OfType(Of pickCone)().Single()
+            pick.Grid.Select(pick.Grid.FindRow(CStr(zone.Rows(1)(0)), 0, 0, False, True), 1)
+            Sprozi(pick.Grid, "OnClick", EventArgs.Empty)
+            Assert.Equal("Cona: Klet", f.lblNaslovCona.Text)
+            Assert.Equal("Klet", ovoj.Cona)
+            Assert.True(ovoj.pnlPodatki.Visible)
+
+            Klik(f.lblCona)
+            skupni.izbranaCona = pritlicje
+            Klik(f.lblZunanjiOvoj)
+            Assert.True(f.btnCona.Visible)
+
+            ' back from a construction's analysis the title bar is the list's again
+            Dim zid As New Konstrukcija(p, pritlicje, True)
+            zid("Naziv") = "Zid"
+            Dim tip = TipKonstrukcije.PridobiPrviTipKonstrukcije(cKonstrukcija.eVrstaKonstrukcije.Zunanje)
+            For Each kljuc As String In {"idTipKonstrukcije", "Opcije", "Rai", "Rae", "Udov"}
+                zid(kljuc) = tip(kljuc)
+            Next
+            zid.Shrani()
+            Klik(f.lblKonstrukcije)
+            f.comKonstrukcije.gridKonstrukcije.Select(1, 1)
+            f.comKonstrukcije.btnAnaliza.PerformClick()
+            CType(f.pnlBody.Controls(0), cAnalizaKonstrukcije).btnNazaj.PerformClick()
+            Assert.Equal("Cona: Pritličje", f.lblNaslovCona.Text)
+            Assert.True(f.btnCona.Visible)
+            f.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AnUnheatedPurposeChosenForANewZoneKeepsItsId()
         NovaBaza()
