@@ -55,25 +55,23 @@ Public Class ZacetniEkranTests
     End Sub
 
     ''' <summary>
-    ''' "O programu" opens Avtorji; the web button has the shell open its caption (an address where a
-    ''' browser is set up; here a script that leaves a mark, since the shell opens that too).
+    ''' "O programu" opens Avtorji; the web button hands its caption (www.…, no scheme) to the shell,
+    ''' which gives it to the browser stand-in (stubs/Brskalnik, on PATH through tests/run), and the
+    ''' start screen stays open.
     ''' </summary>
     <Fact>
     Public Sub TheButtonsOpenTheAboutBoxAndTheCaption()
-        Dim oznaka = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        File.WriteAllText(oznaka & ".sh", "#!/bin/sh" & vbLf & "touch " & oznaka & vbLf)
-        Process.Start("chmod", "+x " & oznaka & ".sh").WaitForExit()
+        File.Delete("brskalnik.txt")
         Using f = Preveri("updateserver.xml")
             f.ButtonAdv2.PerformClick()
             Application.OpenForms.OfType(Of Avtorji)().Single().Close()
-            f.ButtonAdv3.Text = oznaka & ".sh"
             f.ButtonAdv3.PerformClick()
         End Using
         Dim konec = Date.Now.AddSeconds(10)
-        While Not File.Exists(oznaka) AndAlso Date.Now < konec
+        While Not (File.Exists("brskalnik.txt") AndAlso File.ReadAllText("brskalnik.txt").EndsWith(vbLf)) AndAlso Date.Now < konec
             Threading.Thread.Sleep(20)
         End While
-        Assert.True(File.Exists(oznaka))
+        Assert.Equal("http://www.proizvajalec.example" & vbLf, File.ReadAllText("brskalnik.txt"))
     End Sub
 
     <Fact>
