@@ -56,22 +56,28 @@ Public Class ZacetniEkranTests
 
     ''' <summary>
     ''' "O programu" opens Avtorji; the web button hands its caption (www.…, no scheme) to the shell,
-    ''' which gives it to the browser stand-in (stubs/Brskalnik, on PATH through tests/run), and the
-    ''' start screen stays open.
+    ''' which gives it to the browser stand-in (stubs/Brskalnik, linked under it in the program's
+    ''' folder out/, where the start command runs), and the start screen stays open.
     ''' </summary>
     <Fact>
     Public Sub TheButtonsOpenTheAboutBoxAndTheCaption()
-        File.Delete("brskalnik.txt")
-        Using f = Preveri("updateserver.xml")
-            f.ButtonAdv2.PerformClick()
-            Application.OpenForms.OfType(Of Avtorji)().Single().Close()
-            f.ButtonAdv3.PerformClick()
-        End Using
-        Dim konec = Date.Now.AddSeconds(10)
-        While Not (File.Exists("brskalnik.txt") AndAlso File.ReadAllText("brskalnik.txt").EndsWith(vbLf)) AndAlso Date.Now < konec
-            Threading.Thread.Sleep(20)
-        End While
-        Assert.Equal("http://www.proizvajalec.example" & vbLf, File.ReadAllText("brskalnik.txt"))
+        Dim prej = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Path.Combine(Path.GetDirectoryName(GetType(ZacetniEkranTests).Assembly.Location), "..", "..")
+        Try
+            File.Delete("brskalnik.txt")
+            Using f = Preveri("updateserver.xml")
+                f.ButtonAdv2.PerformClick()
+                Application.OpenForms.OfType(Of Avtorji)().Single().Close()
+                f.ButtonAdv3.PerformClick()
+            End Using
+            Dim konec = Date.Now.AddSeconds(10)
+            While Not (File.Exists("brskalnik.txt") AndAlso File.ReadAllText("brskalnik.txt").EndsWith(vbLf)) AndAlso Date.Now < konec
+                Threading.Thread.Sleep(20)
+            End While
+            Assert.Equal("http://www.proizvajalec.example" & vbLf, File.ReadAllText("brskalnik.txt"))
+        Finally
+            Environment.CurrentDirectory = prej
+        End Try
     End Sub
 
     <Fact>
