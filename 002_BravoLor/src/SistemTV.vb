@@ -86,11 +86,15 @@ Partial Public Class SistemTV
     End Property
 
     ''' <summary>
-    ''' True when two generators other than the solar collector are stored for the system.
+    ''' True when two generators other than the solar collector are stored for the system. Read
+    ''' into a list of its own, so the system's list (GT) is not loaded before the wizard's later
+    ''' screens store its generators.
     ''' </summary>
     Public ReadOnly Property DvaGeneratorja() As Boolean
         Get
-            Return GT(False).stGen > 1
+            Dim g As New GeneratorjiTV(Me)
+            g.Pridobi()
+            Return g.stGen > 1
         End Get
     End Property
 

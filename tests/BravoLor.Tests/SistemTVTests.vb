@@ -230,7 +230,18 @@ Public Class SistemTVTests
                         w.btnNaprej.PerformClick()
                     Next
                     For Each w In Application.OpenForms.OfType(Of wizTV2)().ToList()
-                        If w.InputType = 0 Then w.cSistem("idCona") = CStr(idCona)
+                        ' the zone, ticked in the list its button opens
+                        For Each sc In w.pnlVsebina.Controls.OfType(Of cTVOnly)()
+                            sc.pickCona.PerformClick()
+                            Dim pick = Application.OpenForms.OfType(Of pickConeMulti)().Single()
+                            pick.clbCone.SetItemChecked(0, True)
+                            pick.btnPotrdi.PerformClick()
+                        Next
+                        ' the distribution with circulation, at its defaults
+                        For Each r In w.pnlVsebina.Controls.OfType(Of cRSTVOnly)()
+                            r.rbCirkulacijaDa.Checked = True
+                            r.cbPrivzete.Checked = True
+                        Next
                         w.btnNaprej.PerformClick()
                     Next
                     ' a message box would wait for a user: note it and close it
@@ -253,6 +264,11 @@ Public Class SistemTVTests
         Assert.Equal(2, CInt(g("idVrstaGTV")))
         Assert.Equal(1, n.HT().Rows.Count)
         Assert.Equal(1, n.RS().Rows.Count)
+        ' the pump of one dwelling's informative 4.5 kW boiler: 15 × 4.5 W, as by hand
+        Dim rs As New RazvodniSistemTV(n, CInt(n.RS().Rows(0)("idRSTV")))
+        Assert.Equal(68.0, CDbl(rs("mocCrpalka")))
+        n.AnalizirajSistem()
+        Assert.True(n.LetnaVr("Ww,d,aux") > 0)
     End Sub
 
 End Class
