@@ -126,6 +126,9 @@ Partial Public Class IzkazStavbe
     Private Sub PridobiOgrevanje()
         Dim seznam As New SistemiOgrevanja(pProjekt)
         seznam.Pridobi()
+        For Each vnos As DictionaryEntry In pAnaliza.coneCollection
+            CType(vnos.Value, Cona).ogrevalaCollection = New ArrayList
+        Next
         For Each r As DataRow In seznam.Rows
             Dim s As New SistemOgrevanja(pProjekt, CInt(r("idSistem")))
             s.AnalizirajSistem()
@@ -174,6 +177,20 @@ Partial Public Class IzkazStavbe
             Next
             razvodOgr.AddRange(s.RS(False).ToObjectCollection())
             If s.ToplaVoda Then razvodTV.AddRange(s.RStv(False).ToObjectCollection())
+
+            ' The emitters, in the zones they serve, with the year's heat handed to them (the zone's
+            ' need and the emitters' loss) and their auxiliary energy, as the register reads them.
+            For Each o As Ogrevalo In s.Ogrevala(False).ToObjectCollection()
+                For Each id As String In CStr(o("idCona")).Split(","c)
+                    If id = "" OrElse Not pAnaliza.coneCollection.ContainsKey(CInt(id)) OrElse Not s.coneCollection.ContainsKey(CInt(id)) Then Continue For
+                    Dim og As New genericData(o.Id)
+                    og("idVrstaOgreval") = o("idVrstaOgreval")
+                    og("idRegulacijaTemp") = o("idRegulacijaTemp")
+                    og("Qhemin") = s.coneCollection(CInt(id))("QNH") + s.LetnaVr("Qh,em,l")
+                    og("Whem") = s.LetnaVr("Wh,em")
+                    CType(pAnaliza.coneCollection(CInt(id)), Cona).ogrevalaCollection.Add(og)
+                Next
+            Next
         Next
     End Sub
 

@@ -211,6 +211,12 @@ Public Class IzkazStavbeTests
         Assert.Equal("Zemeljski plin", izkaz.GeneratorjiToplote(0)("VirEnergije"))
         Assert.StartsWith("Zemeljski plin", x.SelectSingleNode("//os_generator_toplote/energ_gt").InnerText)
         Assert.StartsWith(CStr(izkaz.GeneratorjiTV(0)("VirEnergije")), x.SelectSingleNode("//generator_toplote_tsv/gt_energ").InnerText)
+        ' the zone's radiators, once: the year's heat handed to them (need and loss), their auxiliary energy
+        Dim og = x.SelectNodes("//cona/os_ogrevala/os_ogrevala_cone")
+        Assert.Equal(1, og.Count)
+        Dim s As SistemOgrevanja = izkaz.ogrevalniSistemi(0)
+        Assert.Equal(Math.Round(s.LetnaVrednostQNHOriginal + s.LetnaVr("Qh,em,l"), 2), Xml.XmlConvert.ToDouble(og(0)("q_h_in_em").InnerText))
+        Assert.Equal(Math.Round(s.LetnaVr("Wh,em"), 2), Xml.XmlConvert.ToDouble(og(0)("w_h_em").InnerText))
     End Sub
 
     <Fact>
