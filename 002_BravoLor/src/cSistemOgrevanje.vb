@@ -793,8 +793,8 @@ Public Class cSistemOgrevanje
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Napaka")
                         Exit Sub
                     End Try
-                    sRow = cSistem.GT.Rows.Find(Me.gridPovezani.Rows.Item(gridPovezani.RowSel).Item(0))
-                    cSistem.GT.Rows.Remove(sRow)
+                    sRow = cSistem.GT(False).Rows.Find(Me.gridPovezani.Rows.Item(gridPovezani.RowSel).Item(0))
+                    cSistem.GT(False).Rows.Remove(sRow)
                     gridPovezani.Select(-1, 1, True)
                     cSistem.GT(True)
                 End If
@@ -806,8 +806,8 @@ Public Class cSistemOgrevanje
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Napaka")
                         Exit Sub
                     End Try
-                    sRow = cSistem.RSVse.Rows.Find(Me.gridPovezani.Rows.Item(gridPovezani.RowSel).Item(0))
-                    cSistem.RSVse.Rows.Remove(sRow)
+                    sRow = cSistem.RSVse(False).Rows.Find(Me.gridPovezani.Rows.Item(gridPovezani.RowSel).Item(0))
+                    cSistem.RSVse(False).Rows.Remove(sRow)
                     gridPovezani.Select(-1, 1, True)
                 End If
             Case ePovezan.HT
@@ -818,8 +818,8 @@ Public Class cSistemOgrevanje
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Napaka")
                         Exit Sub
                     End Try
-                    sRow = cSistem.HT.Rows.Find(Me.gridPovezani.Rows.Item(gridPovezani.RowSel).Item(0))
-                    cSistem.HT.Rows.Remove(sRow)
+                    sRow = cSistem.HT(False).Rows.Find(Me.gridPovezani.Rows.Item(gridPovezani.RowSel).Item(0))
+                    cSistem.HT(False).Rows.Remove(sRow)
                     gridPovezani.Select(-1, 1, True)
                 End If
         End Select
