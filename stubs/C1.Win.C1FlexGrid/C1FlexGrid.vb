@@ -21,6 +21,8 @@ Public Class C1FlexGrid
     Private pCol As Integer = -1
     Private pRowSel As Integer = -1
     Private pColSel As Integer = -1
+    ' True while the bound table, emptied to be refilled, has not yet given the cursor row back.
+    Private pRefill As Boolean
 
     Private pSource As Object
     Private pView As DataView
@@ -450,9 +452,13 @@ Public Class C1FlexGrid
         If pSyncing = 0 AndAlso e.Column.Index < pCols.Count Then pCols(e.Column.Index).pWidth = e.Column.Width
     End Sub
 
+    ''' <summary>The area below the rows keeps the EmptyArea style's colour: a Transparent BackColor
+    ''' (raised again when the parent's colour changes) would leave the rows of a longer former list
+    ''' standing there.</summary>
     Protected Overrides Sub OnBackColorChanged(ByVal e As EventArgs)
         MyBase.OnBackColorChanged(e)
-        BackgroundColor = BackColor
+        Dim empty As CellStyle = pStyles.Find("EmptyArea")
+        BackgroundColor = If(empty IsNot Nothing AndAlso empty.pBack.HasValue, empty.pBack.Value, BackColor)
     End Sub
 
     ''' <summary>The top of the header band (inside the border).</summary>
@@ -633,6 +639,7 @@ Public Class C1FlexGrid
                 RebuildRows()
             Case Else
                 RebuildRows()
+                If e.ListChangedType = ListChangedType.Reset AndAlso pView.Count = 0 AndAlso pRow >= FixedRows Then pRefill = True
         End Select
         ClampCursor()
     End Sub
@@ -642,6 +649,7 @@ Public Class C1FlexGrid
     ''' <summary>The cursor row, or -1.</summary>
     Public ReadOnly Property Row() As Integer
         Get
+            EndRefill()
             Return pRow
         End Get
     End Property
@@ -655,6 +663,7 @@ Public Class C1FlexGrid
     ''' <summary>The selected row (the end of the selection), or -1 when nothing is selected.</summary>
     Public ReadOnly Property RowSel() As Integer
         Get
+            EndRefill()
             Return pRowSel
         End Get
     End Property
@@ -671,6 +680,7 @@ Public Class C1FlexGrid
     End Sub
 
     Private Sub SetSelection(ByVal row As Integer, ByVal col As Integer, ByVal rowSel As Integer, ByVal colSel As Integer, ByVal syncView As Boolean)
+        pRefill = False
         If syncView Then SyncCurrentCell(row, col)
         If row = pRow AndAlso col = pCol AndAlso rowSel = pRowSel AndAlso colSel = pColSel Then Return
         Dim old As New CellRange(Me, pRow, pCol, pRowSel, pColSel)
@@ -701,11 +711,20 @@ Public Class C1FlexGrid
         End Try
     End Sub
 
+    ''' <summary>A table cleared and refilled (a reload) keeps the cursor row, with no AfterSelChange for
+    ''' the passing empty state; a refill that stops short of it moves the cursor when next read.</summary>
     Private Sub ClampCursor()
         Dim last As Integer = pRows.Count - 1
+        If pRefill AndAlso pRow > last Then Return
         Dim r As Integer = If(pRow > last, If(last >= FixedRows, last, -1), pRow)
         Dim rs As Integer = If(pRowSel > last, r, pRowSel)
         SetSelection(r, pCol, rs, pColSel, True)
+    End Sub
+
+    Private Sub EndRefill()
+        If Not pRefill OrElse pRow < pRows.Count Then Return
+        pRefill = False
+        ClampCursor()
     End Sub
 
     ''' <summary>Every move of the view's current cell passes here; the user's moves can be cancelled.</summary>

@@ -2,7 +2,7 @@
 Public Class SistemOgrevanjaTests
 
     ''' <summary>The template project with one heated zone of 100 m2 losing heat by ventilation.</summary>
-    Private Shared Function Projekt(ByRef idCona As Integer) As BravoLor.Projekt
+    Friend Shared Function Projekt(ByRef idCona As Integer) As BravoLor.Projekt
         Dim mapa = TestDb.Create()
         ' the heat-pump climate classes are read from the current folder, as beside the exe
         Dim p As New BravoLor.Projekt(1)
@@ -23,7 +23,7 @@ Public Class SistemOgrevanjaTests
     End Function
 
     ''' <summary>A system with one generator (set by nastavi), a distribution and 55/45 radiators.</summary>
-    Private Shared Function Sistem(p As BravoLor.Projekt, idCona As Integer, nastavi As Action(Of BravoLor.GeneratorToplote)) As BravoLor.SistemOgrevanja
+    Friend Shared Function Sistem(p As BravoLor.Projekt, idCona As Integer, nastavi As Action(Of BravoLor.GeneratorToplote)) As BravoLor.SistemOgrevanja
         Dim s As New BravoLor.SistemOgrevanja(p, True)
         s("Naziv") = "Ogrevanje"
         s("idCona") = CStr(idCona)
@@ -62,7 +62,7 @@ Public Class SistemOgrevanjaTests
     End Function
 
     ''' <summary>A condensing gas boiler of 10 kW with efficiency izk.</summary>
-    Private Shared Function Kotel(izk As Double) As Action(Of BravoLor.GeneratorToplote)
+    Friend Shared Function Kotel(izk As Double) As Action(Of BravoLor.GeneratorToplote)
         Return Sub(g)
                    g("idVirEnergije") = 1
                    g("idVrstaGT") = 6
