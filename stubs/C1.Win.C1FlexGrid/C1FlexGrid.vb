@@ -74,6 +74,10 @@ Public Class C1FlexGrid
         BackColor = SystemColors.Window
         MyBase.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         AddHandler VerticalScrollBar.VisibleChanged, Sub() FitLastCol()
+        ' C1's scrollbars leave the focus on the grid (the pickers close on the grid's LostFocus)
+        For Each sb As ScrollBar In {HorizontalScrollBar, VerticalScrollBar}
+            GetType(Control).GetMethod("SetStyle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sb, {ControlStyles.Selectable, False})
+        Next
         ' A new grid has 50 rows and 10 columns, one of each fixed, until the designer's settings
         ' replace them (designers write only the counts that differ; cMEI writes to row 1, column 6
         ' of a grid whose ColumnInfo comes later).

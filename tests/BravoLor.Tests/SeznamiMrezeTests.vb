@@ -1,5 +1,5 @@
 ' The grid (issue 25) in the jobs that stopped on it: the heating component list, whose bound table
-' is cleared and refilled under its cursor.
+' is cleared and refilled under its cursor; a picker's list scrolled with the mouse.
 Public Class SeznamiMrezeTests
 
     ' A second generator beside the first, then one renamed and one deleted: each step reloads the
@@ -40,6 +40,41 @@ Public Class SeznamiMrezeTests
         End Using
         Dim gt = New BravoLor.SistemOgrevanja(p, s.Id).GT()
         Assert.Equal({"G1b"}, gt.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Naziv"))))
+    End Sub
+
+    ' A click on the carrier picker's scrollbar leaves the list its focus (the picker closes when the
+    ' list loses it), so a carrier below the fold is chosen after scrolling.
+    <Fact>
+    Public Sub CarrierPickerStaysOpenWhileItsListIsScrolled()
+        TestDb.Create()
+        Dim odprt As Boolean, energent As String = Nothing
+        Using f As New OsnovniMEI
+            f.Show()
+            f.comMEI.btnNov.PerformClick()
+            f.comMEI.tabProjekt.SelectedTab = f.comMEI.tPageEnergent
+            Using d As New Dialogi(Sub(o)
+                                       Dim e As frmEnergent = o
+                                       e.pickEnergent.PerformClick()
+                                       Dim g = Application.OpenForms.OfType(Of pickEnergent)().Single().Grid
+                                       Application.DoEvents()
+                                       Dim sb As ScrollBar = GetType(DataGridView).GetProperty("VerticalScrollBar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(g)
+                                       Dim wndProc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       ' left button down and up on the track below the thumb
+                                       For Each m In {&H201, &H202}
+                                           wndProc.Invoke(sb, {Message.Create(sb.Handle, m, New IntPtr(If(m = &H201, 1, 0)), New IntPtr((sb.Height - 20) << 16 Or 5))})
+                                       Next
+                                       odprt = Not g.IsDisposed AndAlso g.VerticalScrollingOffset > 0
+                                       g.Select(g.FindRow("Električna energija", 1, 1, False, False, False), 1)
+                                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+                                       energent = e.txtEnergent.MyText
+                                       e.btnPreklici.PerformClick()
+                                   End Sub)
+                f.comMEI.btnDodajE.PerformClick()
+            End Using
+            f.Close()
+        End Using
+        Assert.True(odprt)
+        Assert.StartsWith("Električna energija", energent)
     End Sub
 
 End Class
