@@ -1026,17 +1026,22 @@ Public Class C1FlexGrid
         MyBase.OnCellBeginEdit(e)
     End Sub
 
+    ''' <summary>The view holds each cell's text: it parses an edit with the converter of the value it
+    ''' holds, which takes neither "0,92" for an Int32 nor "" for a number; OnCellValuePushed converts.</summary>
     Protected Overrides Sub OnCellValueNeeded(ByVal e As DataGridViewCellValueEventArgs)
         ' (the view may ask while its row count is being brought in line)
-        If e.RowIndex + FixedRows < pRows.Count Then e.Value = pRows(e.RowIndex + FixedRows).GetValue(e.ColumnIndex)
+        If e.RowIndex + FixedRows < pRows.Count Then e.Value = CellEditText(pRows(e.RowIndex + FixedRows).GetValue(e.ColumnIndex))
         MyBase.OnCellValueNeeded(e)
     End Sub
+
+    Private Shared Function CellEditText(ByVal v As Object) As String
+        Return If(v Is Nothing OrElse v Is DBNull.Value, "", CStr(v))
+    End Function
 
     ''' <summary>The editor starts with the plain value; the cell is drawn by OnCellPainting.</summary>
     Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex + FixedRows < pRows.Count Then
-            Dim v As Object = pRows(e.RowIndex + FixedRows).GetValue(e.ColumnIndex)
-            e.Value = If(v Is Nothing OrElse v Is DBNull.Value, "", CStr(v))
+            e.Value = CellEditText(pRows(e.RowIndex + FixedRows).GetValue(e.ColumnIndex))
             Dim st As CellStyle = ResolveStyle(e.RowIndex + FixedRows, e.ColumnIndex)
             e.CellStyle.Font = st.pFont
             e.CellStyle.ForeColor = st.pFore.Value
@@ -1064,9 +1069,17 @@ Public Class C1FlexGrid
         MyBase.OnCellParsing(e)
     End Sub
 
+    ''' <summary>The edited text, converted to the cell's type ("" to DBNull); an edit that leaves the
+    ''' text as it was changes nothing (the view pushes every edit it ends).</summary>
     Protected Overrides Sub OnCellValuePushed(ByVal e As DataGridViewCellValueEventArgs)
-        Me(e.RowIndex + FixedRows, e.ColumnIndex) = e.Value
-        pEditPushed = True
+        Dim r As Integer = e.RowIndex + FixedRows
+        If CellEditText(e.Value) <> CellEditText(pRows(r).GetValue(e.ColumnIndex)) Then
+            Dim t As Type = EditType(r, e.ColumnIndex)
+            Dim v As Object = e.Value
+            If t IsNot Nothing AndAlso TryConvert(e.Value, t, v) Then e.Value = v
+            Me(r, e.ColumnIndex) = e.Value
+            pEditPushed = True
+        End If
         MyBase.OnCellValuePushed(e)
     End Sub
 

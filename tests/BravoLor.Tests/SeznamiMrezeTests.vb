@@ -1,5 +1,6 @@
 ' The grid (issue 25) in the jobs that stopped on it: the heating component list, whose bound table
-' is cleared and refilled under its cursor; a picker's list scrolled with the mouse.
+' is cleared and refilled under its cursor; a picker's list scrolled with the mouse; the lighting
+' input grid left with an editor open on an empty cell; a figure typed into the wizard's boiler.
 Public Class SeznamiMrezeTests
 
     ' A second generator beside the first, then one renamed and one deleted: each step reloads the
@@ -14,7 +15,7 @@ Public Class SeznamiMrezeTests
         Using f As New Osnovni, d As New Dialogi(Dialogi.Gumb("Yes"))
             f.Show()
             CType(f.pnlBody.Controls(0), cProjekt).gridProjekti.Select(1, 1)
-            GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lblOgrevanje, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+            SistemiOveTests.Sprozi(f.lblOgrevanje, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             Dim c = f.comOgrevanje
             c.gridSistemi.Select(1, 1)
             c.tabSistem.SelectedTab = c.tpGeneratorji
@@ -65,7 +66,7 @@ Public Class SeznamiMrezeTests
                                        Next
                                        odprt = Not g.IsDisposed AndAlso g.VerticalScrollingOffset > 0
                                        g.Select(g.FindRow("Električna energija", 1, 1, False, False, False), 1)
-                                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+                                       SistemiOveTests.Sprozi(g, "OnClick", EventArgs.Empty)
                                        energent = e.txtEnergent.MyText
                                        e.btnPreklici.PerformClick()
                                    End Sub)
@@ -75,6 +76,80 @@ Public Class SeznamiMrezeTests
         End Using
         Assert.True(odprt)
         Assert.StartsWith("Električna energija", energent)
+    End Sub
+
+    ''' <summary>Types the text into a cell of the grid's value column and ends the edit.</summary>
+    Private Shared Sub Vpisi(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal vrstica As Integer, ByVal besedilo As String)
+        grid.StartEditing(vrstica, 2)
+        grid.EditingControl.Text = besedilo
+        grid.EndEdit()
+    End Sub
+
+    ' A click on the next empty cell opens its editor, and leaving the grid for Potrdi ends that
+    ' edit: the untouched cell stays empty and Potrdi asks for it; an emptied cell is empty too.
+    <Fact>
+    Public Sub LightingSystemIsStoredAfterAnEmptyCellWasOpenedAndLeft()
+        Dim p = SistemiOveTests.NovProjekt()
+        Using f As New Osnovni, d As New Dialogi(Dialogi.Gumb("OK"), Dialogi.Gumb("OK"))
+            Dim r As cRazsvetljava = SistemiOveTests.OdpriSekcijo(f, f.lblRazsvetljava)
+            r.btnNov.PerformClick()
+            Vpisi(r.gridInput, 1, "5")
+            r.gridInput.Select(2, 2)
+            SistemiOveTests.Sprozi(r.gridInput, "OnClick", EventArgs.Empty)
+            SistemiOveTests.Sprozi(r.gridInput, "OnLeave", EventArgs.Empty)
+            r.btnPotrdi.PerformClick()
+            Vpisi(r.gridInput, 2, "2000")
+            Vpisi(r.gridInput, 2, "")
+            r.btnPotrdi.PerformClick()
+            Assert.Equal({"Uporaba prostorov podnevi je obvezno polje.", "Uporaba prostorov podnevi je obvezno polje."}, d.Sporocila)
+            Vpisi(r.gridInput, 2, "2000")
+            Vpisi(r.gridInput, 3, "200")
+            Vpisi(r.gridInput, 4, "1")
+            Vpisi(r.gridInput, 5, "1")
+            r.btnPotrdi.PerformClick()
+            Dim s As New SistemRazsvet(p, CInt(r.gridSistemi(1, 0)))
+            Assert.Equal(5.0, CDbl(s("pSvetilk")))
+            Assert.Equal(2000.0, CDbl(s("tDan")))
+        End Using
+    End Sub
+
+    ' The oil boiler's efficiency typed with a decimal comma and Return (its cell held a whole 0) is
+    ' taken, and the wizard stores it with the generator.
+    <Fact>
+    Public Sub WizardBoilerTakesTheEfficiencyTypedWithReturn()
+        Dim idCona As Integer
+        Dim p = SistemOgrevanjaTests.Projekt(idCona)
+        Using f As New Form, c As New BravoLor.cSistemOgrevanje
+            f.Controls.Add(c)
+            f.Show()
+            c.PrikaziSisteme()
+            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick,
+                Sub()
+                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg1)().ToList()
+                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = 101).PerformClick()
+                        w.btnNaprej.PerformClick()
+                    Next
+                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg2)().ToList()
+                        If w.InputType = 0 Then w.cSistem("idCona") = CStr(idCona)
+                        If w.InputType = 1 Then
+                            Dim g As C1.Win.C1FlexGrid.C1FlexGrid = w.Controls.Find("gridInput", True).Single()
+                            g.StartEditing(3, 2)
+                            g.EditingControl.Text = "0,92"
+                            g.EditingControl.PreProcessMessage(Message.Create(g.EditingControl.Handle, &H100, New IntPtr(CInt(Keys.Enter)), IntPtr.Zero))
+                        End If
+                        w.btnNaprej.PerformClick()
+                    Next
+                End Sub
+            t.Start()
+            c.mnuWizard.PerformClick()
+            t.Stop()
+        End Using
+        Dim sistemi As New BravoLor.SistemiOgrevanja(p)
+        sistemi.Pridobi()
+        Dim s As New BravoLor.SistemOgrevanja(p, CInt(sistemi.Rows(0)("idSistem")))
+        Dim kotel As New BravoLor.GeneratorToplote(s, CInt(s.GT().Rows(0)("idGT")))
+        Assert.Equal(0.92, CDbl(kotel("izk100")))
     End Sub
 
 End Class

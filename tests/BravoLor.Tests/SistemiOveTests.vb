@@ -5,7 +5,7 @@ Imports System.Reflection
 Public Class SistemiOveTests
 
     ''' <summary>A project in Ljubljana with an office zone of 100 m², both saved.</summary>
-    Private Shared Function NovProjekt() As Projekt
+    Friend Shared Function NovProjekt() As Projekt
         TestDb.Create()
         Dim p As New Projekt(True)
         p("Stavba") = "Pisarne"
@@ -22,12 +22,12 @@ Public Class SistemiOveTests
         Return p
     End Function
 
-    Private Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
+    Friend Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(metoda, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ''' <summary>The main window with the test project chosen and the given section opened.</summary>
-    Private Shared Function OdpriSekcijo(ByVal f As Osnovni, ByVal sekcija As cLabel) As Control
+    Friend Shared Function OdpriSekcijo(ByVal f As Osnovni, ByVal sekcija As cLabel) As Control
         f.Show()
         Dim projekti As cProjekt = f.pnlBody.Controls(0)
         projekti.gridProjekti.Select(projekti.gridProjekti.FindRow("Pisarne", 1, 1, False), 1)
