@@ -21,6 +21,8 @@ Public Class C1FlexGrid
     Private pCol As Integer = -1
     Private pRowSel As Integer = -1
     Private pColSel As Integer = -1
+    ' True while the bound table, emptied to be refilled, has not yet given the cursor row back.
+    Private pRefill As Boolean
 
     Private pSource As Object
     Private pView As DataView
@@ -72,6 +74,10 @@ Public Class C1FlexGrid
         BackColor = SystemColors.Window
         MyBase.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         AddHandler VerticalScrollBar.VisibleChanged, Sub() FitLastCol()
+        ' C1's scrollbars leave the focus on the grid (the pickers close on the grid's LostFocus)
+        For Each sb As ScrollBar In {HorizontalScrollBar, VerticalScrollBar}
+            GetType(Control).GetMethod("SetStyle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sb, {ControlStyles.Selectable, False})
+        Next
         ' A new grid has 50 rows and 10 columns, one of each fixed, until the designer's settings
         ' replace them (designers write only the counts that differ; cMEI writes to row 1, column 6
         ' of a grid whose ColumnInfo comes later).
@@ -450,9 +456,13 @@ Public Class C1FlexGrid
         If pSyncing = 0 AndAlso e.Column.Index < pCols.Count Then pCols(e.Column.Index).pWidth = e.Column.Width
     End Sub
 
+    ''' <summary>The area below the rows keeps the EmptyArea style's colour: a Transparent BackColor
+    ''' (raised again when the parent's colour changes) would leave the rows of a longer former list
+    ''' standing there.</summary>
     Protected Overrides Sub OnBackColorChanged(ByVal e As EventArgs)
         MyBase.OnBackColorChanged(e)
-        BackgroundColor = BackColor
+        Dim empty As CellStyle = pStyles.Find("EmptyArea")
+        BackgroundColor = If(empty IsNot Nothing AndAlso empty.pBack.HasValue, empty.pBack.Value, BackColor)
     End Sub
 
     ''' <summary>The top of the header band (inside the border).</summary>
@@ -633,6 +643,7 @@ Public Class C1FlexGrid
                 RebuildRows()
             Case Else
                 RebuildRows()
+                If e.ListChangedType = ListChangedType.Reset AndAlso pView.Count = 0 AndAlso pRow >= FixedRows Then pRefill = True
         End Select
         ClampCursor()
     End Sub
@@ -642,6 +653,7 @@ Public Class C1FlexGrid
     ''' <summary>The cursor row, or -1.</summary>
     Public ReadOnly Property Row() As Integer
         Get
+            EndRefill()
             Return pRow
         End Get
     End Property
@@ -655,6 +667,7 @@ Public Class C1FlexGrid
     ''' <summary>The selected row (the end of the selection), or -1 when nothing is selected.</summary>
     Public ReadOnly Property RowSel() As Integer
         Get
+            EndRefill()
             Return pRowSel
         End Get
     End Property
@@ -671,6 +684,7 @@ Public Class C1FlexGrid
     End Sub
 
     Private Sub SetSelection(ByVal row As Integer, ByVal col As Integer, ByVal rowSel As Integer, ByVal colSel As Integer, ByVal syncView As Boolean)
+        pRefill = False
         If syncView Then SyncCurrentCell(row, col)
         If row = pRow AndAlso col = pCol AndAlso rowSel = pRowSel AndAlso colSel = pColSel Then Return
         Dim old As New CellRange(Me, pRow, pCol, pRowSel, pColSel)
@@ -701,11 +715,20 @@ Public Class C1FlexGrid
         End Try
     End Sub
 
+    ''' <summary>A table cleared and refilled (a reload) keeps the cursor row, with no AfterSelChange for
+    ''' the passing empty state; a refill that stops short of it moves the cursor when next read.</summary>
     Private Sub ClampCursor()
         Dim last As Integer = pRows.Count - 1
+        If pRefill AndAlso pRow > last Then Return
         Dim r As Integer = If(pRow > last, If(last >= FixedRows, last, -1), pRow)
         Dim rs As Integer = If(pRowSel > last, r, pRowSel)
         SetSelection(r, pCol, rs, pColSel, True)
+    End Sub
+
+    Private Sub EndRefill()
+        If Not pRefill OrElse pRow < pRows.Count Then Return
+        pRefill = False
+        ClampCursor()
     End Sub
 
     ''' <summary>Every move of the view's current cell passes here; the user's moves can be cancelled.</summary>
@@ -1003,17 +1026,22 @@ Public Class C1FlexGrid
         MyBase.OnCellBeginEdit(e)
     End Sub
 
+    ''' <summary>The view holds each cell's text: it parses an edit with the converter of the value it
+    ''' holds, which takes neither "0,92" for an Int32 nor "" for a number; OnCellValuePushed converts.</summary>
     Protected Overrides Sub OnCellValueNeeded(ByVal e As DataGridViewCellValueEventArgs)
         ' (the view may ask while its row count is being brought in line)
-        If e.RowIndex + FixedRows < pRows.Count Then e.Value = pRows(e.RowIndex + FixedRows).GetValue(e.ColumnIndex)
+        If e.RowIndex + FixedRows < pRows.Count Then e.Value = CellEditText(pRows(e.RowIndex + FixedRows).GetValue(e.ColumnIndex))
         MyBase.OnCellValueNeeded(e)
     End Sub
+
+    Private Shared Function CellEditText(ByVal v As Object) As String
+        Return If(v Is Nothing OrElse v Is DBNull.Value, "", CStr(v))
+    End Function
 
     ''' <summary>The editor starts with the plain value; the cell is drawn by OnCellPainting.</summary>
     Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso e.RowIndex + FixedRows < pRows.Count Then
-            Dim v As Object = pRows(e.RowIndex + FixedRows).GetValue(e.ColumnIndex)
-            e.Value = If(v Is Nothing OrElse v Is DBNull.Value, "", CStr(v))
+            e.Value = CellEditText(pRows(e.RowIndex + FixedRows).GetValue(e.ColumnIndex))
             Dim st As CellStyle = ResolveStyle(e.RowIndex + FixedRows, e.ColumnIndex)
             e.CellStyle.Font = st.pFont
             e.CellStyle.ForeColor = st.pFore.Value
@@ -1041,9 +1069,17 @@ Public Class C1FlexGrid
         MyBase.OnCellParsing(e)
     End Sub
 
+    ''' <summary>The edited text, converted to the cell's type ("" to DBNull); an edit that leaves the
+    ''' text as it was changes nothing (the view pushes every edit it ends).</summary>
     Protected Overrides Sub OnCellValuePushed(ByVal e As DataGridViewCellValueEventArgs)
-        Me(e.RowIndex + FixedRows, e.ColumnIndex) = e.Value
-        pEditPushed = True
+        Dim r As Integer = e.RowIndex + FixedRows
+        If CellEditText(e.Value) <> CellEditText(pRows(r).GetValue(e.ColumnIndex)) Then
+            Dim t As Type = EditType(r, e.ColumnIndex)
+            Dim v As Object = e.Value
+            If t IsNot Nothing AndAlso TryConvert(e.Value, t, v) Then e.Value = v
+            Me(r, e.ColumnIndex) = e.Value
+            pEditPushed = True
+        End If
         MyBase.OnCellValuePushed(e)
     End Sub
 
