@@ -219,10 +219,13 @@ Friend Class PageLayout
     End Function
 #End Region
 
-    ''' <summary>Draws one page, in points from its top left corner, shifted by the printer's hard margins (points).</summary>
-    Public Sub Draw(ByVal g As Graphics, ByVal index As Integer, ByVal hardX As Single, ByVal hardY As Single)
-        g.PageUnit = GraphicsUnit.Pixel
-        g.ScaleTransform(g.DpiX / 72, g.DpiY / 72)
+    ''' <summary>Draws one page, in points from its top left corner, shifted by the printer's hard margins (points).
+    ''' libgdiplus draws text through the world transform alone, in the surface's own units: a bitmap's pixels,
+    ''' the printer's (PostScript) points; Mono hands each printed page the same Graphics.</summary>
+    Public Sub Draw(ByVal g As Graphics, ByVal index As Integer, ByVal hardX As Single, ByVal hardY As Single, Optional ByVal printer As Boolean = False)
+        g.ResetTransform()
+        g.PageUnit = If(printer, GraphicsUnit.Point, GraphicsUnit.Pixel)
+        If Not printer Then g.ScaleTransform(g.DpiX / 72, g.DpiY / 72)
         g.TranslateTransform(-hardX, -hardY)
         For Each op As DrawOp In Pages(index)
             Select Case op.Kind

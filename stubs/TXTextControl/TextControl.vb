@@ -175,7 +175,7 @@ Public Class TextControl
                                             page = 0
                                         End Sub
         AddHandler document.PrintPage, Sub(s, e)
-                                           layout.Draw(e.Graphics, page, e.PageSettings.HardMarginX * 0.72F, e.PageSettings.HardMarginY * 0.72F)
+                                           layout.Draw(e.Graphics, page, e.PageSettings.HardMarginX * 0.72F, e.PageSettings.HardMarginY * 0.72F, True)
                                            page += 1
                                            e.HasMorePages = page < layout.Pages.Count
                                        End Sub

@@ -66,6 +66,26 @@ Public Class IzpisTests
         Assert.Equal(Now.ToString("dd.MM.yyyy"), kraj.Datum)
     End Sub
 
+    ''' <summary>"Natisni" prints to the default printer, cups-pdf (README), which writes the PDF into its folder for the user.</summary>
+    <Fact>
+    Public Sub StatementPrintsToThePrinter()
+        IzkazStavbeTests.NovProjekt(20)
+        Dim izkaz As New IzkazStavbe()
+        Dim panel As New cIzkazStavbe()
+        Dim f = Odpri(Of frmPrintIzkazStavbe)(panel, panel.btnIzkaz)
+        Dim mapa = Path.Combine("/var/spool/cups-pdf", Environment.UserName)
+        Dim prej = If(Directory.Exists(mapa), Directory.GetFiles(mapa, "*.pdf"), {})
+        Klik(f.tbarPobude, f.btn_print)
+        Dim besedilo = ""
+        For i = 1 To 120
+            Dim nove = If(Directory.Exists(mapa), Directory.GetFiles(mapa, "*.pdf").Except(prej).ToArray(), {})
+            If nove.Length > 0 Then besedilo = Poppler("pdftotext", """" & nove(0) & """ -")
+            If besedilo.Contains(Format(izkaz.Qp, "#0")) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        VsebujeVse({besedilo}, "Hiša", Format(izkaz.Ht, "#0.000"), Format(izkaz.Qp, "#0"), Format(izkaz.CO2, "#0"))
+    End Sub
+
     ''' <summary>The statement keeps the QNH rows of the building's use and empties the others.</summary>
     <Theory>
     <InlineData(1, 309, 313)>
