@@ -171,7 +171,7 @@ Public Class AnalizaConaTests
     Public Sub TheZoneAndBuildingAnalysesShowTheNeedsAndPrintThem()
         Dim p = NovProjekt()
         Dim z = Analizi(p, NovaCona(p, 10, 10))
-        Dim klik = Sub(l As cLabel) l.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Dim klik = Sub(l As cLabel) Sprozi(l, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
         Using f As New Osnovni
             f.Show()
             Dim cp As cProjekt = f.pnlBody.Controls(0)

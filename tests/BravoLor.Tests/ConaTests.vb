@@ -36,14 +36,14 @@ Public Class ConaTests
         f.Show()
         Dim cp As cProjekt = f.pnlBody.Controls(0)
         cp.gridProjekti.Select(cp.gridProjekti.FindRow("Hiša", 1, 1, False), 1)
-        f.lblCona.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lblCona, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Sprozi(f.lblCona, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
         Return f.pnlBody.Controls(0)
     End Function
 
     ''' <summary>Picks the row with this text in column stolpec of a picker's grid, as a click does.</summary>
     Private Shared Sub Izberi(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal besedilo As String, ByVal stolpec As Integer)
         grid.Select(grid.FindRow(besedilo, 0, stolpec, False), 1)
-        ProjektTests.Sprozi(grid, "OnClick")
+        Sprozi(grid, "OnClick")
     End Sub
 
     Private Shared Function Shranjena(ByVal c As cCona) As Cona
@@ -148,9 +148,9 @@ Public Class ConaTests
                                        Dim k = CType(o, CalcPomoc)
                                        k.txtDanUr.MyText = "16"
                                        k.txtDanTemp.MyText = "22"
-                                       ProjektTests.Sprozi(k.txtDanTemp, "OnLeave")
+                                       Sprozi(k.txtDanTemp, "OnLeave")
                                        k.txtNocTemp.MyText = "19"
-                                       ProjektTests.Sprozi(k.txtNocTemp, "OnLeave")
+                                       Sprozi(k.txtNocTemp, "OnLeave")
                                        k.bntOK.PerformClick()
                                    End Sub)
                 c.calcTemp.PerformClick()
@@ -177,9 +177,9 @@ Public Class ConaTests
             Using d As New Dialogi(Sub(o)
                                        Dim k = CType(o, CalcPomoc)
                                        k.txtDanTemp.MyText = "6"
-                                       ProjektTests.Sprozi(k.txtDanTemp, "OnLeave")
+                                       Sprozi(k.txtDanTemp, "OnLeave")
                                        k.txtNocTemp.MyText = "1"
-                                       ProjektTests.Sprozi(k.txtNocTemp, "OnLeave")
+                                       Sprozi(k.txtNocTemp, "OnLeave")
                                        k.bntOK.PerformClick()
                                    End Sub)
                 c.calcViri.PerformClick()
@@ -225,7 +225,7 @@ Public Class ConaTests
                                        k.txtDanUr.MyText = "16"
                                        k.txtDanTemp.MyText = "1"
                                        k.txtNocTemp.MyText = "0"
-                                       ProjektTests.Sprozi(k.txtNocTemp, "OnLeave")
+                                       Sprozi(k.txtNocTemp, "OnLeave")
                                        k.bntOK.PerformClick()
                                    End Sub)
                 c.pickIzmenjavaP.PerformClick()
@@ -286,7 +286,7 @@ Public Class ConaTests
             c.pickTesnost.PerformClick()
             Dim g = Application.OpenForms.OfType(Of pickTesnost)().Single().Grid
             g.Select(g.Rows.Fixed, 1)
-            ProjektTests.Sprozi(g, "OnClick")
+            Sprozi(g, "OnClick")
             c.pickCona.PerformClick()
             Izberi(Application.OpenForms.OfType(Of pickCone)().Single().Grid, "Pritličje", 1)
             c.btnPotrdi.PerformClick()

@@ -5,7 +5,7 @@
 Public Class GridTests
 
     ''' <summary>Types text into a cell's editor and ends the edit, as a user would.</summary>
-    Private Shared Function TypeInto(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer, ByVal col As Integer, ByVal text As String) As Boolean
+    Friend Shared Function TypeInto(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer, ByVal col As Integer, ByVal text As String) As Boolean
         grid.StartEditing(row, col)
         grid.EditingControl.Text = text
         Return grid.EndEdit()
@@ -92,7 +92,7 @@ Public Class GridTests
 
     Private Shared Sub DvojniKlik(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal vrstica As Integer)
         grid.Select(vrstica, 1)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+        Sprozi(grid, "OnDoubleClick")
     End Sub
 
     ' Select raises AfterSelChange: the window list loads the chosen row's window and shows its

@@ -2,10 +2,6 @@
 ' analysis and its prints (jobs 31-33, 39), through the controls Osnovni shows.
 Public Class KonstrukcijaTlaTests
 
-    Private Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(metoda, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     ''' <summary>Osnovni on a new project with one zone, chosen, showing the section of the label.</summary>
     Private Shared Function Odpri(ByVal sekcija As String) As Osnovni
         TestDb.Create()

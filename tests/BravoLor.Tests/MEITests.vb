@@ -7,7 +7,7 @@ Public Class MEITests
         CType(gumb, Syncfusion.Windows.Forms.ButtonAdv).PerformClick()
         Dim pick = Application.OpenForms.OfType(Of pickEnergent)().Single()
         pick.Grid.Select(pick.Grid.FindRow(CStr(CInt(energent)), 0, 0, False, True, False), 1)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pick.Grid, {EventArgs.Empty})
+        Sprozi(pick.Grid, "OnClick")
     End Sub
 
     ''' <summary>A new certificate "Šola" filled in on the Projekt tab and confirmed.</summary>

@@ -26,11 +26,6 @@ Public Class OsnovniTests
         Return p
     End Function
 
-    ''' <summary>Raises a protected On… method of a control, as a user's click does.</summary>
-    Private Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(metoda, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     Private Shared Sub Klik(ByVal postavka As cLabel)
         Sprozi(postavka, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub

@@ -33,10 +33,6 @@ Public Class OvojTests
         Return f.pnlBody.Controls(0)
     End Function
 
-    Private Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(metoda, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     ''' <summary>The one picker of that type the section opened.</summary>
     Private Shared Function Izbira(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Single()

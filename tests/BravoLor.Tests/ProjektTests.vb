@@ -24,11 +24,6 @@ Public Class ProjektTests
         cp.gridProjekti.Select(cp.gridProjekti.FindRow(ime, 1, 1, False), 1)
     End Sub
 
-    ''' <summary>Raises a protected On… method of a control, as a user's click or leaving a box does.</summary>
-    Friend Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String)
-        GetType(Control).GetMethod(metoda, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>The names of the project's zones.</summary>
     Private Shared Function ImenaCon(ByVal id As Integer) As String()
         Dim c As New cone(New Projekt(id))

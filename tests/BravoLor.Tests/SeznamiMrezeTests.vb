@@ -15,7 +15,7 @@ Public Class SeznamiMrezeTests
         Using f As New Osnovni, d As New Dialogi(Dialogi.Gumb("Yes"))
             f.Show()
             CType(f.pnlBody.Controls(0), cProjekt).gridProjekti.Select(1, 1)
-            SistemiOveTests.Sprozi(f.lblOgrevanje, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            Sprozi(f.lblOgrevanje, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             Dim c = f.comOgrevanje
             c.gridSistemi.Select(1, 1)
             c.tabSistem.SelectedTab = c.tpGeneratorji
@@ -66,7 +66,7 @@ Public Class SeznamiMrezeTests
                                        Next
                                        odprt = Not g.IsDisposed AndAlso g.VerticalScrollingOffset > 0
                                        g.Select(g.FindRow("Električna energija", 1, 1, False, False, False), 1)
-                                       SistemiOveTests.Sprozi(g, "OnClick", EventArgs.Empty)
+                                       Sprozi(g, "OnClick", EventArgs.Empty)
                                        energent = e.txtEnergent.MyText
                                        e.btnPreklici.PerformClick()
                                    End Sub)
@@ -78,13 +78,6 @@ Public Class SeznamiMrezeTests
         Assert.StartsWith("Električna energija", energent)
     End Sub
 
-    ''' <summary>Types the text into a cell of the grid's value column and ends the edit.</summary>
-    Private Shared Sub Vpisi(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal vrstica As Integer, ByVal besedilo As String)
-        grid.StartEditing(vrstica, 2)
-        grid.EditingControl.Text = besedilo
-        grid.EndEdit()
-    End Sub
-
     ' A click on the next empty cell opens its editor, and leaving the grid for Potrdi ends that
     ' edit: the untouched cell stays empty and Potrdi asks for it; an emptied cell is empty too.
     <Fact>
@@ -93,19 +86,19 @@ Public Class SeznamiMrezeTests
         Using f As New Osnovni, d As New Dialogi(Dialogi.Gumb("OK"), Dialogi.Gumb("OK"))
             Dim r As cRazsvetljava = SistemiOveTests.OdpriSekcijo(f, f.lblRazsvetljava)
             r.btnNov.PerformClick()
-            Vpisi(r.gridInput, 1, "5")
+            GridTests.TypeInto(r.gridInput, 1, 2, "5")
             r.gridInput.Select(2, 2)
-            SistemiOveTests.Sprozi(r.gridInput, "OnClick", EventArgs.Empty)
-            SistemiOveTests.Sprozi(r.gridInput, "OnLeave", EventArgs.Empty)
+            Sprozi(r.gridInput, "OnClick", EventArgs.Empty)
+            Sprozi(r.gridInput, "OnLeave", EventArgs.Empty)
             r.btnPotrdi.PerformClick()
-            Vpisi(r.gridInput, 2, "2000")
-            Vpisi(r.gridInput, 2, "")
+            GridTests.TypeInto(r.gridInput, 2, 2, "2000")
+            GridTests.TypeInto(r.gridInput, 2, 2, "")
             r.btnPotrdi.PerformClick()
             Assert.Equal({"Uporaba prostorov podnevi je obvezno polje.", "Uporaba prostorov podnevi je obvezno polje."}, d.Sporocila)
-            Vpisi(r.gridInput, 2, "2000")
-            Vpisi(r.gridInput, 3, "200")
-            Vpisi(r.gridInput, 4, "1")
-            Vpisi(r.gridInput, 5, "1")
+            GridTests.TypeInto(r.gridInput, 2, 2, "2000")
+            GridTests.TypeInto(r.gridInput, 3, 2, "200")
+            GridTests.TypeInto(r.gridInput, 4, 2, "1")
+            GridTests.TypeInto(r.gridInput, 5, 2, "1")
             r.btnPotrdi.PerformClick()
             Dim s As New SistemRazsvet(p, CInt(r.gridSistemi(1, 0)))
             Assert.Equal(5.0, CDbl(s("pSvetilk")))

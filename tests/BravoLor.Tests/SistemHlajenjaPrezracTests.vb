@@ -230,11 +230,6 @@ Public Class SistemHlajenjaPrezracTests
     ' Through the program's windows: the sections as the main window opens them, the pick lists
     ' clicked as a user clicks them.
 
-    ''' <summary>Raises a protected On… method of a control, as a user's click does.</summary>
-    Private Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(metoda, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     ''' <summary>The main window with the test project chosen and the given section opened.</summary>
     Private Shared Function OdpriSekcijo(ByVal f As Osnovni, ByVal sekcija As cLabel) As Control
         f.Show()

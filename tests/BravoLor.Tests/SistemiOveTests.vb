@@ -22,10 +22,6 @@ Public Class SistemiOveTests
         Return p
     End Function
 
-    Friend Shared Sub Sprozi(ByVal c As Control, ByVal metoda As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(metoda, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     ''' <summary>The main window with the test project chosen and the given section opened.</summary>
     Friend Shared Function OdpriSekcijo(ByVal f As Osnovni, ByVal sekcija As cLabel) As Control
         f.Show()
