@@ -1061,14 +1061,6 @@ Public Class C1FlexGrid
         MyBase.OnCellValidating(e)
     End Sub
 
-    Protected Overrides Sub OnCellParsing(ByVal e As DataGridViewCellParsingEventArgs)
-        Dim t As Type = EditType(e.RowIndex + FixedRows, e.ColumnIndex)
-        Dim v As Object = e.Value
-        If t IsNot Nothing AndAlso TryConvert(e.Value, t, v) Then e.Value = v
-        e.ParsingApplied = True
-        MyBase.OnCellParsing(e)
-    End Sub
-
     ''' <summary>The edited text, converted to the cell's type ("" to DBNull); an edit that leaves the
     ''' text as it was changes nothing (the view pushes every edit it ends).</summary>
     Protected Overrides Sub OnCellValuePushed(ByVal e As DataGridViewCellValueEventArgs)
