@@ -230,17 +230,8 @@ Public Class SistemHlajenjaPrezracTests
     ' Through the program's windows: the sections as the main window opens them, the pick lists
     ' clicked as a user clicks them.
 
-    ''' <summary>The main window with the test project chosen and the given section opened.</summary>
-    Private Shared Function OdpriSekcijo(ByVal f As Osnovni, ByVal sekcija As cLabel) As Control
-        f.Show()
-        Dim projekti As cProjekt = f.pnlBody.Controls(0)
-        projekti.gridProjekti.Select(projekti.gridProjekti.FindRow("Test", 1, 1, False), 1)
-        Sprozi(sekcija, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-        Return f.pnlBody.Controls(0)
-    End Function
-
     ''' <summary>Ticks the first zone in the zone list the button opens and confirms.</summary>
-    Private Shared Sub IzberiCono(ByVal gumb As Button)
+    Friend Shared Sub IzberiCono(ByVal gumb As Button)
         gumb.PerformClick()
         Dim pick = Application.OpenForms.OfType(Of pickConeMulti)().Single()
         pick.clbCone.SetItemChecked(0, True)
@@ -261,7 +252,7 @@ Public Class SistemHlajenjaPrezracTests
     Public Sub CoolingSystemIsEnteredByHandAndAnalysed()
         NovaCona()
         Using f As New Osnovni
-            Dim s As cSistemHla = OdpriSekcijo(f, f.lblHlajenje)
+            Dim s As cSistemHla = SistemiOveTests.OdpriSekcijo(f, f.lblHlajenje, "Test")
             s.mnuRocni.PerformClick()
             Dim h As cHlaOnly = s.pnlForm.Controls(0)
             h.txtNaziv.MyText = "Split"
@@ -293,7 +284,7 @@ Public Class SistemHlajenjaPrezracTests
     Public Sub CoolingWizardMakesASystemOfTheChosenType()
         NovaCona()
         Using f As New Osnovni
-            Dim s As cSistemHla = OdpriSekcijo(f, f.lblHlajenje)
+            Dim s As cSistemHla = SistemiOveTests.OdpriSekcijo(f, f.lblHlajenje, "Test")
             ' the wizard's two dialogs are modal: the user's clicks come from a timer
             Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
             AddHandler t.Tick,
@@ -322,7 +313,7 @@ Public Class SistemHlajenjaPrezracTests
     Public Sub VentilationSystemIsAddedToTheZoneAndAnalysed()
         NovaCona()
         Using f As New Osnovni
-            Dim s As cSistemPrezrac = OdpriSekcijo(f, f.lblPrezracevanje)
+            Dim s As cSistemPrezrac = SistemiOveTests.OdpriSekcijo(f, f.lblPrezracevanje, "Test")
             s.btnNov.PerformClick()
             Dim v As cPrezracOnly = s.pnlForm.Controls(0)
             v.txtNaziv.MyText = "Rekuperator"

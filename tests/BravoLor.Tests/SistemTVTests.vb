@@ -232,10 +232,7 @@ Public Class SistemTVTests
                     For Each w In Application.OpenForms.OfType(Of wizTV2)().ToList()
                         ' the zone, ticked in the list its button opens
                         For Each sc In w.pnlVsebina.Controls.OfType(Of cTVOnly)()
-                            sc.pickCona.PerformClick()
-                            Dim pick = Application.OpenForms.OfType(Of pickConeMulti)().Single()
-                            pick.clbCone.SetItemChecked(0, True)
-                            pick.btnPotrdi.PerformClick()
+                            SistemHlajenjaPrezracTests.IzberiCono(sc.pickCona)
                         Next
                         ' the distribution with circulation, at its defaults
                         For Each r In w.pnlVsebina.Controls.OfType(Of cRSTVOnly)()

@@ -22,11 +22,11 @@ Public Class SistemiOveTests
         Return p
     End Function
 
-    ''' <summary>The main window with the test project chosen and the given section opened.</summary>
-    Friend Shared Function OdpriSekcijo(ByVal f As Osnovni, ByVal sekcija As cLabel) As Control
+    ''' <summary>The main window with the test project (by its building's name) chosen and the given section opened.</summary>
+    Friend Shared Function OdpriSekcijo(ByVal f As Osnovni, ByVal sekcija As cLabel, Optional ByVal stavba As String = "Pisarne") As Control
         f.Show()
         Dim projekti As cProjekt = f.pnlBody.Controls(0)
-        projekti.gridProjekti.Select(projekti.gridProjekti.FindRow("Pisarne", 1, 1, False), 1)
+        projekti.gridProjekti.Select(projekti.gridProjekti.FindRow(stavba, 1, 1, False), 1)
         Sprozi(sekcija, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
         Return f.pnlBody.Controls(0)
     End Function
@@ -42,9 +42,7 @@ Public Class SistemiOveTests
     End Sub
 
     Private Shared Sub Vpisi(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal vrstica As Integer, ByVal vrednost As Double)
-        grid.StartEditing(vrstica, 2)
-        grid.EditingControl.Text = CStr(vrednost)
-        grid.EndEdit()
+        GridTests.TypeInto(grid, vrstica, 2, CStr(vrednost))
     End Sub
 
     ''' <summary>Runs dejanje, answers the message box it shows with odgovor and gives its text.</summary>
@@ -172,10 +170,7 @@ Public Class SistemiOveTests
             m.btnNov.PerformClick()
             Dim v As cPrezracOnly = m.pnlForm.Controls(0)
             v.txtNaziv.MyText = "Odvod"
-            v.pickCona.PerformClick()
-            Dim cone = Application.OpenForms.OfType(Of pickConeMulti)().Single()
-            cone.clbCone.SetItemChecked(0, True)
-            cone.btnPotrdi.PerformClick()
+            SistemHlajenjaPrezracTests.IzberiCono(v.pickCona)
             Izberi(v.pickVrsta, "0")
             Vpisi(v.gridInput, 1, 300)
             Vpisi(v.gridInput, 2, 50)
