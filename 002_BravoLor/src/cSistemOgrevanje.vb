@@ -810,6 +810,18 @@ Public Class cSistemOgrevanje
                     cSistem.RSVse(False).Rows.Remove(sRow)
                     gridPovezani.Select(-1, 1, True)
                 End If
+            Case ePovezan.O
+                If MsgBox("Brisali boste izbrano ogrevalo. Nadaljujem?", MsgBoxStyle.YesNo, "Brisanje") = MsgBoxResult.Yes Then
+                    Try
+                        cO.Brisi()
+                    Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Napaka")
+                        Exit Sub
+                    End Try
+                    sRow = cSistem.Ogrevala(False).Rows.Find(Me.gridPovezani.Rows.Item(gridPovezani.RowSel).Item(0))
+                    cSistem.Ogrevala(False).Rows.Remove(sRow)
+                    gridPovezani.Select(-1, 1, True)
+                End If
             Case ePovezan.HT
                 If MsgBox("Brisali boste izbrani hranilnik toplote. Nadaljujem?", MsgBoxStyle.YesNo, "Brisanje") = MsgBoxResult.Yes Then
                     Try

@@ -43,6 +43,28 @@ Public Class SeznamiMrezeTests
         Assert.Equal({"G1b"}, gt.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Naziv"))))
     End Sub
 
+    ' Briši on the emitters tab asks, then deletes the chosen emitter from the list and the database.
+    <Fact>
+    Public Sub HeatingComponentListDeletesEmitters()
+        Dim idCona As Integer
+        Dim p = SistemOgrevanjaTests.Projekt(idCona)
+        Dim s = SistemOgrevanjaTests.Sistem(p, idCona, SistemOgrevanjaTests.Kotel(0.9))
+        Dim o As New BravoLor.Ogrevalo(s, True)
+        o("naziv") = "O2"
+        o.Shrani()
+        Using f As New Osnovni, d As New Dialogi(Dialogi.Gumb("Yes"))
+            Dim c As cSistemOgrevanje = SistemiOveTests.OdpriSekcijo(f, f.lblOgrevanje, "Predloge konstrukcij")
+            c.gridSistemi.Select(1, 1)
+            c.tabSistem.SelectedTab = c.tpOgrevala
+            c.gridPovezani.Select(1, 1)
+            c.btnBrisiPovezani.PerformClick()
+            Assert.Equal({"Brisali boste izbrano ogrevalo. Nadaljujem?"}, d.Sporocila)
+            Assert.Equal(2, c.gridPovezani.Rows.Count)
+        End Using
+        Dim og = New BravoLor.SistemOgrevanja(p, s.Id).Ogrevala()
+        Assert.Equal({"O2"}, og.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Naziv"))))
+    End Sub
+
     ' A click on the carrier picker's scrollbar leaves the list its focus (the picker closes when the
     ' list loses it), so a carrier below the fold is chosen after scrolling.
     <Fact>
