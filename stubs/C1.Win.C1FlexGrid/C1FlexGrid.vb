@@ -1061,14 +1061,16 @@ Public Class C1FlexGrid
         MyBase.OnCellValidating(e)
     End Sub
 
-    ''' <summary>The edited text, converted to the cell's type ("" to DBNull); an edit that leaves the
-    ''' text as it was changes nothing (the view pushes every edit it ends).</summary>
+    ''' <summary>The edited text, converted to the cell's type ("" to DBNull, but to Nothing in a column
+    ''' typed by its own DataType, which a bound row stores as DBNull); an edit that leaves the text as
+    ''' it was changes nothing (the view pushes every edit it ends).</summary>
     Protected Overrides Sub OnCellValuePushed(ByVal e As DataGridViewCellValueEventArgs)
         Dim r As Integer = e.RowIndex + FixedRows
         If CellEditText(e.Value) <> CellEditText(pRows(r).GetValue(e.ColumnIndex)) Then
             Dim t As Type = EditType(r, e.ColumnIndex)
             Dim v As Object = e.Value
             If t IsNot Nothing AndAlso TryConvert(e.Value, t, v) Then e.Value = v
+            If e.Value Is DBNull.Value AndAlso pCols(e.ColumnIndex).pOwn.pDataType IsNot Nothing Then e.Value = Nothing
             Me(r, e.ColumnIndex) = e.Value
             pEditPushed = True
         End If

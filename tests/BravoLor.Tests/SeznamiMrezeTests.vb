@@ -1,6 +1,7 @@
 ' The grid (issue 25) in the jobs that stopped on it: the heating component list, whose bound table
 ' is cleared and refilled under its cursor; a picker's list scrolled with the mouse; the lighting
-' input grid left with an editor open on an empty cell; a figure typed into the wizard's boiler.
+' input grid left with an editor open on an empty cell; the heating system's hot-water figure
+' emptied again; a figure typed into the wizard's boiler.
 Public Class SeznamiMrezeTests
 
     ' A second generator beside the first, then one renamed and one deleted: each step reloads the
@@ -104,6 +105,26 @@ Public Class SeznamiMrezeTests
             Assert.Equal(5.0, CDbl(s("pSvetilk")))
             Assert.Equal(2000.0, CDbl(s("tDan")))
         End Using
+    End Sub
+
+    ' A figure typed into the heating system's hot water and then emptied again: the program stays
+    ' open and the figure typed first is stored.
+    <Fact>
+    Public Sub HeatingHotWaterKeepsItsFigureWhenTheCellIsEmptied()
+        Dim idCona As Integer
+        Dim p = SistemOgrevanjaTests.Projekt(idCona)
+        Dim s = SistemOgrevanjaTests.Sistem(p, idCona, SistemOgrevanjaTests.Kotel(0.9))
+        Using f As New Osnovni
+            Dim c As BravoLor.cSistemOgrevanje = SistemiOveTests.OdpriSekcijo(f, f.lblOgrevanje, "Predloge konstrukcij")
+            c.gridSistemi.Select(1, 1)
+            c.btnUredi.PerformClick()
+            Dim o = c.tpsistem.Controls.OfType(Of BravoLor.cSistemOnly)().Single()
+            o.rbTVDa.Checked = True
+            GridTests.TypeInto(o.gridInput, 1, 3, "20")
+            GridTests.TypeInto(o.gridInput, 1, 3, "")
+            c.btnPotrdi.PerformClick()
+        End Using
+        Assert.Equal(20.0, CDbl(New BravoLor.SistemOgrevanja(p, s.Id).SistemCone.Rows(0)("toplota")))
     End Sub
 
     ' The oil boiler's efficiency typed with a decimal comma and Return (its cell held a whole 0) is
