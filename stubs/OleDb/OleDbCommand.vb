@@ -131,7 +131,7 @@ Namespace Global.System.Data.OleDb
         Friend ReadOnly Seznam As New List(Of OleDbParameter)
 
         Public Function Add(ByVal parameterName As String, ByVal oleDbType As OleDbType) As OleDbParameter
-            Dim p As New OleDbParameter(oleDbType)
+            Dim p As New OleDbParameter(parameterName, oleDbType)
             Seznam.Add(p)
             Return p
         End Function
@@ -153,16 +153,20 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbParameter
         Public Property Value As Object
+        Private ReadOnly pIme As String
         Private ReadOnly pTip As OleDbType
 
-        Friend Sub New(ByVal tip As OleDbType)
+        Friend Sub New(ByVal ime As String, ByVal tip As OleDbType)
+            pIme = ime
             pTip = tip
         End Sub
 
         ''' <summary>The value converted to the parameter's type, as Jet took it (a Boolean from -1,
-        ''' an Integer from a Double, text from a number); Nothing and DBNull give NULL.</summary>
+        ''' an Integer from a Double, text from a number); DBNull gives NULL. A value of Nothing is no
+        ''' value at all, and Jet refuses the command.</summary>
         Friend Function Vezava() As Object
-            If Value Is Nothing OrElse IsDBNull(Value) Then Return DBNull.Value
+            If Value Is Nothing Then Throw New InvalidOperationException("Parameter " & pIme & " has no value: Nothing is no value, DBNull.Value is the null value.")
+            If IsDBNull(Value) Then Return DBNull.Value
             Select Case pTip
                 Case OleDbType.Boolean : Return CBool(Value)
                 Case OleDbType.UnsignedTinyInt : Return CByte(Value)
