@@ -8,6 +8,7 @@ Public Class SistemTVTests
     Private Shared Function NovSistem(ByRef p As Projekt, ByRef idCona As Integer) As SistemTV
         TestDb.Create()
         p = New Projekt(True)
+        p("Stavba") = "Hiša"
         ' a place, as the project editor demands: heating reads its climate
         p("LokacijaX") = 462000
         p("LokacijaY") = 101000
@@ -208,6 +209,31 @@ Public Class SistemTVTests
             ' A month either has heating and takes the whole of it, or takes none.
             If CDbl(vzeto(m)) <> 0 Then Assert.Equal(CDbl(tv(m)), CDbl(vzeto(m)), 6)
         Next
+    End Sub
+
+    ' The tank's volume emptied on the section's own tank tab: Potrdi shows the save's "Napaka" and
+    ' the stored 200 l stay; a figure typed afterwards is stored.
+    <Fact>
+    Public Sub TankTabKeepsTheStoredVolumeWhenItsCellIsEmptied()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        NovHranilnik(s, NovKotel(s, "1"), 1.5, 1)
+        Dim volumen = Function() CDbl(New HranilnikToploteTV(s, CInt(s.HT().Rows(0)("idHTV"))).Item("volAku"))
+        Using f As New Osnovni, d As New Dialogi(Dialogi.Gumb("OK"))
+            Dim c As cSistemTV = SistemiOveTests.OdpriSekcijo(f, f.lblToplaVoda, "Hiša")
+            c.gridSistemi.Select(1, 1)
+            c.tabSistem.SelectedTab = c.tpHranilniki
+            c.gridPovezani.Select(1, 1)
+            c.btnUrediPovezani.PerformClick()
+            Dim h = c.tpHranilniki.Controls.OfType(Of cHTVOnly)().Single()
+            GridTests.TypeInto(h.gridInput, 1, 2, "")
+            c.btnPotrdiPovezani.PerformClick()
+            Assert.StartsWith("<Azuriraj hranilnik toplote>", Assert.Single(d.Sporocila))
+            Assert.Equal(200.0, volumen())
+            GridTests.TypeInto(h.gridInput, 1, 2, "250")
+            c.btnPotrdiPovezani.PerformClick()
+        End Using
+        Assert.Equal(250.0, volumen())
     End Sub
 
     <Fact>
