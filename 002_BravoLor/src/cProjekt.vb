@@ -666,6 +666,7 @@ Public Class cProjekt
 
                 pgridEventEnabled = False
                 Me.projekti.PridobiProjekte()
+                gridProjekti.Select(-1, 1, True)
                 pgridEventEnabled = True
                 ' Finds the imported project by id in column 0. A result of -1 leaves nothing
                 ' selected.
@@ -695,6 +696,7 @@ Public Class cProjekt
 
             pgridEventEnabled = False
             Me.projekti.PridobiProjekte()
+            gridProjekti.Select(-1, 1, True)
             pgridEventEnabled = True
 
             gridProjekti.Select(1, 1, False)
