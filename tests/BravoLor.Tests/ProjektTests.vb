@@ -124,18 +124,27 @@ Public Class ProjektTests
     End Sub
 
     <Fact>
-    Public Sub ACopyTakesTheZonesAlongUnderANewName()
+    Public Sub ACopyOfTheTopRowTakesTheZonesAlongUnderANewNameAndIsThePanelsProject()
         Dim p = NovProjekt()
         Using f As New Osnovni
             f.Show()
             Dim cp As cProjekt = f.pnlBody.Controls(0)
             Izberi(cp, "Hiša")
+            Assert.Equal(1, cp.gridProjekti.RowSel)
             cp.mnuPodvoji.PerformClick()
             Dim kopija = skupni.izbraniProjekt
             Assert.NotEqual(p.Id, kopija.Id)
             Assert.StartsWith("Hiša -Kopija", CStr(kopija("Stavba")))
+            Assert.Equal(kopija("Stavba"), cp.txtNaziv.MyText)
             Assert.Equal({"Pritličje", "Klet"}, ImenaCon(kopija.Id))
             Assert.Equal({"Pritličje", "Klet"}, ImenaCon(p.Id))
+
+            ' Briši deletes the copy and keeps the original
+            Using d As New Dialogi(Dialogi.Gumb("Yes"))
+                cp.btnBrisi.PerformClick()
+            End Using
+            Assert.False(New Projekt(kopija.Id).Valid)
+            Assert.True(New Projekt(p.Id).Valid)
             f.Close()
         End Using
     End Sub
