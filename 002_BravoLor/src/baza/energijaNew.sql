@@ -507,6 +507,7 @@ INSERT INTO VrstaGT VALUES (0,'',0,0,0,0,0,0,0),
  (1,'Standardni kotel',2,1,1,1,1,2,1),(2,'Nizkotemperaturni kotel',2,2,2,2,2,2,2),
  (3,'Kondenzacijski kotel',2,3,3,3,3,3,2),(4,'Standardni plinski kotel',1,1,1,1,1,1,1),
  (5,'Nizkotemperaturni plinski kotel',1,2,2,2,2,1,2),(6,'Kondenzacijski plinski kotel',1,3,3,3,3,6,3),
+ (7,'Kotel na lesno biomaso',3,1,1,1,1,2,1),
  (13,'Toplotna črpalka',4,0,0,0,0,0,0),(14,'Toplotna postaja',5,0,0,0,0,0,0),
  (15,'Sprejemniki sončne energije',6,0,0,0,0,0,0),(18,'Električni grelnik',4,0,0,0,0,0,0),
  (20,'Toplotna postaja, toplota iz obnovljivih virov',5,0,0,0,0,0,0),
@@ -516,7 +517,7 @@ INSERT INTO VrstaGT VALUES (0,'',0,0,0,0,0,0,0),
 CREATE TABLE VrstaGTV (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, idVirEnergije INTEGER,
   idTabela13 INTEGER, idTabela16 INTEGER, idTabela17 INTEGER, idTabela24 INTEGER);
 INSERT INTO VrstaGTV VALUES (0,'',0,0,0,0,0),(1,'Kotel na kurilno olje',2,1,1,2,1),(2,'Plinski kotel',1,3,3,6,2),
- (3,'Plinski pretočni grelnik',1,2,2,1,3),(6,'Električni pretočni grelnik',4,0,0,0,5),
+ (3,'Plinski pretočni grelnik',1,2,2,1,3),(4,'Kotel na lesno biomaso',3,1,1,2,1),(6,'Električni pretočni grelnik',4,0,0,0,5),
  (18,'Električni grelnik v hranilniku',4,0,0,0,7),(15,'Toplotna črpalka',4,0,0,0,0),
  (16,'Toplotna postaja',5,0,0,0,0),(17,'Sprejemniki sončne energije',6,0,0,0,0),
  (20,'Toplotna postaja, toplota iz obnovljivih virov',5,0,0,0,0),
@@ -546,7 +547,8 @@ INSERT INTO Tabela18 VALUES (1,0.75),(2,0.5),(3,0.5);
 CREATE TABLE NacinOgrevanjaTV (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE, idVirEnergije INTEGER);
 INSERT INTO NacinOgrevanjaTV VALUES (0,'',0),(1,'Posredno, prek hranilnika',2),(2,'Centralna priprava',1),
  (3,'Posredno, prek hranilnika',1),(4,'Električni grelnik v hranilniku',4),(5,'Prek toplotne postaje',5),
- (6,'Lokalni grelnik',4),(7,'Prek hranilnika toplotne črpalke',4);
+ (6,'Lokalni grelnik',4),(7,'Prek hranilnika toplotne črpalke',4),
+ (8,'Posredno, prek hranilnika',3);
 
 -- 1 heating, 2 hot water, 3 both.
 CREATE TABLE NacinDelovanja (Id INTEGER PRIMARY KEY, Naziv VARCHAR(255) COLLATE NOCASE);
