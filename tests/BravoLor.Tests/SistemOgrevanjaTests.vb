@@ -131,6 +131,36 @@ Public Class SistemOgrevanjaTests
         Assert.True(slab.primarnaEnergijaLeto > dober.primarnaEnergijaLeto)
     End Sub
 
+    ' Lesna biomasa in the generator's own control offers the wood-biomass boiler (issue 37): picked
+    ' and given 20 kW, it is stored with its type and the analysis counts its generation losses.
+    <Fact>
+    Public Sub WoodBiomassBoilerPickedInTheGeneratorControlIsStoredWithItsLosses()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Dim s = Sistem(p, idCona, Kotel(0.9))
+        Using f As New BravoLor.Osnovni
+            Dim c As BravoLor.cSistemOgrevanje = SistemiOveTests.OdpriSekcijo(f, f.lblOgrevanje, "Predloge konstrukcij")
+            c.gridSistemi.Select(1, 1)
+            c.tabSistem.SelectedTab = c.tpGeneratorji
+            c.gridPovezani.Select(1, 1)
+            c.btnUrediPovezani.PerformClick()
+            Dim g = c.tpGeneratorji.Controls.OfType(Of BravoLor.cGTOnly)().Single()
+            ' the source Lesna biomasa (3), then the boiler (7) its type list offers
+            SistemiOveTests.Izberi(g.pickVir, "3")
+            SistemiOveTests.Izberi(g.pickVrsta, "7")
+            Dim k = g.pnlSub.Controls.OfType(Of BravoLor.cGTOnly_1)().Single()
+            GridTests.TypeInto(k.gridInput, 1, 2, "20")
+            ' the boiler's figures from its tables
+            k.cbPrivzete.Checked = True
+            c.btnPotrdiPovezani.PerformClick()
+        End Using
+        Dim l As New BravoLor.SistemOgrevanja(p, s.Id)
+        Dim gt As New BravoLor.GeneratorToplote(l, CInt(l.GT().Rows(0)("idGT")))
+        Assert.Equal("Kotel na lesno biomaso", gt("VrstaGT"))
+        l.AnalizirajSistem()
+        Assert.True(l.LetnaVr("Qh,g,l,G1") > 0)
+    End Sub
+
     <Fact>
     Public Sub HeatPumpTakesItsElectricityFromTheCurve()
         Dim idCona As Integer

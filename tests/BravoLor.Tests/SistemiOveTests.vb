@@ -32,7 +32,7 @@ Public Class SistemiOveTests
     End Function
 
     ''' <summary>Clicks the row whose first column holds kljuc in the pick list the button opens.</summary>
-    Private Shared Sub Izberi(ByVal gumb As Button, ByVal kljuc As String)
+    Friend Shared Sub Izberi(ByVal gumb As Button, ByVal kljuc As String)
         gumb.PerformClick()
         Dim pick As Form = Application.OpenForms.Cast(Of Form).Last()
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = pick.Controls.OfType(Of C1.Win.C1FlexGrid.C1FlexGrid)().Single()
