@@ -97,7 +97,7 @@ Public Class AnalizaKonstNotranje
         Catch ex As Exception
             Throw New Exception("<Pridobi notranje konstrukcije za analizo (tla)>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 #End Region
