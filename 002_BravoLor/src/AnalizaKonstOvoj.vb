@@ -104,6 +104,7 @@ Public Class AnalizaKonstOvoj
         Me.Rows.Add(newRow)
         TabelaIzpis = New ArrayList
         TabelaIzpisTla = New ArrayList
+        povecanjeTM = -1
 
         PridobiKonstrukcije_1_2()
         PridobiKonstrukcijeTla()
@@ -191,7 +192,7 @@ Public Class AnalizaKonstOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi toplotne mostove>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -241,7 +242,7 @@ Public Class AnalizaKonstOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi notranje konstrukcije za analizo>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -321,7 +322,7 @@ Public Class AnalizaKonstOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi konstrukcije za analizo (1 ,2)>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         Dim x As DictionaryEntry
@@ -395,7 +396,7 @@ Public Class AnalizaKonstOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi konstrukcije za analizo (tla)>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
     ''' <summary>
@@ -460,7 +461,7 @@ Public Class AnalizaKonstOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi okna za Analizo>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -500,7 +501,7 @@ Public Class AnalizaKonstOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi povezane cone>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         ' parametri za vse neogrevane oz. povezane cone
@@ -580,7 +581,7 @@ Public Class AnalizaKonstOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi konstrukcije na povezano cono za analizo>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -638,7 +639,7 @@ Public Class AnalizaKonstOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi okna za povezano cono za Analizo>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 #End Region
