@@ -1221,7 +1221,7 @@ Public Class AnalizaStavba
             pSpecVentilacijskeIzgube += ap.Hv
             pTransmisijskeSum += ap.Ht * ap.DeltaT
             ' Runs after pNamembnost is already set above, so inside PolniToplotoPoNamembnosti
-            ' only the mixed-use comparison applies.
+            ' only the mixed-use comparison and the unit format apply.
             If pravilnikZaIzracun = skupni.PravilnikEnum.Pravilnik2002 Then PolniToplotoPoNamembnosti(cona)
             ch = ac.HladilnaObremenitev
             ' pMocPoUrah is created with a single element and never resized here, so only ch(0) is
@@ -1431,8 +1431,8 @@ Public Class AnalizaStavba
         Get
             Dim str As String = ""
 
-            ' Needs pridobi to have run and at least one description. On an empty list the last
-            ' index is -1 and List throws.
+            ' Before pridobi has run, or with no descriptions, an empty string is returned.
+            If pNamembnostArray Is Nothing OrElse pNamembnostArray.Count = 0 Then Return str
             For i As Integer = 0 To pNamembnostArray.Count - 2
                 str &= pNamembnostArray(i) & vbNewLine & " "
             Next
@@ -1445,10 +1445,11 @@ Public Class AnalizaStavba
         ' Once a second use type has been seen, later zones are no longer compared.
         If pRazlicneCone Then Exit Sub
         Dim namembnostInt As Byte = 0
-        ' Unlike pridobi, only 111 and 112 map to 1 here. Every other code, 126 included, maps to
-        ' 2.
+        ' As in pridobi, 111 and 112 map to 1, 126 maps to 3 and every other code maps to 2.
         If (cCona("SifraN") = "111" Or cCona("SifraN") = "112") Then
             namembnostInt = 1
+        ElseIf cCona("SifraN") = "126" Then
+            namembnostInt = 3
         Else
             namembnostInt = 2 'ostale
         End If
@@ -1459,11 +1460,11 @@ Public Class AnalizaStavba
             End If
         Else
             pNamembnost = namembnostInt
-            If pNamembnost = 1 Then
-                pToplotaZaGretje2002Enota = "{0:#0 kWh/m²a}"
-            Else
-                pToplotaZaGretje2002Enota = "{0:#0 kWh/m³a}"
-            End If
+        End If
+        If pNamembnost = 1 Then
+            pToplotaZaGretje2002Enota = "{0:#0 kWh/m²a}"
+        Else
+            pToplotaZaGretje2002Enota = "{0:#0 kWh/m³a}"
         End If
 
     End Sub
