@@ -161,7 +161,11 @@ Public Class CalcPomoc
                 txtNocTemp.MyText = pNocTemp
             End If
         Else
-            pDanTemp = txtDanTemp.MyText
+            If txtDanTemp.MyText = "" Then
+                pDanTemp = 0
+            Else
+                pDanTemp = txtDanTemp.MyText
+            End If
         End If
     End Sub
 
@@ -178,7 +182,11 @@ Public Class CalcPomoc
                 txtNocTemp.MyText = pNocTemp
             End If
         Else
-            pNocTemp = txtNocTemp.MyText
+            If txtNocTemp.MyText = "" Then
+                pNocTemp = 0
+            Else
+                pNocTemp = txtNocTemp.MyText
+            End If
         End If
     End Sub
 End Class
