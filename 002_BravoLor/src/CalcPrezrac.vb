@@ -98,7 +98,11 @@ Public Class CalcPrezrac
             pDanVrednost = DanVrednost
             ' Inverse of reCalculate: solves the daily average for the night value. Example: 16
             ' day hours, average 0.4, day 0.5, faktor 1 gives (9.6 - 8) / 8 = 0.2.
-            pNocVrednost = ((24 * pAvgVrednost) - (pDanUr * pDanVrednost)) / (pNocUr * faktor)
+            If pNocUr = 0 Then
+                pNocVrednost = 0
+            Else
+                pNocVrednost = ((24 * pAvgVrednost) - (pDanUr * pDanVrednost)) / (pNocUr * faktor)
+            End If
         End If
 
         ' Stops the ValueChanged handlers from rereading the boxes while they are filled in, so
