@@ -55,8 +55,8 @@ Public Class CalcViriP
   
     Sub SetZacetneVrednosti(ByVal danUr As Short, ByVal calViri As Double, ByVal razsvetljava As Double, _
                             ByVal naprave As Double, ByVal stLjudi As Integer, ByVal netoPovrsina As Double)
-        If danUr > 24 And danUr < 0 Then
-            pDanUr = 16
+        If danUr > 24 Or danUr < 0 Then
+            danUr = 16
         End If
 
         pDanUr = danUr
@@ -99,7 +99,7 @@ Public Class CalcViriP
     End Property
     Private Sub bntOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bntOK.Click
 
-        pNocViri = CDbl(txtNocViri.MyText)
+        If Not String.IsNullOrEmpty(txtNocViri.MyText) Then pNocViri = CDbl(txtNocViri.MyText)
         ' Only the night value is taken from the dialog; the day gains stay as computed, and the
         ' new average replaces pCalcViri.
         pCalcViri = ((pDanUr * pDanViri) + (pNocUr * pNocViri)) / 24
@@ -156,11 +156,11 @@ Public Class CalcViriP
         End If
     End Sub
     Private Sub txtMocNaprav_ValueChanged(ByVal sender As cTextBox) Handles txtMocNaprav.ValueChanged
-        pNaprave = CDbl(txtMocNaprav.MyText)
+        If Not String.IsNullOrEmpty(txtMocNaprav.MyText) Then pNaprave = CDbl(txtMocNaprav.MyText)
         txtDanViri_izracunaj()
     End Sub
     Private Sub txtStLjudi_ValueChanged(ByVal sender As cTextBox) Handles txtStLjudi.ValueChanged
-        pStLjudi = CInt(txtStLjudi.MyText)
+        If Not String.IsNullOrEmpty(txtStLjudi.MyText) Then pStLjudi = CInt(txtStLjudi.MyText)
         txtDanViri_izracunaj()
     End Sub
 End Class
