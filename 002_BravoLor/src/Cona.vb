@@ -110,13 +110,13 @@ Public Class Cona
     ''' </summary>
     Public ReadOnly Property DelezZaOgrevanje() As Double
         Get
-            Return IIf(IsDBNull(pCona("POgProcent")), 0, pCona("POgProcent") / 100)
+            Return If(IsDBNull(pCona("POgProcent")), 0, pCona("POgProcent") / 100)
         End Get
     End Property
 
     Public ReadOnly Property DelezZaHlajenje() As Double
         Get
-            Return IIf(IsDBNull(pCona("PHlProcent")), 0, pCona("PHlProcent") / 100)
+            Return If(IsDBNull(pCona("PHlProcent")), 0, pCona("PHlProcent") / 100)
         End Get
     End Property
 
@@ -159,6 +159,7 @@ Public Class Cona
         pNov = nov
         pProjekt = projekt
         InitVrednosti()
+        pStanjeKonstrukcij = CStr(pCona("StanjeKonstrukcij")).ToCharArray()
         PripraviTabeloMesecniPodatki()
     End Sub
 
@@ -296,7 +297,7 @@ Public Class Cona
         Catch ex As Exception
             Throw New Exception("<Pridobi cono>" + vbLf + ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
 
         ' A missing dwelling count is treated as one.
@@ -1239,7 +1240,7 @@ Public Class Cona
         Catch ex As Exception
             Throw New Exception("<Pridobi cono za export>" + vbLf + ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Function
 
@@ -1433,7 +1434,7 @@ Public Class Cona
         Catch ex As Exception
             Throw New Exception("<Pridobi cono za ssitem TV>" + vbLf + ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
         Return hs
     End Function
