@@ -276,7 +276,7 @@ Public Class ElaboratUre
 
         'prenosi notranjih loceno od con
         For Each c As Cona In pListCone
-            tKonstrukcije = New Konstrukcije(pProjekt, c, cKonstrukcija.eVrstaKonstrukcije.Zunanje)
+            tKonstrukcije = New Konstrukcije(pProjekt, c, cKonstrukcija.eVrstaKonstrukcije.Notranje)
             tKonstrukcije.Pridobi()
             'oblikuj seznam konstrukcij
             For i = 0 To tKonstrukcije.Rows.Count - 1
