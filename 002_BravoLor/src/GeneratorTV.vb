@@ -275,7 +275,7 @@ Public Class GeneratorTV
         Catch e As Exception
             Throw New Exception("<Pridobi generator tople vode>" & vbLf & e.Message)
         Finally
-            reader.Close()
+            If Not reader Is Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -340,7 +340,7 @@ Public Class GeneratorTV
         Catch e As Exception
             Throw New Exception("<Pridobi spcifika generator tople vode>" & vbLf & e.Message)
         Finally
-            reader.Close()
+            If Not reader Is Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -418,7 +418,7 @@ Public Class GeneratorTV
             Catch e As Exception
                 Throw New Exception("<Pridobi tabelarične vrednosti Namestitev GTV>" & vbLf & e.Message)
             Finally
-                reader.Close()
+                If Not reader Is Nothing Then reader.Close()
             End Try
         End If
     End Sub
@@ -450,7 +450,7 @@ Public Class GeneratorTV
             Catch e As Exception
                 Throw New Exception("<Pridobi tabelarične vrednosti Vrsta GTV>" & vbLf & e.Message)
             Finally
-                reader.Close()
+                If Not reader Is Nothing Then reader.Close()
             End Try
         End If
     End Sub
@@ -479,7 +479,7 @@ Public Class GeneratorTV
             Catch e As Exception
                 Throw New Exception("<Pridobi tabelarične vrednosti Vir energije GTV>" & vbLf & e.Message)
             Finally
-                reader.Close()
+                If Not reader Is Nothing Then reader.Close()
             End Try
         End If
     End Sub
@@ -510,7 +510,7 @@ Public Class GeneratorTV
             Catch e As Exception
                 Throw New Exception("<Pridobi tabelarične vrednosti Vrsta SSE>" & vbLf & e.Message)
             Finally
-                reader.Close()
+                If Not reader Is Nothing Then reader.Close()
             End Try
         End If
     End Sub
@@ -540,7 +540,7 @@ Public Class GeneratorTV
             Catch e As Exception
                 Throw New Exception("<Pridobi tabelarične vrednosti Vrsta TP>" & vbLf & e.Message)
             Finally
-                reader.Close()
+                If Not reader Is Nothing Then reader.Close()
             End Try
         End If
     End Sub
@@ -572,7 +572,7 @@ Public Class GeneratorTV
             Catch e As Exception
                 Throw New Exception("<Pridobi tabelarične vrednosti Razred TP>" & vbLf & e.Message)
             Finally
-                reader.Close()
+                If Not reader Is Nothing Then reader.Close()
             End Try
         End If
     End Sub
@@ -611,7 +611,7 @@ Public Class GeneratorTV
         Catch e As Exception
             Throw New Exception("<Pridobi tabelarične vrednosti Tabela TC>" & vbLf & e.Message())
         Finally
-            reader.Close()
+            If Not reader Is Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -1358,7 +1358,7 @@ Public Class GeneratorTV
         Catch e As Exception
             Throw New Exception("<Pridobi mesečne podatke sončno sevanje>" & vbLf & e.Message)
         Finally
-            reader.Close()
+            If Not reader Is Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -1885,7 +1885,7 @@ Public Class GeneratorTV
             Throw New Exception("<Pridobi GeneratorTV za export>" & vbLf & _
                 e.Message)
         Finally
-            reader.Close()
+            If Not reader Is Nothing Then reader.Close()
         End Try
     End Function
 
