@@ -167,7 +167,7 @@ Partial Public Class GeneratorToplote
             ' step. The same pattern is used in every method here.
             Throw New System.Exception("<Pridobi spcifika generator toplote>" & vbLf & ex.Message)
         Finally
-            rd.Close()
+            If rd IsNot Nothing Then rd.Close()
         End Try
     End Sub
     ''' <summary>
@@ -215,7 +215,7 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Pridobi tabelarične vrednosti Vir energije GT>" & vbLf & ex.Message)
         Finally
-            rdVrednostiVirGT.Close()
+            If rdVrednostiVirGT IsNot Nothing Then rdVrednostiVirGT.Close()
         End Try
 
     End Sub
@@ -245,7 +245,7 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Pridobi tabelarične vrednosti Vrsta TP>" & vbLf & ex.Message)
         Finally
-            rdVrednostiVrstaTP.Close()
+            If rdVrednostiVrstaTP IsNot Nothing Then rdVrednostiVrstaTP.Close()
         End Try
     End Sub
 
@@ -278,7 +278,7 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Pridobi tabelarične vrednosti Razred TP>" & vbLf & ex.Message)
         Finally
-            rdVrednostiRazredTP.Close()
+            If rdVrednostiRazredTP IsNot Nothing Then rdVrednostiRazredTP.Close()
         End Try
     End Sub
     Public Sub PridobiVrednostiVrstaGT()
@@ -319,7 +319,7 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Pridobi tabelarične vrednosti Vrsta GT>" & vbLf & ex.Message)
         Finally
-            rdVrednostiVrstaGT.Close()
+            If rdVrednostiVrstaGT IsNot Nothing Then rdVrednostiVrstaGT.Close()
         End Try
     End Sub
     Public Sub PridobiVrednostiNamestitevGT()
@@ -350,7 +350,7 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Pridobi tabelarične vrednosti Namestitev GT>" & vbLf & ex.Message)
         Finally
-            rdVrednostiNamestitevGT.Close()
+            If rdVrednostiNamestitevGT IsNot Nothing Then rdVrednostiNamestitevGT.Close()
         End Try
     End Sub
 
@@ -389,7 +389,7 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Pridobi tabelarične vrednosti Vrsta SSE>" & vbLf & ex.Message)
         Finally
-            rdVrednostiVrstaSSE.Close()
+            If rdVrednostiVrstaSSE IsNot Nothing Then rdVrednostiVrstaSSE.Close()
         End Try
     End Sub
 
@@ -458,7 +458,7 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Pridobi tabelarične vrednosti Tabela TC>" & vbLf & ex.Message)
         Finally
-            rdVrednostiVrstaTC.Close()
+            If rdVrednostiVrstaTC IsNot Nothing Then rdVrednostiVrstaTC.Close()
         End Try
     End Sub
 
@@ -487,7 +487,7 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Pridobi DelovanjeTC>" & vbLf & ex.Message)
         Finally
-            rdDelovanjeTC.Close()
+            If rdDelovanjeTC IsNot Nothing Then rdDelovanjeTC.Close()
         End Try
     End Sub
 
@@ -509,13 +509,14 @@ Partial Public Class GeneratorToplote
     End Sub
     ''' <summary>
     ''' Prioriteta is held as a string, so it is compared with "1". When a priority-1 generator is
-    ''' deleted from a system with two generators, the priority-2 generator is promoted before the
+    ''' deleted from a system with two generators, the priority-2 generator is promoted after the
     ''' row is removed.
     ''' </summary>
     Public Sub Brisi()
+        Dim povisiGen2 As Boolean = False
         If pPodatki("Prioriteta") = "1" Then
             If Sistem.DvaGeneratorja = True Then
-                PopraviPrioritetoGen2()
+                povisiGen2 = True
             End If
         End If
         Dim datIzbrisi As String = "Delete FROM GeneratorToplote WHERE idGT = ?"
@@ -529,6 +530,9 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New System.Exception("<Briši generator toplote>" & vbLf & ex.Message)
         End Try
+        If povisiGen2 Then
+            PopraviPrioritetoGen2()
+        End If
     End Sub
 
     Private Sub PopraviPrioritetoGen2()
