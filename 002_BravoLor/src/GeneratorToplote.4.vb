@@ -293,9 +293,10 @@ Partial Public Class GeneratorToplote
                 pPodatki("Wsaux") = 0
                 Return 0
             Case Else
-                ' When mocGT is zero this returns 0 to avoid dividing by zero, but it leaves any
-                ' earlier Wsaux value in pPodatki unchanged.
+                ' When mocGT is zero this returns 0 to avoid dividing by zero, and it resets
+                ' Wsaux to 0 so that a stale value is not reported.
                 If pPodatki("mocGT") = 0 Then
+                    pPodatki("Wsaux") = 0
                     Return 0
                 Else
                     ' For example, pump power 50, qw 2000 and mocGT 20 give 0.001 * 50 * 2000 *
