@@ -289,7 +289,9 @@ Partial Public Class GeneratorToplote
         Catch ex As Exception
             Throw New Exception("<Pridobi GeneratorToplote za export>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then
+                reader.Close()
+            End If
         End Try
     End Function
 
