@@ -190,7 +190,8 @@ Partial Public Class GeneratorToplote
             Else
                 Select Case CInt(pPodatki("idDelovanjeTC"))
                     Case 1 'Izklop v celoti
-                        p = Mndtc / tc.CHDH(mesec, 15, Ti)
+                        tmp0 = tc.CHDH(mesec, 15, Ti)
+                        If tmp0 = 0 Then p = 0 Else p = Mndtc / tmp0
                     Case 2 'Električni grelec aktiven 
                         tmp2 = (Ti - Te) * tc.Trazreda(mesec, -17, Te)
                         tmp1 = tc.CHDH(mesec, 15, Ti)
@@ -279,11 +280,12 @@ Partial Public Class GeneratorToplote
                 Else
                     Wbp = tc.WTCRazreda(mesec, tc(j), tc.Tdo(j))
                 End If
-                If Not pPodatki.ContainsKey("pbutc" & CStr(j)) Then pPodatki("pbutc" & CStr(j)) = 0
+                Dim kljuc As String = CStr(IIf(predpona = "", "pbutc", "pbutcw")) & CStr(j)
+                If Not pPodatki.ContainsKey(kljuc) Then pPodatki(kljuc) = 0
                 ' Running time is the load hours still to cover after backup, capped at the
                 ' class's available hours. That cap is Win * 24 scaled by (24 - casMirovanja) /
                 ' 24. Win 30 with 6 idle hours gives 720 * 18 / 24 = 540.
-                tc10 = Math.Min((Qloadwsol * Wbp - pPodatki("pbutc" & CStr(j))) / (Moc(mesec, predpona, tc(j), tc.Tdo(j)) * mocTC), (Win * 24) * (24 - pPodatki("casMirovanja")) / 24)
+                tc10 = Math.Min((Qloadwsol * Wbp - pPodatki(kljuc)) / (Moc(mesec, predpona, tc(j), tc.Tdo(j)) * mocTC), (Win * 24) * (24 - pPodatki("casMirovanja")) / 24)
                 W += tc10
             Next
             ' Primary and secondary drive powers are summed and scaled by 0.001 times the running
@@ -293,7 +295,7 @@ Partial Public Class GeneratorToplote
             Dim p As Double
             ' The cap uses the days of the month. For 31 days and 6 idle hours it is 744 * 18 / 24
             ' = 558.
-            p = Math.Min((Qloadwsol - pPodatki("pbutc")) / mocTC * Moc(mesec, predpona, 0, 0), ((skupni.stDniMesec(mesec - 1) * 24) * (24 - pPodatki("casMirovanja"))) / 24)
+            p = Math.Min((Qloadwsol - pPodatki(CStr(IIf(predpona = "", "pbutc", "pbutcw")))) / (mocTC * Moc(mesec, predpona, 0, 0)), ((skupni.stDniMesec(mesec - 1) * 24) * (24 - pPodatki("casMirovanja"))) / 24)
             pPodatki("Wtc") = (pPodatki("mocPrimarni") + pPodatki("mocSekundarni")) * 0.001 * p
         End If
         Return pPodatki("Wtc")
