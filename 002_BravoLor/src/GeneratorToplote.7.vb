@@ -46,7 +46,7 @@ Partial Public Class GeneratorToplote
                     wh += wt
                 Next
             Else
-                wh = (Qloadhsol - pPodatki.Item("pbutc")) / richplz * Moc(mesec, "", 0, 0)
+                wh = (Qloadhsol - pPodatki.Item("pbutc")) / (richplz * Moc(mesec, "", 0, 0))
             End If
         End If
 
