@@ -543,7 +543,7 @@ Partial Public Class GeneratorToplote
             ' message text is carried over.
             Throw New Exception("<Pridobi generator>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
 
     End Sub
