@@ -154,7 +154,7 @@ Public Class HranilnikToplote
         Catch ex As Exception
             Throw New Exception("<Pridobi hranilnik toplote>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -171,7 +171,7 @@ Public Class HranilnikToplote
 
         ' Location ids of zero or below skip the lookup.
         If pPodatki("idNamestitev") <= 0 Then
-            pPodatki("NotranjaTempKotel") = 0
+            pPodatki("NotranjaTempHranilnik") = 0
             Exit Sub
         End If
 
@@ -192,7 +192,7 @@ Public Class HranilnikToplote
         Catch ex As Exception
             Throw New Exception("<Pridobi tabelarične vrednosti Namestitev HT>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -385,7 +385,7 @@ Public Class HranilnikToplote
         Catch ex As Exception
             Throw New Exception("<Pridobi HranilnikToplote za export>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Function
@@ -512,7 +512,7 @@ Public Class HranilnikToplote
                 If pPodatki("privzeteVrednosti") Then
                     izgube = g.InformativneIzgubeHranilnika(pPodatki("volAku") * razmerjeVol, pPodatki("NotranjaTempHranilnik"))
                 Else
-                    izgube = izgube * razmerjeVol
+                    izgube = CDbl(pPodatki("topIzgubeAku")) * razmerjeVol
                 End If
 
                 qwslGen = g.QwslHranilnika(mesec, izgube, pPodatki("NotranjaTempHranilnik"), pPodatki("volAku") * razmerjeVol)
