@@ -111,7 +111,7 @@ Public Class HranilnikToploteTV
         Catch ex As Exception
             Throw New Exception("<Pridobi hranilnik toplote TV>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
@@ -129,7 +129,7 @@ Public Class HranilnikToploteTV
         Dim rdr As OleDb.OleDbDataReader = Nothing
         ' With no installation place chosen, as after InitVrednosti, the query is skipped.
         If pPodatki("idNamestitev") <= 0 Then
-            pPodatki("NotranjaTempKotel") = 0
+            pPodatki("NotranjaTempHranilnik") = 0
             Exit Sub
         End If
         com = New OleDb.OleDbCommand(sql, con)
@@ -146,7 +146,7 @@ Public Class HranilnikToploteTV
         Catch ex As Exception
             Throw New Exception("<Pridobi tabelarične vrednosti Namestitev HT>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
@@ -382,7 +382,7 @@ Public Class HranilnikToploteTV
         Catch ex As Exception
             Throw New Exception("<Pridobi HranilnikToploteTV za export>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Function
 
