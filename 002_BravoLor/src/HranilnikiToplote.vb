@@ -59,7 +59,7 @@ Public Class HranilnikiToplote
         Catch ex As Exception
             Throw New Exception("<Pridobi hranilniki toplote>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
