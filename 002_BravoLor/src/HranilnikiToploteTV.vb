@@ -65,7 +65,7 @@ Public Class HranilnikiToploteTV
         Catch ex As Exception
             Throw New Exception("<Pridobi hranilniki toplote TV>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
