@@ -56,7 +56,7 @@ Public Class IzkazTM
         Catch ex As Exception
             Throw New Exception("<Pridobi Izkaz TM>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
