@@ -66,7 +66,7 @@ Public Class KonstrukcijeTlaPick
             Throw New Exception("<Pridobi konstrukcijeTla za izbiro>" & vbLf & e.Message)
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Sub
     Public Sub PridobiTermo()
@@ -115,7 +115,7 @@ Public Class KonstrukcijeTlaPick
             Throw New Exception("<Pridobi konstrukcijeTla za izbiro>" & vbLf & e.Message)
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Sub
 
@@ -293,7 +293,7 @@ Public Class KonstrukcijeTlaPick
             Throw New Exception("<Pridobi konstrukcijeTla za izbiro>" & vbLf & e.Message)
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Sub
 
