@@ -430,6 +430,8 @@ Public Class MEI
 
         Try
             cmd.ExecuteNonQuery()
+            cmd = New OleDbCommand("SELECT @@IDENTITY", con)
+            pId = CInt(cmd.ExecuteScalar())
         Catch ex As Exception
             Throw New Exception("<Vstavi MEI>" & vbLf & ex.Message)
 
