@@ -48,7 +48,7 @@ Public Class MEISeznam
             ' Only the message of the underlying error is kept, after a tag naming the operation.
             Throw New Exception("<Pridobi izkaznice>" + vbLf + exp.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
@@ -65,8 +65,6 @@ Public Class MEISeznam
         par = cmd.Parameters.Add("Stavba", OleDbType.VarChar)
         par.Value = stavbaIme
 
-        Rows.Clear()
-
         Try
             rdr = cmd.ExecuteReader()
             If rdr.HasRows Then
@@ -76,7 +74,7 @@ Public Class MEISeznam
         Catch exp As Exception
             Throw New Exception("<Pridobi MEI>" + vbLf + exp.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
         Return 0
     End Function
