@@ -98,6 +98,7 @@ Public Class ManageDorvinoPanel
                 Exit For
             End If
         Next
+        If lastRow = 0 Then Exit Sub
 
         ' Copy from the bottom up so each row moves down before the row above overwrites it. For
         ' example, with r = 2 and the first empty row at 5, rows 4→5, 3→4 and 2→3 are copied, then
