@@ -117,7 +117,7 @@ Public Class Material
         Catch e As Exception
             Throw New Exception("<Pridobi material>" & vbLf & e.Message)
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Sub
 
@@ -162,7 +162,7 @@ Public Class Material
         Catch e As Exception
             Throw New Exception("<Pridobi material>" & vbLf & e.Message)
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Sub
 
@@ -234,7 +234,7 @@ Public Class Material
         Catch e As Exception
             Throw New Exception("<Pridobi Material za export>" & vbLf & e.Message)
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -336,7 +336,7 @@ Public Class Material
         Catch e As Exception
             Throw New Exception("<Je Rocni>" & vbLf & e.Message)
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -350,9 +350,10 @@ Public Class Material
         cmd = New OleDbCommand(sql, con)
 
         Try
-            newId = CType(cmd.ExecuteScalar, Int32)
+            Dim maxId As Object = cmd.ExecuteScalar
+            If Not Convert.IsDBNull(maxId) Then newId = CType(maxId, Int32)
             ' Ids never go below 10000: a maximum of 42 gives 10000, and 10005 gives 10006. On an
-            ' empty table MAX returns DBNull, which CType cannot convert, so this throws.
+            ' empty table MAX returns DBNull, newId stays 0 and the first id is 10000.
             newId = Math.Max(10000, newId + 1)
         Catch e As Exception
             Throw New Exception("<Pridobi naslednji id za material>" & vbLf & e.Message)
@@ -404,9 +405,8 @@ Public Class Material
         pMvl.Value = pPodatki("mvl")
 
         pMmvl = cmd.Parameters.Add("mmvl", OleDbType.Double)
-        ' mmvl is always inserted as 0, whatever value is held; Azuriraj later writes the held
-        ' value.
-        pMmvl.Value = 0
+        ' mmvl is inserted with the held value.
+        pMmvl.Value = pPodatki("mmvl")
 
         pDr = cmd.Parameters.Add("dr", OleDbType.Double)
         pDr.Value = pPodatki("dr")
