@@ -49,7 +49,7 @@ Public Class NacinGradnje
 		Catch exp As Exception
 			Throw New Exception("<Pridobi sifrant Način gradnje>" + vbLf + exp.Message)
 		Finally
-			rdr.Close()
+			If rdr IsNot Nothing Then rdr.Close()
 		End Try
 	End Sub
 
@@ -80,7 +80,7 @@ Public Class NacinGradnje
 		Catch exp As Exception
 			Throw New Exception("<Pridobi sifrant Način gradnje>" + vbLf + exp.Message)
 		Finally
-			rdr.Close()
+			If rdr IsNot Nothing Then rdr.Close()
 		End Try
 		
 		Return result
