@@ -77,7 +77,7 @@ Public Class NamembnostCone
         Catch exp As Exception
             Throw New Exception("<Pridobi sifrant namembnost>" + vbLf + exp.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
@@ -113,7 +113,7 @@ Public Class NamembnostCone
         Catch exp As Exception
             Throw New Exception("<Pridobi za cono>" & vbLf & exp.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
