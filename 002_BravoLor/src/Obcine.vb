@@ -49,7 +49,7 @@ Public Class Obcine
         Catch exp As Exception
             Throw New Exception("<Pridobi katastrske občine>" + vbLf + exp.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
