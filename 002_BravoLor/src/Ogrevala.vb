@@ -67,7 +67,7 @@ Public Class Ogrevala
         Catch exp As Exception
             Throw New Exception("<Pridobi ogrevala>" & vbLf & exp.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
