@@ -261,13 +261,13 @@ Public Class Okno
             Okno.Load(reader, LoadOption.OverwriteChanges)
 
             ' Merge in NewExport matches rows by this primary key.
-            Okno.PrimaryKey = New DataColumn() {Okno.Columns("Okno")}
+            Okno.PrimaryKey = New DataColumn() {Okno.Columns("idOkno")}
 
             Return Okno
         Catch ex As Exception
             Throw New Exception("<Pridobi Okno za export>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Function
 
@@ -407,7 +407,7 @@ Public Class Okno
         Catch ex As Exception
             Throw New Exception("<Pridobi okno>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
@@ -606,7 +606,7 @@ Public Class Okno
         Catch ex As Exception
             Throw New Exception("<OsveziTipOkna>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
