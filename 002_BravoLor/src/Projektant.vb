@@ -73,7 +73,7 @@ Public Class Projektant
         Catch ex As Exception
             Throw New Exception("<Pridobi projektant>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
     'Podajanje get/set na pProjektant
@@ -218,7 +218,7 @@ Public Class Projektant
         Catch ex As Exception
             Throw New Exception("<Pridobi Projektant po lastnostih>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Function
 End Class
@@ -283,7 +283,7 @@ Public Class Projektanti
         Catch ex As Exception
             Throw New Exception("<Pridobi projektante>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 End Class
@@ -337,7 +337,7 @@ Public Class Projekti
         Catch ex As Exception
             Throw New Exception("<Pridobi projekte>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
     ''' <summary>
@@ -372,7 +372,7 @@ Public Class Projekti
         Catch ex As Exception
             Throw New Exception("<Pridobi projekte>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Function
 End Class
@@ -426,7 +426,7 @@ Public Class ProjektiService
         Catch ex As Exception
             Throw New Exception("<Pridobi projekte>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
     ''' <summary>
@@ -477,7 +477,7 @@ Public Class ProjektiService
         Catch ex As Exception
             Throw New Exception("<Pridobi števce qb>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         Return tabElementi
@@ -521,7 +521,7 @@ Public Class ProjektiService
         Catch ex As Exception
             Throw New Exception("<Pridobi podatke o vrsti>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         Return hp
