@@ -136,7 +136,7 @@ Public Class RazvodniSistem
 		Catch ex As Exception
 			Throw New Exception("<Pridobi razvodni sistem>" & ControlChars.Lf & ex.Message)
 		Finally
-			readeris.Close()
+			If readeris IsNot Nothing Then readeris.Close()
 		End Try
 	End Sub
 
@@ -457,7 +457,7 @@ Public Class RazvodniSistem
 		Catch ex As Exception
 			Throw New Exception("<Pridobi razvodne sisteme>" & ControlChars.Lf & ex.Message)
 		Finally
-			readeris.Close()
+			If readeris IsNot Nothing Then readeris.Close()
 		End Try
 
 		' Drops the trailing comma.
@@ -717,7 +717,7 @@ Public Class RazvodniSistem
 			Throw New Exception("<Pridobi RazvodniSistem za export>" & ControlChars.Lf & ex.Message)
 		Finally
 			' Runs after the Return above as well, so the reader is always closed on success.
-			readeris.Close()
+			If readeris IsNot Nothing Then readeris.Close()
 		End Try
 	End Function
 
