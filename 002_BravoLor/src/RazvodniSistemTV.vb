@@ -120,7 +120,7 @@ Public Class RazvodniSistemTV
         Catch ex As Exception
             Throw New Exception("<Pridobi razvodni sistem>" & vbNewLine & ex.Message)
         Finally
-            bralec.Close()
+            If bralec IsNot Nothing Then bralec.Close()
         End Try
 
     End Sub
@@ -205,7 +205,7 @@ Public Class RazvodniSistemTV
         Catch ex As Exception
             Throw New Exception("<Pridobi razvodne sisteme>" & vbNewLine & ex.Message)
         Finally
-            bralec.Close()
+            If bralec IsNot Nothing Then bralec.Close()
         End Try
 
         If conaUporabljena.Length > 0 Then
@@ -550,7 +550,7 @@ Public Class RazvodniSistemTV
         Catch ex As Exception
             Throw New Exception("<Pridobi RazvodniSistemTV za export>" & vbNewLine & ex.Message)
         Finally
-            bralec.Close()
+            If bralec IsNot Nothing Then bralec.Close()
         End Try
 
     End Function
