@@ -97,7 +97,7 @@ Public Class Tabela13
         Catch ex As Exception
             Throw New Exception("<Pridobi sifrant Tabela13>" & vbLf & ex.Message)
         Finally
-            dataReader.Close()
+            If dataReader IsNot Nothing Then dataReader.Close()
         End Try
     End Sub
 
@@ -192,7 +192,7 @@ Public Class Tabela14
         Catch ex As Exception
             Throw New Exception("<Pridobi sifrant Tabela14>" & vbLf & ex.Message)
         Finally
-            dataReader.Close()
+            If dataReader IsNot Nothing Then dataReader.Close()
         End Try
     End Sub
     ''' <summary>
