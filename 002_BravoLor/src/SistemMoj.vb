@@ -184,7 +184,7 @@ Public Class SistemMoj
             ' the step.
             Throw New Exception("<Pridobi moj sistem>" & vbLf & ex.Message)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
         End Try
 
     End Sub
@@ -334,7 +334,7 @@ Public Class SistemMoj
         Catch ex As Exception
             Throw New Exception("<Pridobi SistemMoj za export>" & vbLf & ex.Message)
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
         End Try
     End Function
 
@@ -355,7 +355,13 @@ Public Class SistemMoj
         ' Column 0 is skipped. Every other column is copied under its caption, which for a loaded
         ' table is the column name.
         For i As Int16 = 1 To t.Columns.Count - 1
-            pPodatki(t.Columns(i).Caption) = t.Rows(rowNum).Item(i)
+            If t.Columns(i).Caption.StartsWith("toplota") Then
+                pMesecniPodatki(CInt(t.Columns(i).Caption.Substring(7, 2)) - 1).Item("toplota") = t.Rows(rowNum).Item(i)
+            ElseIf t.Columns(i).Caption.StartsWith("energija") Then
+                pMesecniPodatki(CInt(t.Columns(i).Caption.Substring(8, 2)) - 1).Item("energija") = t.Rows(rowNum).Item(i)
+            Else
+                pPodatki(t.Columns(i).Caption) = t.Rows(rowNum).Item(i)
+            End If
         Next
         ' Marks the imported rows as unchanged so later merges or updates on this dataset do not
         ' see them as new.
