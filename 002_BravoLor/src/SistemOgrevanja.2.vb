@@ -55,6 +55,7 @@ Partial Public Class SistemOgrevanja
            QdsollW(i) = 0
            Qdrhhsol(i) = 0
            QdrhhsolW(i) = 0
+           Qoutsolw(i) = 0
        Next
        For i = 0 To Izjeme.Length - 1
            Izjeme(i) = 0

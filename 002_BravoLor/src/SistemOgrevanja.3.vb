@@ -710,7 +710,7 @@ Partial Public Class SistemOgrevanja
             If G.ZaTV Then
                 tAnaliza(prow).Item(mesec) = G.Item("Qoutsolw")
                 prow += 1
-                Qoutsolw(mesec - 1) = G.Item("Qoutsolw")
+                Qoutsolw(mesec - 1) += G.Item("Qoutsolw")
 
             End If
         Next
