@@ -61,15 +61,14 @@ Partial Public Class SistemOgrevanja
 
         ' Pcbu Solarnih kolektorjev
         If pObjSol.Count > 0 Then
-            pbuc = 0
+            pbuc = Qrwh
             For Each solarniKolektor As GeneratorToplote In pObjSol
                 Dim OutputLoad As Double = 0
                 solarniKolektor.Item("Qoutsol") = solarniKolektor.Qoutwsol(mesec, Qrwh, 1, 1)
                 solarniKolektor.Item("Qdsoll") = solarniKolektor.Qdsoll(solarniKolektor.Item("Qoutsol"))
                 solarniKolektor.Item("Qdrhhsol") = solarniKolektor.Qdrhhsol(mesec, 1)
-                ' Each collector's net yield is taken from the full Qrwh, not from what an earlier
-                ' collector left.
-                pbuc += Math.Max(0, Qrwh - (solarniKolektor.Item("Qoutsol") - solarniKolektor.Item("Qdsoll") + solarniKolektor.Item("Qdrhhsol")))
+                ' Each collector's net yield is taken from what the earlier collectors left.
+                pbuc = Math.Max(0, pbuc - (solarniKolektor.Item("Qoutsol") - solarniKolektor.Item("Qdsoll") + solarniKolektor.Item("Qdrhhsol")))
             Next
         Else
             pbuc = Qrwh
