@@ -8,6 +8,13 @@ Partial Public Class SistemOgrevanja
 
 #Region "Analiza"
     ''' <summary>
+    ''' Returns the solar row label, with the entry number appended from the second entry on.
+    ''' </summary>
+    Private Function SolOznaka(ByVal naziv As String, ByVal n As Integer) As String
+        If n > 1 Then Return naziv & n
+        Return naziv
+    End Function
+    ''' <summary>
     ''' Builds the row labels for the heating-only layout. The order of the Rows.Add calls is the
     ''' row order of the table, and only the label column is filled. The monthly values and Vsota
     ''' start at their default of 0.
@@ -103,19 +110,19 @@ Partial Public Class SistemOgrevanja
             tAnaliza.Rows.Add(row)
         Next
 
-        ' Each solar entry adds four rows with the same fixed labels and no index.
+        ' Each solar entry adds four rows with fixed labels; entries after the first carry their number.
         For Solnum As Integer = 0 To pObjSol.Count - 1
             Row = tAnaliza.NewRow
-            Row(0) = "Qout,h,sol"
+            Row(0) = SolOznaka("Qout,h,sol", Solnum + 1)
             tAnaliza.Rows.Add(Row)
             Row = tAnaliza.NewRow
-            Row(0) = "Qd,sol,l"
+            Row(0) = SolOznaka("Qd,sol,l", Solnum + 1)
             tAnaliza.Rows.Add(Row)
             Row = tAnaliza.NewRow
-            Row(0) = "Qd,rhw,sol"
+            Row(0) = SolOznaka("Qd,rhw,sol", Solnum + 1)
             tAnaliza.Rows.Add(Row)
             Row = tAnaliza.NewRow
-            Row(0) = "Qsol,h"
+            Row(0) = SolOznaka("Qsol,h", Solnum + 1)
             tAnaliza.Rows.Add(Row)
         Next
         row = tAnaliza.NewRow
@@ -168,7 +175,7 @@ Partial Public Class SistemOgrevanja
 
         For Solnum As Integer = 0 To pObjSol.Count - 1
             row = tAnaliza.NewRow
-            row(0) = "Wp,sol"
+            row(0) = SolOznaka("Wp,sol", Solnum + 1)
             tAnaliza.Rows.Add(row)
         Next
     End Sub
@@ -364,7 +371,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaOgrevanje Then
                 row = tAnaliza.NewRow
-                row(0) = "Qout,h,sol"
+                row(0) = SolOznaka("Qout,h,sol", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -373,7 +380,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaTV Then
                 row = tAnaliza.NewRow
-                row(0) = "Qout,w,sol"
+                row(0) = SolOznaka("Qout,w,sol", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -383,7 +390,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaOgrevanje Then
                 row = tAnaliza.NewRow
-                row(0) = "Qd,sol,l, h"
+                row(0) = SolOznaka("Qd,sol,l, h", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -392,7 +399,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaTV Then
                 row = tAnaliza.NewRow
-                row(0) = "Qd,sol,l, w"
+                row(0) = SolOznaka("Qd,sol,l, w", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -402,7 +409,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaOgrevanje Then
                 row = tAnaliza.NewRow
-                row(0) = "Qd,rhh,sol, h"
+                row(0) = SolOznaka("Qd,rhh,sol, h", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -411,7 +418,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaTV Then
                 row = tAnaliza.NewRow
-                row(0) = "Qd,rhh,sol, w"
+                row(0) = SolOznaka("Qd,rhh,sol, w", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -421,7 +428,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaOgrevanje Then
                 row = tAnaliza.NewRow
-                row(0) = "Qsol,h"
+                row(0) = SolOznaka("Qsol,h", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -430,7 +437,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaTV Then
                 row = tAnaliza.NewRow
-                row(0) = "Qsol,w"
+                row(0) = SolOznaka("Qsol,w", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -533,7 +540,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaOgrevanje Then
                 row = tAnaliza.NewRow
-                row(0) = "Wp,sol, h"
+                row(0) = SolOznaka("Wp,sol, h", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
@@ -542,7 +549,7 @@ Partial Public Class SistemOgrevanja
         For Each sol As GeneratorToplote In pObjSol
             If sol.ZaTV Then
                 row = tAnaliza.NewRow
-                row(0) = "Wp,sol, w"
+                row(0) = SolOznaka("Wp,sol, w", i)
                 tAnaliza.Rows.Add(row)
                 i += 1
             End If
