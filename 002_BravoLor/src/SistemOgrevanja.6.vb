@@ -578,6 +578,11 @@ Partial Public Class SistemOgrevanja
 
     Public Sub UskladiTabeloCone(ByVal ids As String)
         If ids = "" Then
+            For Each r As DataRow In tSistemCone.Rows
+                If r("status") = 1 Then
+                    brisaneCone.Add(r("idCona"))
+                End If
+            Next
             tSistemCone.Clear()
             Exit Sub
         End If
