@@ -201,7 +201,7 @@ Partial Public Class SistemOgrevanja
                 ' This relies on PocistiVrednosti having set pMinTemp to Double.MaxValue. From its
                 ' initial 0, Math.Min would never rise above 0.
                 pMinTemp = Math.Min(pMinTemp, trenutnaCona("NotranjaTemp"))
-                pMinTempP = Math.Min(pMinTemp, trenutnaCona("NotranjaTempP"))
+                pMinTempP = Math.Min(pMinTempP, trenutnaCona("NotranjaTempP"))
                 ' Once any zone has interruptions, the flag stays True for the remaining zones.
                 If pOgrevanoPrekinitve = False Then pOgrevanoPrekinitve = trenutnaCona("Prekinitve")
                 'Ogrevanje zimski del
@@ -377,14 +377,14 @@ Partial Public Class SistemOgrevanja
 
             Try
                 rMoc = ukaz.ExecuteScalar
-                ' SUM over no rows returns NULL, which is reported as 0. Query errors also give 0.
+                ' SUM over no rows returns NULL, which is reported as 0.
                 If IsDBNull(rMoc) Then
                     Return 0
                 Else
                     Return CDbl(rMoc)
                 End If
             Catch ex As Exception
-                Return 0
+                Throw New Exception("<Moč generatorjev>" & vbLf & ex.Message)
             End Try
         End If
         Return moc
@@ -414,7 +414,7 @@ Partial Public Class SistemOgrevanja
                     Return CDbl(rMoc)
                 End If
             Catch ex As Exception
-                Return 0
+                Throw New Exception("<Moč zadnjega generatorja>" & vbLf & ex.Message)
             End Try
         End If
         Return moc
@@ -587,6 +587,7 @@ Partial Public Class SistemOgrevanja
         Next
         ' Starting at Double.MaxValue lets Math.Min in Qn take the first zone's temperature.
         pMinTemp = Double.MaxValue
+        pMinTempP = Double.MaxValue
         ' pQn of 0 makes the next Qn call recompute, even without reload.
         pQn = 0
         pMocZadnjegaGT = 0
