@@ -155,8 +155,9 @@ Public Class SistemOve
         Try
             r = cmd.ExecuteReader
 
-            ' With no matching row, SSMesec keeps its earlier values (zeros on first use). With
+            ' With no matching row, SSMesec is left at zeros. With
             ' several rows, the last one read wins.
+            Array.Clear(SSMesec, 0, SSMesec.Length)
             If r.HasRows Then
                 While r.Read()
                     For i = 0 To (r.FieldCount - 1)
@@ -428,6 +429,7 @@ Public Class SistemOve
         'ker svojih identov ne prenašam je vzame pridobi ident!
         VstaviSistem()
         pId = skupni.PridobiIdent()
+        pNov = False
 
     End Sub
 
