@@ -103,7 +103,7 @@ Public Class SistemRazsvet
         Catch ex As Exception
             Throw New Exception("<Pridobi sistem razsvetljave>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -249,7 +249,7 @@ Public Class SistemRazsvet
         Catch ex As Exception
             Throw New Exception("<Pridobi dovoljeno za razsvetljavo>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
         Return (dovoljeno)
     End Function
@@ -378,7 +378,7 @@ Public Class SistemRazsvet
         Catch ex As Exception
             Throw New Exception("<Pridobi vsoto Energij>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         Return vsota
@@ -404,7 +404,7 @@ Public Class SistemRazsvet
         Catch ex As Exception
             Throw New Exception("<Pridobi SistemRazsvet za export>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Function
