@@ -67,7 +67,7 @@ Public Class SistemiHlajenja
             ' Callers get only the message, prefixed with this tag and a line feed.
             Throw New Exception("<Pridobi sisteme hlajenja>" + vbLf + ex.Message)
         Finally
-            readercmd.Close()
+            If readercmd IsNot Nothing Then readercmd.Close()
         End Try
     End Sub
 
