@@ -65,7 +65,7 @@ Public Class SistemiOVE
             ' Only the message survives, prefixed with this tag and a line feed.
             Throw New Exception("<Pridobi sisteme OVE>" + vbLf + ex.Message)
         Finally
-            readercmd.Close()
+            If readercmd IsNot Nothing Then readercmd.Close()
         End Try
     End Sub
 
