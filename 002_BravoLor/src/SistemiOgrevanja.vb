@@ -69,7 +69,7 @@ Public Class SistemiOgrevanja
         Catch ex As Exception
             Throw New Exception("<Pridobi sisteme ogrevanja>" + vbLf + ex.Message)
         Finally
-            readercmd.Close()
+            If readercmd IsNot Nothing Then readercmd.Close()
         End Try
     End Sub
 
