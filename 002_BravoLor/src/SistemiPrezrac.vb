@@ -65,7 +65,7 @@ Public Class SistemiPrezrac
         Catch ex As Exception
             Throw New Exception("<Pridobi sisteme prezračevanja>" + vbLf + ex.Message)
         Finally
-            readercmd.Close()
+            If readercmd IsNot Nothing Then readercmd.Close()
         End Try
     End Sub
 
