@@ -87,7 +87,7 @@ Public Class SistemiRazsvet
         Catch ex As Exception
             Throw New Exception("<Pridobi sisteme razsvetljave>" + vbLf + ex.Message)
         Finally
-            readercmd.Close()
+            If readercmd IsNot Nothing Then readercmd.Close()
         End Try
     End Sub
 
@@ -101,12 +101,12 @@ Public Class SistemiRazsvet
         Dim cmd As New OleDb.OleDbCommand(stavek, con)
         cmd.Parameters.Add("idProjekt", OleDb.OleDbType.Integer).Value = pProjekt.Id
         Rows.Clear()
+        pNetoPovrsinaVseh = 0.0
         Try
             readercmd = cmd.ExecuteReader
             If readercmd.HasRows Then
                 readercmd.Read()
-                ' When no zone matches, SUM is NULL and the total keeps its earlier value, which
-                ' is 0.0 on the first load.
+                ' When no zone matches, SUM is NULL and the total stays 0.0.
                 If Not readercmd.GetValue(0) Is Nothing AndAlso Not readercmd.GetValue(0) Is DBNull.Value Then
                     pNetoPovrsinaVseh = CDbl(readercmd.GetValue(0))
                 End If
@@ -114,7 +114,7 @@ Public Class SistemiRazsvet
         Catch ex As Exception
             Throw New Exception("<Pridobi površino vseh>" + vbLf + ex.Message)
         Finally
-            readercmd.Close()
+            If readercmd IsNot Nothing Then readercmd.Close()
         End Try
     End Sub
 
