@@ -66,7 +66,7 @@ Public Class SistemiTV
         Catch ex As Exception
             Throw New Exception("<Pridobi sisteme tople vode>" + vbLf + ex.Message)
         Finally
-            readercmd.Close()
+            If readercmd IsNot Nothing Then readercmd.Close()
         End Try
     End Sub
 
