@@ -85,7 +85,7 @@ Public Class SkupinaMat
         Catch ex As Exception
             Throw New Exception("<Pridobi skupino materiala>" & Chr(10) & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -271,7 +271,7 @@ Public Class SkupineMat
             Throw New Exception("<Pridobi material v skupini>" & Chr(10) & ex.Message)
         Finally
 
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
 
         End Try
 
@@ -305,7 +305,7 @@ Public Class SkupineMat
         Catch ex As Exception
             Throw New Exception("<Pridobi skupino materiala po imenu>" & Chr(10) & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Function
@@ -348,7 +348,7 @@ Public Class SkupineMat
             Throw New Exception("<Pridobi material v skupini>" & Chr(10) & ex.Message)
         Finally
 
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
 
         End Try
 
