@@ -900,7 +900,7 @@ Public Class KonstrukcijaTla
 
         'ponovno pridobi sloje
         If shraniSloje Then
-            Me.pSloji.Pridobi()
+            Me.PridobiSlojeKonstrukcije()
         End If
 
 

@@ -201,14 +201,14 @@ Imports BravoLor.Skupni
             ' SELECT * keeps every Sloj column, so the exported table has the same shape as the
             ' database table.
             slojDT.Load(reader, LoadOption.OverwriteChanges)
-            slojDT.PrimaryKey = {slojDT.Columns("Sloj")}
+            slojDT.PrimaryKey = {slojDT.Columns("idSloj")}
 
 
         Catch ex As Exception
             Throw New Exception("<Pridobi Sloj za export>" & Chr(10) & ex.Message)
 
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         Return slojDT
@@ -313,7 +313,7 @@ Imports BravoLor.Skupni
         Catch ex As Exception
             Throw New Exception("<Pridobi sloj>" & Chr(10) & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -356,6 +356,9 @@ Imports BravoLor.Skupni
 
         Try
             cmd.ExecuteNonQuery()
+            cmd.Parameters.Clear()
+            cmd.CommandText = "SELECT @@IDENTITY"
+            pId = CInt(cmd.ExecuteScalar())
 
         Catch ex As Exception
             Throw New Exception("<Vstavi sloj>" & Chr(10) & ex.Message)
