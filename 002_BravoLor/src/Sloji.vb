@@ -129,7 +129,7 @@ Public Class Sloji
         Catch ex As Exception
             Throw New Exception("<Pridobi sloje konstrukcije>" & vbLf & ex.Message)
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
     End Sub
