@@ -92,7 +92,7 @@ Public Class SolarniSistem
         Catch ex As Exception
             Throw New Exception("<Pridobi solarni sistem>" & vbLf & ex.Message)
         Finally
-            dataReader.Close()
+            If dataReader IsNot Nothing Then dataReader.Close()
         End Try
 
     End Sub
