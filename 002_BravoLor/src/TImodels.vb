@@ -109,6 +109,7 @@ Public Class ToplotniMost
             ' VstaviToplotniMost either returns True or throws. A failed insert leaves pNov True,
             ' so the next Shrani tries the insert again.
             If VstaviToplotniMost() Then
+                pId = PridobiIdent()
                 pNov = False
             End If
         Else
@@ -148,7 +149,7 @@ Public Class ToplotniMost
         Catch ex As Exception
             Throw New Exception("<Pridobi ToplotniMost za export>" + vbLf + ex.Message)
         Finally
-            dbrd.Close()
+            If dbrd IsNot Nothing Then dbrd.Close()
         End Try
     End Function
 
@@ -224,7 +225,7 @@ Public Class ToplotniMost
         Catch ex As Exception
             Throw New Exception("<Pridobi toplotni most>" + vbLf + ex.Message)
         Finally
-            dbrd.Close()
+            If dbrd IsNot Nothing Then dbrd.Close()
         End Try
     End Sub
 
@@ -496,7 +497,7 @@ Public Class ToplotniMostovi
         Catch ex As Exception
             Throw New Exception("<Pridobi toplotne mostove>" + vbLf + ex.Message)
         Finally
-            dbrd.Close()
+            If dbrd IsNot Nothing Then dbrd.Close()
         End Try
     End Sub
 
@@ -748,7 +749,7 @@ Public Class DorvinoPaneli
         Catch ex As Exception
             Throw New Exception("<Pridobi dorvino panele>" + vbLf + ex.Message)
         Finally
-            dbrd.Close()
+            If dbrd IsNot Nothing Then dbrd.Close()
         End Try
 
     End Sub
@@ -780,7 +781,7 @@ Public Class DorvinoPaneli
         Catch ex As Exception
             Throw New Exception("<Pridobi dorvino panel>" + vbLf + ex.Message)
         Finally
-            dbrd.Close()
+            If dbrd IsNot Nothing Then dbrd.Close()
         End Try
 
         Return res
@@ -850,7 +851,7 @@ Public Class DorvinoPanelSloj
         Catch ex As Exception
             Throw New Exception("<Pridobi nazive materiala in skupin>" + vbLf + ex.Message)
         Finally
-            dbrd.Close()
+            If dbrd IsNot Nothing Then dbrd.Close()
         End Try
     End Sub
 
