@@ -72,7 +72,7 @@ Public Class Tabela15
             ' not attached.
             Throw New Exception("<Pridobi sifrant Tabela15>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
