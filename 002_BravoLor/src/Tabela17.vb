@@ -67,7 +67,7 @@ Public Class Tabela17
         Catch ex As Exception
             Throw New Exception("<Pridobi sifrant Tabela17>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
     ''' <summary>
