@@ -67,7 +67,7 @@ Public Class Tabela18
         Catch ex As Exception
             Throw New Exception("<Pridobi sifrant Tabela18>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
     Public Function Pgn(id As Integer) As Double
