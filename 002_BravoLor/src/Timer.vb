@@ -14,8 +14,8 @@ Public Class Timer
     End Sub
     Public Shared Function tReStart() As String
         ' Reset also stops the watch, so tStart must be called again before timing anything.
-        stopWatch.Reset()
         Dim ts As TimeSpan = stopWatch.Elapsed
+        stopWatch.Reset()
         Dim elapsedTime As String = String.Format("{0:00}:{1:00}:{2:00}.{3:00}", ts.Hours, ts.Minutes, ts.Seconds,
                                                       ts.Milliseconds / 10)
         Return elapsedTime
