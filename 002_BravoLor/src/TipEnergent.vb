@@ -75,7 +75,7 @@ Public Class TipEnergent
         Catch ex As Exception
             Throw New Exception("<Pridobi energente>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -125,7 +125,7 @@ Public Class TipEnergent
         Catch ex As Exception
             Throw New Exception("<Pridobi tip energenta>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Function
