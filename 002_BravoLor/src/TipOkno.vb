@@ -76,7 +76,7 @@ Public Class TipOkno
 		Catch ex As Exception
 			Throw New Exception("<Pridobi TipOkno za export>" & vbNewLine & ex.Message)
 		Finally
-			dr.Close()
+			If Not dr Is Nothing Then dr.Close()
 		End Try
 	End Function
 
@@ -170,7 +170,7 @@ Public Class TipOkno
 		Catch ex As Exception
 			Throw New Exception("<Pridobi tip okna>" & vbNewLine & ex.Message)
 		Finally
-			dr.Close()
+			If Not dr Is Nothing Then dr.Close()
 		End Try
 
 	End Sub
