@@ -95,7 +95,7 @@ Public Class TipiOkno
 		Catch ex As Exception
 			Throw New Exception("<Pridobi tipe oken>" & vbNewLine & ex.Message)
 		Finally
-			reader.Close()
+			If reader IsNot Nothing Then reader.Close()
 		End Try
 
 	End Sub
@@ -156,7 +156,7 @@ Public Class TipiOkno
 		Catch ex As Exception
 			Throw New Exception("<Pridobi tipiOkno po lastnostih>" & vbNewLine & ex.Message)
 		Finally
-			reader.Close()
+			If reader IsNot Nothing Then reader.Close()
 		End Try
 
 		j = 0
@@ -210,7 +210,7 @@ Public Class TipiOkno
         Catch ex As Exception
             Throw New Exception("<Pridobi tipiOkno po lastnostih>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         j = 0
@@ -290,7 +290,7 @@ Public Class TipiOkno
         Catch ex As Exception
             Throw New Exception("<Pridobi Naziv tipa okna>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Function
@@ -336,7 +336,7 @@ Public Class TipiOkno
         Catch ex As Exception
             Throw New Exception("<Pridobi uporabljena okna>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Function
