@@ -62,7 +62,7 @@ Public Class TipiTM
         Catch ex As Exception
             Throw New Exception("<Pridobi tipe toplotnih mostov>" & vbNewLine & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
