@@ -102,7 +102,7 @@ Public Class UrParametri
          Throw New System.Exception("<Pridobi UrParametri>" & vbLf &
             ex.Message)
       Finally
-         drSS.Close()
+         If drSS IsNot Nothing Then drSS.Close()
       End Try
    End Sub
 
