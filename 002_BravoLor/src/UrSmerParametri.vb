@@ -139,7 +139,7 @@ Public Class UrSmerParametri
 			Throw New System.Exception("<Pridobi UrSmerParametri>" & vbLf &
 			   ex.Message)
 		Finally
-			drSS.Close()
+			If drSS IsNot Nothing Then drSS.Close()
 		End Try
 	End Sub
 
