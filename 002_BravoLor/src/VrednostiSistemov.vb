@@ -87,7 +87,7 @@ Public Class VrednostiSistemov
             Throw New System.Exception("<Pridobi vrednosti sistemov>" & vbLf &
                ex.Message)
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
     End Sub
@@ -133,7 +133,7 @@ Public Class VrednostiSistemov
             Throw New System.Exception("<Pridobi vrednosti sistemov>" & vbLf &
                ex.Message)
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
         Return ret
