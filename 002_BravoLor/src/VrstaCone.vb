@@ -63,7 +63,7 @@ Public Class VrstaCone
             Throw New System.Exception("<Pridobi sifrant Vrsta cone>" & vbLf &
                  ex.Message)
         Finally
-            drSV.Close()
+            If drSV IsNot Nothing Then drSV.Close()
         End Try
     End Sub
 
