@@ -54,7 +54,7 @@ Public Class VrsteMat
             Throw New System.Exception("<Pridobi skupine materialov>" & vbLf &
                  ex.Message)
         Finally
-            drSV.Close()
+            If drSV IsNot Nothing Then drSV.Close()
         End Try
     End Sub
 
@@ -95,7 +95,7 @@ Public Class VrsteMat
             Throw New System.Exception("<Pridobi vrsto materiala>" & vbLf &
                  ex.Message)
         Finally
-            drSV.Close()
+            If drSV IsNot Nothing Then drSV.Close()
         End Try
 
         Return myHash
