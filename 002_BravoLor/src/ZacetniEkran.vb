@@ -16,14 +16,14 @@ Public Class ZacetniEkran
     End Sub
 
     Private Sub Panel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel1.Click
+        ' Stops here without opening anything unless CheckVersion returned 1.
+        If PreveriVerzijoZaStart() = False Then Exit Sub
+
         ' If an update was found but not installed, the updater is disposed before the start
         ' screen closes.
         If WyUpdater.UpdateStepOn = wyDay.Controls.UpdateStepOn.UpdateAvailable Then
             WyUpdater.Dispose()
         End If
-
-        ' Stops here without opening anything unless CheckVersion returned 1.
-        If PreveriVerzijoZaStart() = False Then Exit Sub
 
         Dim frmOsnovni As New Osnovni
         frmOsnovni.Show()
@@ -37,11 +37,11 @@ Public Class ZacetniEkran
 
     Private Sub Panel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel2.Click
         ' Same sequence as Panel1_Click, but opens OsnovniMEI.
+        If PreveriVerzijoZaStart() = False Then Exit Sub
+
         If WyUpdater.UpdateStepOn = wyDay.Controls.UpdateStepOn.UpdateAvailable Then
             WyUpdater.Dispose()
         End If
-
-        If PreveriVerzijoZaStart() = False Then Exit Sub
 
         Dim frmOsnovniMEI As New OsnovniMEI
         frmOsnovniMEI.Show()
