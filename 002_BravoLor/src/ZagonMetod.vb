@@ -32,7 +32,7 @@ Public Class ZagonMetod
             Throw New System.Exception("<Pridobi ZagonMetode>" & vbLf &
                ex.Message)
         Finally
-            drSS.Close()
+            If drSS IsNot Nothing Then drSS.Close()
         End Try
 
     End Sub
