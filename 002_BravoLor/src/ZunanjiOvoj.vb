@@ -164,7 +164,7 @@ Public Class ZunanjiOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi ZunanjiOvoj za export>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Function
@@ -195,6 +195,7 @@ Public Class ZunanjiOvoj
         VstaviPodatke()
         'Pridobi ID
         pId = PridobiIdent()
+        pNov = False
 
     End Sub
 
@@ -245,7 +246,7 @@ Public Class ZunanjiOvoj
         Catch ex As Exception
             Throw New Exception("<Pridobi zunanji ovoj>" & vbLf & ex.Message)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         Return vrni
