@@ -173,7 +173,12 @@ Public Class cAnalizaCona
         naslov.Font = New Font("Tahoma", 8, FontStyle.Bold)
 
         ' This runs after the styles are created, because FormatirajSeznam applies naslov.
-        If Not analizaNarejena Then LoadIzbranaCona()
+        If Not analizaNarejena Then
+            LoadIzbranaCona()
+        Else
+            gridAnaliza.SetCellStyle(0, 0, naslov)
+            gridHlajenje.SetCellStyle(0, 0, naslov)
+        End If
 
     End Sub
 
