@@ -34,8 +34,8 @@ Public Class cAnalizaKonstrukcije
         gridAnaliza.DataSource = pKonstrukcija.SlojiAnaliza
 
         FormatirajTabeloAnaliza()
-        NapolniVrednostiAnalize()
         NapolniVrednostiChk()
+        NapolniVrednostiAnalize()
 
         ' Attached here rather than with Handles, so the designer's initial Checked states fire
         ' nothing. The handler indexes grid columns that exist only once DataSource is set.
@@ -280,5 +280,6 @@ Public Class cAnalizaKonstrukcije
             .pnlBody.Controls.Add(.comKonstrukcije)
             .pnlBody.Controls.Remove(Me)
         End With
+        Me.Dispose()
     End Sub
 End Class
