@@ -54,6 +54,7 @@ Public Class cAnalizaSistemOVE
             .Caption = text1 & vbLf & text2
             .TextAlignFixed = poravnava
             .Width = dolzina
+            .Format = format
         End With
     End Sub
 
