@@ -238,7 +238,7 @@ Partial Public Class cCona
         cp.Type = CalcPomoc.CalcType.Viri
 
         If txtNotranjiViri.MyText <> "" Then
-            cp.SetZacetneVrednosti(j("UrDanViri"), j("DanViri"), CDbl(j("NotranjiViri")))
+            cp.SetZacetneVrednosti(j("UrDanViri"), j("DanViri"), CDbl(txtNotranjiViri.MyText))
         Else
             cp.SetZacetneVrednosti(j("UrDanViri"), j("DanViri"), CDbl(j("NotranjiViri")))
         End If
