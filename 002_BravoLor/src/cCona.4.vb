@@ -207,7 +207,7 @@ Partial Public Class cCona
         cvp = New CalcViriP
         cvp.Location = IzracunjaPozicijoZaCalc(calcViriP, cvp.Width)
         If txtNotranjiViriP.MyText <> "" Then
-            cvp.SetZacetneVrednosti(CShort(j("UrDanViriP")), CDbl(j("NotranjiViriP")), CDbl(j("MocRazsvetljava")), CDbl(j("MocNaprave")), CInt(j("MocStLjudi")), CDbl(j("NetoPovrsina")))
+            cvp.SetZacetneVrednosti(CShort(j("UrDanViriP")), CDbl(txtNotranjiViriP.MyText), CDbl(j("MocRazsvetljava")), CDbl(j("MocNaprave")), CInt(j("MocStLjudi")), CDbl(j("NetoPovrsina")))
         Else
             cvp.SetZacetneVrednosti(CShort(j("UrDanViriP")), CDbl(j("NotranjiViriP")), CDbl(j("MocRazsvetljava")), CDbl(j("MocNaprave")), CInt(j("MocStLjudi")), CDbl(j("NetoPovrsina")))
         End If
@@ -292,6 +292,7 @@ Partial Public Class cCona
     Private Sub gridCone_AfterSort(ByVal sender As System.Object, ByVal e As C1.Win.C1FlexGrid.SortColEventArgs) Handles gridCone.AfterSort
         ' After sorting, the row of the current zone is found by its Id in column 0 and selected
         ' again.
+        If j Is Nothing Then Exit Sub
         Dim row As Integer = gridCone.FindRow(j.Id, 0, 0, False)
         gridCone.Select(row, 1, False)
     End Sub
