@@ -192,7 +192,7 @@ Public Class cGTOnly
                 frm.filterCriteria = String.Format(" AND (Id IN ({0}))", cGT.Sistem.Item("FilterG2"))
                 'removing toplotne crpalke iz seznama
                 If cGT.Sistem.ToplaVoda AndAlso Not (cGT.Item("idNacinDelovanja") = 2) Then
-                    frm.filterCriteria = String.Format(" AND id <> 13")
+                    frm.filterCriteria &= String.Format(" AND id <> 13")
                 End If
             End If
         End If
@@ -201,7 +201,7 @@ Public Class cGTOnly
 
         frm.RefreshPodatki = New skupni.RefreshPodatkiDelegate(AddressOf RefreshVrstaCallBackFn)
         frm.Location = IzracunjaPozicijoZaPick(txtVrsta)
-        frm.Width = txtVir.Width
+        frm.Width = txtVrsta.Width
         frm.Show()
 
     End Sub
@@ -246,6 +246,7 @@ Public Class cGTOnly
         pnlSub.Controls.Clear()
 
         If subControl IsNot Nothing Then CType(subControl, UserControl).Dispose()
+        subControl = Nothing
 
 
         ' When no type was set at load, the type-specific values are not reset.
@@ -304,6 +305,7 @@ Public Class cGTOnly
 
 
         End If
+        frm.Dispose()
 
     End Sub
 
