@@ -268,9 +268,9 @@ Public Class cGTOnly_1
     End Sub
 
     Private Sub cbPrivzete_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPrivzete.CheckedChanged
-        ' Only in edit mode, so setting Checked while loading or through cbPrivzete_Checked
-        ' neither writes to cGT nor overwrites values.
-        If pEditMode Then
+        ' Only in edit mode and not while loading, so setting Checked while loading or through
+        ' cbPrivzete_Checked outside edit mode neither writes to cGT nor overwrites values.
+        If pEditMode AndAlso Not pLoading Then
             cGT("privzeteVrednosti") = cbPrivzete.Checked
             PoProjektuReadOnly(cbPrivzete.Checked)
             NapolniDovoljeno()
