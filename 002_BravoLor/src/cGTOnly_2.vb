@@ -280,6 +280,7 @@ Public Class cGTOnly_2
             End If
 
             InformativniIzracun()
+            If cbPrivzete.Checked Then NapolniPoProjektu()
         End If
     End Sub
 
