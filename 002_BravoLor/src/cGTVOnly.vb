@@ -165,6 +165,7 @@ Public Class cGTVOnly
         ' recomputes the generator values.
         If cGT("idVirEnergije") <> Id Then
             cGT("idVrstaGTV") = 0
+            cGT("idVirEnergije") = Id
             txtVrsta.MyText = ""
             cGT.PridobiVrednostiVirGT()
             cGT.PridobiVrednostiVrstaGT()
@@ -317,6 +318,7 @@ Public Class cGTVOnly
         If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
 
         End If
+        frm.Dispose()
 
     End Sub
 
