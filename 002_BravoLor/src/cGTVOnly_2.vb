@@ -276,6 +276,7 @@ Public Class cGTVOnly_2
             End If
 
             InformativniIzracun()
+            If cbPrivzete.Checked Then NapolniPoProjektu()
 
         End If
     End Sub
