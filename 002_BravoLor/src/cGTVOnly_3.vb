@@ -388,6 +388,7 @@ Public Class cGTVOnly_3
                 End If
             Next
         End If
+        fKarakteristikaTC.Dispose()
     End Sub
 
     Public Property cbPrivzete_Checked() As Boolean Implements cGTVOnly_I.cbPrivzete_Checked
