@@ -227,9 +227,9 @@ Public Class cHTOnly
     End Sub
 
     Private Sub cbPrivzete_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPrivzete.CheckedChanged
-        ' Setting Checked during loading also raises this event. The edit-mode guard keeps that
-        ' from writing back or refilling values.
-        If pEditMode Then
+        ' Setting Checked during loading also raises this event. The edit-mode and loading guards
+        ' keep that from writing back or refilling values.
+        If pEditMode AndAlso Not pLoading Then
             cHT("privzeteVrednosti") = cbPrivzete.Checked
             PoProjektuReadOnly(cbPrivzete.Checked)
         End If
@@ -281,6 +281,7 @@ Public Class cHTOnly
         cHT("idNacinDelovanja") = Id
         txtNacinDelovanja.MyText = naziv
         HideWhenFormulas()
+        InformativniIzracun()
     End Sub
 
 
