@@ -252,6 +252,7 @@ Public Class cHTVOnly
             txtGT.MyText = nazivi
 
             InformativniIzracun()
+            If cbPrivzete.Checked Then NapolniPoProjektu()
         End If
     End Sub
 
