@@ -541,9 +541,9 @@ Public Class cHlaOnly
         PolniParametre()
     End Sub
     Private Sub cbPrivzete_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPrivzete.CheckedChanged
-        ' Outside edit mode the flag is neither written back nor restyled. This covers the check
-        ' set by PodatkiToForm while loading.
-        If pEditMode Then
+        ' Outside edit mode or while loading the flag is neither written back nor restyled. This
+        ' covers the check set by PodatkiToForm while loading.
+        If pEditMode AndAlso Not pLoading Then
             cHla.Item("privzeteVrednosti") = cbPrivzete.Checked
             PoProjektuReadOnly(cbPrivzete.Checked)
         End If
