@@ -294,9 +294,9 @@ Public Class cHlaOnlyOld
     End Sub
 
     Private Sub cbPrivzete_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPrivzete.CheckedChanged
-        ' Changes outside edit mode are ignored, so setting the loaded value in PodatkiToForm does
-        ' not write back or overwrite column 2.
-        If pEditMode Then
+        ' Changes outside edit mode or while loading are ignored, so setting the loaded value in
+        ' PodatkiToForm does not write back or overwrite column 2.
+        If pEditMode AndAlso Not pLoading Then
             cHla.Item("privzeteVrednosti") = cbPrivzete.Checked
             PoProjektuReadOnly(cbPrivzete.Checked)
         End If
