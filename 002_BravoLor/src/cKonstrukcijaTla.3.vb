@@ -283,7 +283,7 @@ Partial Public Class cKonstrukcijaTla
                 pgridEventSlojiEnabled = True
 
                 lblUmax.Text = formatU(cKonstrukcija("Udov"))
-                lblU.Text = formatU(cKonstrukcija("Rai") + cKonstrukcija("Rae"))
+                lblU.Text = formatU(cKonstrukcija("Ucalc"))
             Else
                 gbSloji.Visible = False
                 lblUmax.Text = ""
