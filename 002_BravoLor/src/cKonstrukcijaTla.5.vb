@@ -268,7 +268,7 @@ Partial Public Class cKonstrukcijaTla
         If cKonstrukcija("idLinkKonstrukcija") <> Id Then
             cKonstrukcija("idLinkKonstrukcija") = Id
             txtLinkKonstrukcija.MyText = naziv
-            cKonstrukcija.IzracunajU()
+            lblU.Text = skupni.formatU(cKonstrukcija.IzracunajU)
         End If
     End Sub
 
