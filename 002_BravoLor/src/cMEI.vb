@@ -573,6 +573,10 @@ Public Class cMEI
         End If
 
         OmogociVnosnaPolja(False)
+        If pNacin = 1 AndAlso oldRowSel < 0 Then
+            btnUredi.Visible = False
+            btnBrisi.Visible = False
+        End If
     End Sub
 
     Private Sub Navigator(ByVal omogoci As Boolean)
@@ -709,7 +713,9 @@ Public Class cMEI
     ''' </summary>
     Private Sub txtZadnjeLeto_ValueChanged(ByVal sender As cTextBox) Handles txtZadnjeLeto.ValueChanged
         If polniPodatke Then Return
-        Dim leto As Integer = CInt(txtZadnjeLeto.MyText) - 2
+        Dim leto As Integer
+        If Not Integer.TryParse(txtZadnjeLeto.MyText, leto) Then Return
+        leto -= 2
         For col As Integer = 4 To 6
             gridEnergenti.Item(1, col) = CStr(leto)
             gridEnergentiSo.Item(1, col) = CStr(leto)
