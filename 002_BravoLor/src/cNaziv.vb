@@ -122,6 +122,7 @@ Public Class cNaziv
         End Get
         Set(ByVal Value As Boolean)
             Me.pDrawLine = Value
+            Me.Invalidate()
         End Set
     End Property
 
