@@ -28,8 +28,8 @@ Public Class cOgrevalaOnly
             Return False
         End If
         cO.Item("naziv") = txtNaziv.MyText
-        cO.Item("pokritjeEnergije") = CDbl(txtPokritjeEnergije.MyText)
         Try
+            cO.Item("pokritjeEnergije") = CDbl(txtPokritjeEnergije.MyText)
             cO.Shrani()
             Return True
         Catch ex As Exception
