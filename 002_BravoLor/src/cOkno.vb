@@ -319,7 +319,7 @@ Public Class cOkno
             l.Item("EnergPrehOkna") = CDbl(txtEnergPrehOkna.MyText)
             l.Item("Povrsina") = CDbl(txtPovrsina.MyText)
             l.Item("Zascita") = CDbl(txtZascita.MyText)
-            l.Item("DelezeZasteklitve") = CDbl(txtDelezZasteklitve.MyText)
+            l.Item("DelezZasteklitve") = CDbl(txtDelezZasteklitve.MyText)
             ' Zones with SifraN "000" hide orientation, tilt and angles, so those values are not
             ' saved. Fs is still recomputed on l.
             If skupni.izbranaCona.Item("SifraN") <> "000" Then
@@ -393,6 +393,7 @@ Public Class cOkno
                 l.Brisi()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Napaka")
+                Exit Sub
             End Try
             Dim r As DataRow = pOkna.Rows.Find(gridOkna.Rows(gridOkna.RowSel)(0))
             pOkna.Rows.Remove(r)
@@ -552,6 +553,10 @@ Public Class cOkno
                     l = New Okno(skupni.izbraniProjekt, skupni.izbranaCona, CInt(pOkna.Rows.Find(gridOkna.Rows(gridOkna.RowSel)(0))(0)))
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    l = Nothing
+                    PolniPodatkeOOknu()
+                    SkrijPrikaziGumbe(False)
+                    Exit Sub
                 End Try
                 PolniPodatkeOOknu()
                 If Not btnUredi.Visible Then SkrijPrikaziGumbe(True)
@@ -847,6 +852,7 @@ Public Class cOkno
 
     Private Sub gridOkna_AfterSort(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.SortColEventArgs) Handles gridOkna.AfterSort
         ' Sorting changes row indices, so the current window is found again by id and reselected.
+        If l Is Nothing Then Exit Sub
         Dim row As Integer = gridOkna.FindRow(l.Id, 0, 0, False)
         gridOkna.Select(row, 1, False)
     End Sub
