@@ -502,10 +502,14 @@ Public Class cProjekt
 
     Private Sub btnPreklici_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPreklici.Click
         If pNacin = 1 Then
-            ' A negative oldRowSel means nothing was selected before New. Selecting it again
-            ' re-raises AfterSelChange and replaces the unsaved m.
+            ' A negative oldRowSel means nothing was selected before New, so the unsaved m is
+            ' dropped here. Otherwise selecting the old row again re-raises AfterSelChange and
+            ' replaces the unsaved m.
             If oldRowSel < 0 Then
                 pnlVsebina.Visible = False
+                m = Nothing
+                skupni.izbraniProjekt = Nothing
+                skupni.OsveziProjekt()
             End If
             gridProjekti.Select(oldRowSel, 1, True)
         Else
@@ -516,6 +520,11 @@ Public Class cProjekt
         End If
 
         OmogociVnosnaPolja(False)
+        If m Is Nothing Then
+            btnUredi.Visible = False
+            btnIzvozi.Visible = False
+            btnBrisi.Visible = False
+        End If
     End Sub
 
     Private Sub Navigator(ByVal omogoci As Boolean)
@@ -601,6 +610,7 @@ Public Class cProjekt
     Private Sub mnuUvozi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUvozi.Click
         Dim id As Integer
         Dim dsProjekt As DataSet
+        Dim dsStari As DataSet = Nothing
         With New OpenFileDialog()
             .Filter = "XML datoteke (*.xml)|*.xml|Vse datoteke (*.*)|*.*"
             .FilterIndex = 1
@@ -612,26 +622,34 @@ Public Class cProjekt
                 ' external resources.
                 nastavitve.DtdProcessing = DtdProcessing.Prohibit
                 nastavitve.XmlResolver = Nothing
-                Using bralnik As XmlReader = XmlReader.Create(.FileName, nastavitve)
-                    dsProjekt.ReadXml(bralnik, XmlReadMode.Auto)
-                End Using
+                Try
+                    Using bralnik As XmlReader = XmlReader.Create(.FileName, nastavitve)
+                        dsProjekt.ReadXml(bralnik, XmlReadMode.Auto)
+                    End Using
 
-                ' Export names the DataSet "ExpT" plus the project id. Only files whose DataSet
-                ' name has that prefix are accepted.
-                If Not dsProjekt.DataSetName.StartsWith("ExpT") Then
-                    MsgBox("Izbrani XML ni pravilen za to verzijo programa!", MsgBoxStyle.Exclamation, "Uvoz projekta")
+                    ' Export names the DataSet "ExpT" plus the project id. Only files whose DataSet
+                    ' name has that prefix are accepted.
+                    If Not dsProjekt.DataSetName.StartsWith("ExpT") OrElse dsProjekt.Tables("Projekt") Is Nothing OrElse dsProjekt.Tables("Projekt").Rows.Count = 0 Then
+                        MsgBox("Izbrani XML ni pravilen za to verzijo programa!", MsgBoxStyle.Exclamation, "Uvoz projekta")
+                        Exit Sub
+                    End If
+
+                    ' unid identifies the project independently of its local id. A result above zero
+                    ' means the project is already stored here.
+                    id = Projekt.PridobiIdPoUNID(CType(dsProjekt.Tables("Projekt")(0)("unid"), Guid))
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Napaka")
                     Exit Sub
-                End If
-
-                ' unid identifies the project independently of its local id. A result above zero
-                ' means the project is already stored here.
-                id = Projekt.PridobiIdPoUNID(CType(dsProjekt.Tables("Projekt")(0)("unid"), Guid))
+                End Try
 
                 If id > 0 Then
                     If MsgBox("Projekt že obstaja. Prepišem?", MsgBoxStyle.YesNo, "Uvoz projekta") = MsgBoxResult.Yes Then
                         Dim delProjekt As Projekt = New Projekt(id)
                         ' Overwriting deletes the existing project first. The import below then
-                        ' inserts the file's data, which keeps the original unid.
+                        ' inserts the file's data, which keeps the original unid. A copy of the
+                        ' existing project is kept in dsStari until the import completes.
+                        dsStari = New DataSet(String.Format("ExpT{0}", id))
+                        delProjekt.NewExport(dsStari)
                         delProjekt.Brisi()
                     Else
                         Dim datum As String = String.Format(" -Import{0:d.M.yyyy H:mm}", Now)
@@ -662,7 +680,16 @@ Public Class cProjekt
                 End If
 
                 Dim newProjekt As Projekt = New Projekt(True)
-                newProjekt.NewImport(dsProjekt)
+                Try
+                    newProjekt.NewImport(dsProjekt)
+                Catch ex As Exception
+                    ' Puts the overwritten project back when the import does not complete.
+                    If dsStari IsNot Nothing Then
+                        Dim obnovljen As Projekt = New Projekt(True)
+                        obnovljen.NewImport(dsStari)
+                    End If
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Napaka")
+                End Try
 
                 pgridEventEnabled = False
                 Me.projekti.PridobiProjekte()
@@ -736,7 +763,7 @@ Public Class cProjekt
 
         txtTempProjekt.MyText = CType(m.Item("TProjektna"), String) & " " & Chr(176) & "C"
         txtTempPrim.MyText = CType(m.Item("TPrimankljaj"), String) & " Kdan/a"
-        txtEnergijaSevanja.MyText = String.Format("{0:#0.##} kWh/m²", m.Item("EnergijaSevanja"))
+        txtEnergijaSevanja.MyText = String.Format("{0:#0.##} kWh/m²a", m.Item("EnergijaSevanja"))
     End Sub
 
     Private Sub gridMesec_BeforeRowColChange(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RangeEventArgs) Handles gridMesec.BeforeRowColChange
@@ -748,7 +775,8 @@ Public Class cProjekt
     End Sub
 
     Private Sub gridProjekti_AfterSort(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.SortColEventArgs) Handles gridProjekti.AfterSort
-        ' Keeps the current project selected after sorting. This requires m to be set.
+        ' Keeps the current project selected after sorting, when one is set.
+        If Me.m Is Nothing Then Exit Sub
         Dim rindex As Integer = gridProjekti.FindRow(Me.m.Id, 0, 0, False)
         gridProjekti.Select(rindex, 1, False)
 
