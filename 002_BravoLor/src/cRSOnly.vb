@@ -74,6 +74,7 @@ Public Class cRSOnly
             If pickVrstaRS.Visible Then pickVrstaRS.BringToFront()
             lblCirkulacija.Visible = False
             pnlCirkulacija.Visible = False
+            gridInput.Rows(1).Visible = True
         ElseIf cRS.Item("idNacinDelovanja") = 2 Then
             lblVrstaRS.Visible = False
             txtVrstaRS.Visible = False
@@ -444,6 +445,11 @@ Public Class cRSOnly
     Private Sub RefreshNacinDelovanjaCallBackFn(ByVal Id As Integer, ByVal naziv As String)
         cRS.Item("idNacinDelovanja") = Id
         txtNacinDelovanja.MyText = naziv
+        NapolniVnosneObrazceGrid()
+        InformativniIzracun()
+        If cRS.Item("privzeteVrednosti") Then
+            NapolniPoProjektu()
+        End If
         HideWhenFormulas()
     End Sub
     Private Sub pickVrstaRS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pickVrstaRS.Click
