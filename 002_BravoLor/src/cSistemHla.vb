@@ -57,7 +57,7 @@ Public Class cSistemHla
         If Me.selectedData Then
             Me.pnlVsebina.Visible = True
         Else
-            Me.pnlVsebina.Visible = True
+            Me.pnlVsebina.Visible = False
         End If
         Me.SkrijPrikaziGumbe(Me.selectedData)
     End Sub
@@ -91,7 +91,11 @@ Public Class cSistemHla
     Private Sub PolniPodatkeOsistemuGrid(Optional ByVal editMode As Boolean = False)
         Me.pnlForm.SuspendLayout()
         Me.pnlForm.Controls.Clear()
-        If Me.cSistem Is Nothing Then Return
+        If Me.comSistem IsNot Nothing Then Me.comSistem.Dispose()
+        If Me.cSistem Is Nothing Then
+            Me.pnlForm.ResumeLayout(False)
+            Return
+        End If
         Me.comSistem = New cHlaOnly
         comSistem.SuspendLayout()
         comSistem.cHla = Me.cSistem
@@ -299,7 +303,7 @@ Public Class cSistemHla
                         For icProps = 1 To wizSubStr.Length - 1
 
                             wizProperty = wizSubStr(icProps).Split("="c)
-                            If wizProperty.Length > 0 Then
+                            If wizProperty.Length > 1 Then
                                 cSistem.Item(wizProperty(0)) = convertValue(wizProperty(1))
                                 If wizProperty(0).Substring(0, 2).ToUpper = "ID" Then
                                     ' A name starting with ID also fills the item named by the
@@ -321,6 +325,8 @@ Public Class cSistemHla
 
         Dim i As Integer = 0
         Dim tmpProp As Object
+
+        If aryCHlajenjaWiz.Count = 0 Then Exit Sub
 
 
         Do
