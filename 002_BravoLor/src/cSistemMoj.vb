@@ -83,6 +83,7 @@ Public Class cSistemMoj
 
         Me.pnlForm.SuspendLayout()
         ' The previous detail control is always removed, so a null cSistem leaves the panel empty.
+        If comSistem IsNot Nothing Then comSistem.Dispose()
         Me.pnlForm.Controls.Clear()
 
         If cSistem Is Nothing Then
