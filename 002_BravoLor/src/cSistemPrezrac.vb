@@ -94,7 +94,11 @@ Public Class cSistemPrezrac
     Private Sub PolniPodatkeOsistemuGrid(Optional ByVal editMode As Boolean = False)
         Me.pnlForm.SuspendLayout()
         Me.pnlForm.Controls.Clear()
-        If cSistem Is Nothing Then Exit Sub
+        If comSistem IsNot Nothing Then comSistem.Dispose()
+        If cSistem Is Nothing Then
+            Me.pnlForm.ResumeLayout(False)
+            Exit Sub
+        End If
 
         comSistem = New cPrezracOnly
         comSistem.SuspendLayout()
