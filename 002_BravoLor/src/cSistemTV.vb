@@ -441,11 +441,13 @@ Public Class cSistemTV
 
     Private Sub NovGT()
         oldRowSelPovezani = gridPovezani.RowSel
+        Dim prejsnjiGT As GeneratorTV = cGT
         cGT = New GeneratorTV(cSistem, True)
         ' The system's StGen caps regular and solar generators together. With StGen 3, two
         ' generators plus one solar collector already fill it.
         If cSistem.GT(False).stGen + cSistem.GT(False).stSol = cSistem.Item("StGen") Then
             MsgBox("Vnešeno je že maksimalno število generatorjev!", MsgBoxStyle.Information, "Sistem tople vode")
+            cGT = prejsnjiGT
             Exit Sub
         End If
 
@@ -480,11 +482,13 @@ Public Class cSistemTV
 
     Private Sub NovRS()
         oldRowSelPovezani = gridPovezani.RowSel
+        Dim prejsnjiRS As RazvodniSistemTV = cRS
         cRS = New RazvodniSistemTV(cSistem, True)
         ' Every distribution system needs a zone not yet used by another one. When none is left,
         ' nothing is entered.
         If cRS.NeuporabljeneCone().Length = 0 Then
             MsgBox("Vse cone so že uporabljene")
+            cRS = prejsnjiRS
             Exit Sub
         End If
 
