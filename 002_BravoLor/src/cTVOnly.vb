@@ -26,16 +26,16 @@ Public Class cTVOnly
         End If
 
 
-        cSistem("Naziv") = txtNaziv.MyText
-        cSistem("StGen") = CInt(txtSteviloGen.MyText)
-        cSistem("StHra") = CInt(txtSteviloHra.MyText)
-        cSistem("VolH1") = CDbl(txtVolH1.MyText)
-        cSistem("VolH2") = CDbl(txtVolH2.MyText)
-        cSistem("TempTV") = CDbl(txtTempTV.MyText)
-        cSistem("TempHV") = CDbl(txtTempHV.MyText)
-
-        ' If saving fails, the values already copied into cSistem above remain there.
         Try
+            cSistem("Naziv") = txtNaziv.MyText
+            cSistem("StGen") = CInt(txtSteviloGen.MyText)
+            cSistem("StHra") = CInt(txtSteviloHra.MyText)
+            cSistem("VolH1") = CDbl(txtVolH1.MyText)
+            cSistem("VolH2") = CDbl(txtVolH2.MyText)
+            cSistem("TempTV") = CDbl(txtTempTV.MyText)
+            cSistem("TempHV") = CDbl(txtTempHV.MyText)
+
+            ' If saving fails, the values already copied into cSistem above remain there.
             cSistem.Shrani()
             Return True
         Catch ex As Exception
@@ -222,7 +222,7 @@ Public Class cTVOnly
     End Sub
 
     Private Sub txtSteviloHra_ValueChanged(ByVal sender As cTextBox) Handles txtSteviloHra.ValueChanged
-        If cSistem Is Nothing Then Exit Sub
+        If cSistem Is Nothing OrElse Not IsNumeric(txtSteviloHra.MyText) Then Exit Sub
         ' StHra is stored before HideWhenFormulas, because that method reads the count from
         ' cSistem.
         cSistem("StHra") = CInt(txtSteviloHra.MyText)
