@@ -78,7 +78,7 @@ Public Class TipiTV : Inherits System.Data.DataTable
 		Catch ex As Exception
 			Throw New Exception("<Pridobi tipe sistemov tople vode>" & vbNewLine & ex.Message)
 		Finally
-			dr.Close()
+			If dr IsNot Nothing Then dr.Close()
 		End Try
 
 	End Sub
@@ -148,7 +148,7 @@ Public Class TipKonstrukcije : Inherits DataTable
 		Catch ex As Exception
 			Throw New Exception("<Pridobi tip konstrukcije>" & vbNewLine & ex.Message)
 		Finally
-			dr.Close()
+			If dr IsNot Nothing Then dr.Close()
 		End Try
 
 	End Sub
@@ -183,7 +183,7 @@ Public Class TipKonstrukcije : Inherits DataTable
 		Catch ex As Exception
 			Throw New Exception("<Pridobi tip konstrukcije>" & vbNewLine & ex.Message)
 		Finally
-			dr.Close()
+			If dr IsNot Nothing Then dr.Close()
 		End Try
 		Return h
 	End Function
@@ -218,7 +218,7 @@ Public Class TipKonstrukcije : Inherits DataTable
 		Catch ex As Exception
 			Throw New Exception("<Pridobi prvi tip konstrukcije>" & vbNewLine & ex.Message)
 		Finally
-			dr.Close()
+			If dr IsNot Nothing Then dr.Close()
 		End Try
 		Return h
 	End Function
