@@ -216,6 +216,7 @@ Public Class cToplotniMost
             End If
             If Not IsDBNull(cTM.Item("PotSlika")) Then
                 ' PotSlika is a path relative to the application directory.
+                If pboxTip.Image IsNot Nothing Then pboxTip.Image.Dispose()
                 pboxTip.Image = System.Drawing.Image.FromFile(pDir & cTM.Item("PotSlika"))
                 ToolTip1.SetToolTip(pboxTip, cTM.Item("ToolTip"))
             Else
@@ -378,18 +379,21 @@ Public Class cToplotniMost
 
     Private Sub btnPreklici_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreklici.Click
         pEditMode = False
-        ' With no row selected before Nov (oldRowSel -1), cancelling clears the form, hides the
-        ' list and unchecks all radios so the mode can be chosen again.
+        ' With no row selected before Nov (oldRowSel -1), cancelling clears the form. If the zone
+        ' has no bridges, it also hides the list and unchecks all radios so the mode can be
+        ' chosen again.
         If pNacin = 1 Then
             gridTM.Select(oldRowSel, 1, True)
             If oldRowSel = -1 Then
                 selectedData = False
                 SkrijPrikaziVsebino()
                 PolniPodatkeOTM()
-                SkrijSeznam()
-                rbDolocitev.Checked = False
-                rbPovecanje.Checked = False
-                rbNedefinirano.Checked = False
+                If pToplotniMostovi.Rows.Count = 0 Then
+                    SkrijSeznam()
+                    rbDolocitev.Checked = False
+                    rbPovecanje.Checked = False
+                    rbNedefinirano.Checked = False
+                End If
             End If
         Else
             ' The record is reloaded to drop changes made to cTM during editing, such as Metoda
@@ -407,6 +411,7 @@ Public Class cToplotniMost
             cTM.Brisi()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Napaka")
+            Exit Sub
         End Try
 
         row = pToplotniMostovi.Rows.Find(gridTM.Rows(gridTM.RowSel)(0))
@@ -615,6 +620,7 @@ Public Class cToplotniMost
                     txtPrehodnost.Enabled = False
                     txtPrehodnost.MyText = ""
                     pickPicture.Visible = True
+                    pickPicture.Enabled = True
                     ' Catalogue types use Metoda 1. ψ is cleared and locked until a catalogue
                     ' picture is picked.
                     cTM.Item("Metoda") = 1
