@@ -128,9 +128,9 @@ Public Class cZunanjiOvoj
         If PreveriPodatke() Then
             ' The check only rejects blank text. The conversion itself follows the current
             ' culture's number format.
-            pZunanjiOvoj("Ucalc") = CDbl(txtUcalc.MyText)
-            pZunanjiOvoj("Povrsina") = CDbl(txtPovrsina.MyText)
             Try
+                pZunanjiOvoj("Ucalc") = CDbl(txtUcalc.MyText)
+                pZunanjiOvoj("Povrsina") = CDbl(txtPovrsina.MyText)
                 pZunanjiOvoj.Shrani()
                 ' This runs only after Shrani succeeds. On failure the fields stay editable and
                 ' navigation stays locked.
