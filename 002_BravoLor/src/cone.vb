@@ -98,11 +98,15 @@ Public Class cone
             ' exception is carried over.
             Throw New Exception("<Pridobi cone>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
     Public Sub PridobiPoVecId(ByVal ids As String)
+        If PreveriSeznamId(ids) = "" Then
+            Rows.Clear()
+            Return
+        End If
         Dim cmdstr As String = "SELECT idCona, Naziv, NetoVolumen, NetoPovrsina " & _
                                 "FROM Cona WHERE idProjekt=? and idCona in (" & PreveriSeznamId(ids) & ") order by idCona asc"
         Dim rdr As OleDb.OleDbDataReader = Nothing
@@ -129,7 +133,7 @@ Public Class cone
         Catch ex As Exception
             Throw New Exception("<Pridobi cone>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
@@ -178,8 +182,8 @@ Public Class cone
 
                         ' A row whose idCona is null or 0 stands for all zones. It gets the name
                         ' "Vse cone" and the totals of the heated zones.
-                        If i = 0 Then
-                            If dr.Item(i) Is Nothing OrElse dr.Item(i) Is DBNull.Value OrElse dr.Item(i) = 0 Then
+                        If i = Columns.Count - 1 Then
+                            If dr.Item(0) Is Nothing OrElse dr.Item(0) Is DBNull.Value OrElse dr.Item(0) = 0 Then
                                 dr.Item(1) = "Vse cone"
                                 dr.Item(2) = pNetoVolumenVseh
                                 dr.Item(3) = pNetoPovrsinaVseh
@@ -193,7 +197,7 @@ Public Class cone
         Catch ex As Exception
             Throw New Exception("<Pridobi cone>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
@@ -227,8 +231,8 @@ Public Class cone
                     For i = 0 To Columns.Count - 1
                         dr.Item(i) = rdr.GetValue(i)
 
-                        If i = 0 Then
-                            If dr.Item(i) Is Nothing OrElse dr.Item(i) Is DBNull.Value OrElse dr.Item(i) = 0 Then
+                        If i = Columns.Count - 1 Then
+                            If dr.Item(0) Is Nothing OrElse dr.Item(0) Is DBNull.Value OrElse dr.Item(0) = 0 Then
                                 dr.Item(1) = "Vse cone"
                                 dr.Item(2) = pNetoVolumenVseh
                                 dr.Item(3) = pNetoPovrsinaVseh
@@ -241,7 +245,7 @@ Public Class cone
         Catch ex As Exception
             Throw New Exception("<Pridobi neogrevane cone>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
     '****************************************************************************
@@ -287,8 +291,8 @@ Public Class cone
                     For i = 0 To Columns.Count - 1
                         dr.Item(i) = rdr.GetValue(i)
                     Next
-                    If i = 2 Then
-                        If dr.Item(i) Is Nothing OrElse dr.Item(i) Is DBNull.Value OrElse dr.Item(i) = 0 Then
+                    If i = Columns.Count Then
+                        If dr.Item(0) Is Nothing OrElse dr.Item(0) Is DBNull.Value OrElse dr.Item(0) = 0 Then
                             dr.Item(1) = "Vse cone"
                             dr.Item(2) = pNetoVolumenVseh
                         End If
@@ -299,7 +303,7 @@ Public Class cone
         Catch ex As Exception
             Throw New Exception("<Pridobi nerazsvetljene cone>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
@@ -320,12 +324,14 @@ Public Class cone
 
         ' This empties the table, so callers load their rows after this call.
         Rows.Clear()
+        pNetoVolumenVseh = 0
+        pNetoPovrsinaVseh = 0
         Try
             rdr = cmd.ExecuteReader()
             If rdr.HasRows Then
                 rdr.Read()
-                ' SUM gives null when the project has no heated zones. The totals then keep their
-                ' previous values, which start at 0.
+                ' SUM gives null when the project has no heated zones. The totals then stay at
+                ' 0, as they are reset above.
                 If rdr.GetValue(0) IsNot Nothing AndAlso rdr.GetValue(0) IsNot DBNull.Value Then
                     pNetoVolumenVseh = rdr.GetValue(0)
                     pNetoPovrsinaVseh = rdr.GetValue(1)
@@ -334,7 +340,7 @@ Public Class cone
         Catch ex As Exception
             Throw New Exception("<Pridobi volumen in površino vseh con>" & vbLf & ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
 
@@ -345,12 +351,17 @@ Public Class cone
 
         Dim cmd As New OleDb.OleDbCommand(cmdstr, con)
         rdr = cmd.ExecuteReader()
-        If rdr.HasRows Then
-            rdr.Read()
-            Return rdr.GetDouble(0)
-        Else
-            Return 0
-        End If
+        Try
+            If rdr.HasRows Then
+                rdr.Read()
+                If rdr.IsDBNull(0) Then Return 0
+                Return rdr.GetDouble(0)
+            Else
+                Return 0
+            End If
+        Finally
+            rdr.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -387,6 +398,7 @@ Public Class cone
 
             End While
         End If
+        rdr.Close()
 
 
         If list("0").ToString.Length > 0 Then list("0") = list("0").ToString.Substring(1)
@@ -410,9 +422,9 @@ Public Class cone
         Dim sumPovrsina As Double = 0
         Dim stContZaIzpis As Integer = 0
 
+        Dim rdr As OleDb.OleDbDataReader = Nothing
         Try
             Dim cmdstr As String = "SELECT Visina, NetoPovrsina From cona where idCona in (" & PreveriSeznamId(seznamCon) & ")"
-            Dim rdr As OleDb.OleDbDataReader = Nothing
 
             Dim cmd As New OleDb.OleDbCommand(cmdstr, con)
             rdr = cmd.ExecuteReader()
@@ -435,6 +447,8 @@ Public Class cone
             End If
         Catch ex As Exception
             povprecnoVisina = 0
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
 
         Return povprecnoVisina
