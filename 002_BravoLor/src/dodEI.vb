@@ -10,7 +10,12 @@ Public Class dodEI
         ofd.Multiselect = False
         If ofd.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            Dim imgOriginal As Image = Image.FromFile(ofd.FileName)
+            Dim imgOriginal As Image
+            Try
+                imgOriginal = Image.FromFile(ofd.FileName)
+            Catch ex As OutOfMemoryException
+                Exit Sub
+            End Try
             Dim novaW As Integer
             Dim novaH As Integer
             Dim sirOkv As Double
@@ -36,13 +41,18 @@ Public Class dodEI
                 novaW = CInt(imgOriginal.Width * procNova)
             End If
 
+            Dim staraSlika As Image = imgSlika.Image
             imgSlika.Image = ResizeImage(imgOriginal, novaW, novaH)
+            If staraSlika IsNot Nothing Then staraSlika.Dispose()
+            imgOriginal.Dispose()
         End If
     End Sub
 
     Public Shared Function ResizeImage(ByVal SourceImage As Image, ByVal TargetWidth As Integer, ByVal TargetHeight As Integer) As Bitmap
         ' Wraps any Image in a Bitmap so that the Bitmap overload does the scaling.
-        Return ResizeImage(New Bitmap(SourceImage), TargetWidth, TargetHeight)
+        Using bmWrapped As New Bitmap(SourceImage)
+            Return ResizeImage(bmWrapped, TargetWidth, TargetHeight)
+        End Using
     End Function
 
     Public Shared Function ResizeImage(ByVal bmSource As Bitmap, ByVal TargetWidth As Integer, ByVal TargetHeight As Integer) As Bitmap
