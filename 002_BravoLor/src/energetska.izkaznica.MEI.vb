@@ -333,6 +333,9 @@ Public Class frmPrintMEI
         ' Every chart method writes the same razredT.bmp in the current directory and inserts it
         ' at once, so the calls must stay one after another.
         mEnergMapBit.Save("razredT.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+        mPtEnergMap.Dispose()
+        mEnergMapBit.Dispose()
+        hImage.Dispose()
         Dim hTable As TXTextControl.Table = Me.txPrint.Tables.GetItem(tabelaId)
         Me.txPrint.Selection.Start = hTable.Cells.GetItem(1, 1).Start - 1
         Dim hTxImage As TXTextControl.Image = New TXTextControl.Image("razredT.bmp", 1)
@@ -392,6 +395,9 @@ Public Class frmPrintMEI
         mPtEnergMap.DrawString(String.Format("{0:#0} kg/m²a", emisije), fontArialB, Drawing.Brushes.Black, location + 58, tableHeadline)
 
         mEnergMapBit.Save("razredT.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+        mPtEnergMap.Dispose()
+        mEnergMapBit.Dispose()
+        hImage.Dispose()
         Dim hTable As TXTextControl.Table = Me.txPrint.Tables.GetItem(500)
         Me.txPrint.Selection.Start = hTable.Cells.GetItem(1, 1).Start - 1
         Dim hTxImage As TXTextControl.Image = New TXTextControl.Image("razredT.bmp", 1)
@@ -437,6 +443,9 @@ Public Class frmPrintMEI
         aaa = mPtEnergMap.MeasureString(String.Format("{0:#0} kWh/a", Me.pIzkazStavbe.RabaEnergije), fontArialRazred)
         mPtEnergMap.DrawString(String.Format("{0:#0} kWh/a", Me.pIzkazStavbe.RabaEnergije), fontArialRazred, Drawing.Brushes.Black, 360 - CInt(aaa.Width / 2), 210)
         mEnergMapBit.Save("MEIGraf.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+        mPtEnergMap.Dispose()
+        mEnergMapBit.Dispose()
+        hImage.Dispose()
         Dim hTable As TXTextControl.Table = Me.txPrint.Tables.GetItem(700)
         Me.txPrint.Selection.Start = hTable.Cells.GetItem(1, 1).Start - 1
         Dim hTxImage As TXTextControl.Image = New TXTextControl.Image("MEIGraf.bmp", 1)
@@ -502,6 +511,7 @@ Public Class frmPrintMEI
             Case 8 'Slika in manjkajoči podatki
                 Dim frmHV As New dodEI
                 Dim tf As TextField
+                Dim datum As DateTime
 
                 tf = Me.txPrint.TextFields.GetItem(101)
                 If tf IsNot Nothing Then
@@ -512,21 +522,21 @@ Public Class frmPrintMEI
                 If tf IsNot Nothing Then
                     If tf.Text <> "" Then
                         ' The text must be in the dd.MM.yyyy form written by PolniPoljaNaRTF.
-                        ' These fields are editable, and any other text makes ParseExact throw.
-                        ' Empty text leaves the picker's own value.
-                        frmHV.dtIzVeljaDo.Value = DateTime.ParseExact(tf.Text, "dd.MM.yyyy", CultureInfo.CurrentCulture)
+                        ' These fields are editable, and any other text leaves the picker's own
+                        ' value, as empty text does.
+                        If DateTime.TryParseExact(tf.Text, "dd.MM.yyyy", CultureInfo.CurrentCulture, DateTimeStyles.None, datum) Then frmHV.dtIzVeljaDo.Value = datum
                     End If
                 End If
                 tf = Me.txPrint.TextFields.GetItem(604)
                 If tf IsNot Nothing Then
                     If tf.Text <> "" Then
-                        frmHV.dtPoobIzd.Value = DateTime.ParseExact(tf.Text, "dd.MM.yyyy", CultureInfo.CurrentCulture)
+                        If DateTime.TryParseExact(tf.Text, "dd.MM.yyyy", CultureInfo.CurrentCulture, DateTimeStyles.None, datum) Then frmHV.dtPoobIzd.Value = datum
                     End If
                 End If
                 tf = Me.txPrint.TextFields.GetItem(607)
                 If tf IsNot Nothing Then
                     If tf.Text <> "" Then
-                        frmHV.dtPoobIzde.Value = DateTime.ParseExact(tf.Text, "dd.MM.yyyy", CultureInfo.CurrentCulture)
+                        If DateTime.TryParseExact(tf.Text, "dd.MM.yyyy", CultureInfo.CurrentCulture, DateTimeStyles.None, datum) Then frmHV.dtPoobIzde.Value = datum
                     End If
                 End If
 
@@ -573,6 +583,7 @@ Public Class frmPrintMEI
                         Me.txPrint.Images.Add(pImageEI, TXTextControl.HorizontalAlignment.Center, -1, TXTextControl.ImageInsertionMode.AtTextCursor)
                     End If
                 End If
+                frmHV.Dispose()
         End Select
     End Sub
 
