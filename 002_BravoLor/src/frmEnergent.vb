@@ -51,7 +51,7 @@ Public Class frmEnergent
             Else
                 vVrednost = txtLeto1.MyText
             End If
-            If vVrednost = 0 Then
+            If vVrednost <= 0 Then
                 MsgBox("Podatek za " & lblLeto1.Text & " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto1.Focus()
                 vOk = False
@@ -63,7 +63,7 @@ Public Class frmEnergent
             Else
                 vVrednost = txtLeto2.MyText
             End If
-            If vVrednost = 0 Then
+            If vVrednost <= 0 Then
                 MsgBox("Podatek za " & lblLeto2.Text & " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto2.Focus()
                 vOk = False
@@ -75,7 +75,7 @@ Public Class frmEnergent
             Else
                 vVrednost = txtLeto3.MyText
             End If
-            If vVrednost = 0 Then
+            If vVrednost <= 0 Then
                 MsgBox("Podatek za " & lblLeto3.Text & " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto3.Focus()
                 vOk = False
@@ -127,7 +127,7 @@ Public Class frmEnergent
 
         txtPorabljeno.MyText = pEnergent("Porabljeno")
         txtPrimarna.MyText = pEnergent("Primarna")
-        txtEmisije.MyText = pEnergent("CO2")
+        txtEmisije.MyText = pEnergent("Emisije")
 
         setKurilnostLabel()
         vcEnable = True
@@ -184,9 +184,9 @@ Public Class frmEnergent
 
         Dim vKurilnost As Double
 
-        Dim vLeto1 As Integer
-        Dim vLeto2 As Integer
-        Dim vLeto3 As Integer
+        Dim vLeto1 As Double
+        Dim vLeto2 As Double
+        Dim vLeto3 As Double
 
         Dim vPorabljeno As Double
         Dim vStLet As Integer = 0
@@ -257,7 +257,7 @@ Public Class frmEnergent
         pEnergent("Emisije") = vEmisije
     End Sub
     Private handleChangePorabljeno As Boolean = True
-    Private Sub txtFields_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtPorabljeno.ValueChanged, txtLeto2.ValueChanged, txtLeto3.ValueChanged, txtLeto1.ValueChanged, txtDelezOVE.ValueChanged
+    Private Sub txtFields_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtPorabljeno.ValueChanged, txtLeto2.ValueChanged, txtLeto3.ValueChanged, txtLeto1.ValueChanged, txtDelezOVE.ValueChanged, txtKurilnost.ValueChanged
         If handleChangePorabljeno Then
             NapolniIzracune()
         End If
@@ -315,7 +315,7 @@ Public Class frmEnergent
 
         txtPorabljeno.MyText = pEnergent("Porabljeno")
         txtPrimarna.MyText = pEnergent("Primarna")
-        txtEmisije.MyText = pEnergent("CO2")
+        txtEmisije.MyText = pEnergent("Emisije")
 
         lblEnota1.Text = pEnergent("Enota")
         lblEnota2.Text = pEnergent("Enota")
