@@ -128,7 +128,7 @@ Public Class frmEnergentSO
         txtOdvedenaT.MyText = pEnergent("OdvedenoT")
         txtOdvedenaE.MyText = pEnergent("OdvedenoE")
         txtPrimarna.MyText = pEnergent("Primarna")
-        txtEmisije.MyText = pEnergent("CO2")
+        txtEmisije.MyText = pEnergent("Emisije")
         vcEnable = True
     End Sub
 
@@ -222,7 +222,7 @@ Public Class frmEnergentSO
 
     End Sub
 #Region "Osvezevanje polj pri spremembah"
-    Private Sub txtFields_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtLeto2.ValueChanged, txtOdvedenaE.ValueChanged, txtOdvedenaT.ValueChanged, txtLeto3.ValueChanged, txtLeto1.ValueChanged
+    Private Sub txtFields_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtLeto2.ValueChanged, txtOdvedenaE.ValueChanged, txtOdvedenaT.ValueChanged, txtLeto3.ValueChanged, txtLeto1.ValueChanged, txtKurilnost.ValueChanged
         NapolniIzracune()
     End Sub
 
@@ -256,7 +256,7 @@ Public Class frmEnergentSO
         txtSpecificneC02.MyText = pEnergent("FaktorCO2")
         txtDelezOVE.MyText = pEnergent("OVE")
         txtPrimarna.MyText = pEnergent("Primarna")
-        txtEmisije.MyText = pEnergent("CO2")
+        txtEmisije.MyText = pEnergent("Emisije")
         lblEnota1.Text = pEnergent("Enota")
         lblEnota2.Text = pEnergent("Enota")
         lblEnota3.Text = pEnergent("Enota")
@@ -290,26 +290,27 @@ Public Class frmEnergentSO
         Else
             pEnergent("Kurilnost") = CDbl(txtKurilnost.MyText)
         End If
-        pEnergent("Leto1") = CDbl(txtLeto1.MyText)
-        pEnergent("Leto2") = CDbl(txtLeto2.MyText)
-        pEnergent("Leto3") = CDbl(txtLeto3.MyText)
-        pEnergent("Kurilnost") = CDbl(txtKurilnost.MyText)
-        pEnergent("OVE") = CDbl(txtDelezOVE.MyText)
-        pEnergent("Porabljeno") = CDbl(txtPretvorjenoT.MyText)
-        pEnergent("PretvorjenoT") = CDbl(txtPretvorjenoT.MyText)
-        pEnergent("PretvorjenoE") = CDbl(txtPretvorjenoE.MyText)
-        pEnergent("OdvedenoT") = CDbl(txtOdvedenaT.MyText)
-        pEnergent("OdvedenoE") = CDbl(txtOdvedenaE.MyText)
+        pEnergent("OVE") = VrednostDbl(txtDelezOVE.MyText)
+        pEnergent("Porabljeno") = VrednostDbl(txtPretvorjenoT.MyText)
+        pEnergent("PretvorjenoT") = VrednostDbl(txtPretvorjenoT.MyText)
+        pEnergent("PretvorjenoE") = VrednostDbl(txtPretvorjenoE.MyText)
+        pEnergent("OdvedenoT") = VrednostDbl(txtOdvedenaT.MyText)
+        pEnergent("OdvedenoE") = VrednostDbl(txtOdvedenaE.MyText)
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
+    Private Function VrednostDbl(ByVal s As String) As Double
+        If String.IsNullOrEmpty(s) Then Return 0
+        Return CDbl(s)
+    End Function
+
     Private Sub txtPretvorjenoT_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtPretvorjenoT.ValueChanged
-        If CDbl(txtPretvorjenoT.MyText) > 100 Then
+        If VrednostDbl(txtPretvorjenoT.MyText) > 100 Then
             pEnergent("PretvorjenoT") = 100
             txtPretvorjenoT.MyText = pEnergent("PretvorjenoT")
         Else
-            pEnergent("PretvorjenoT") = CDbl(txtPretvorjenoT.MyText)
+            pEnergent("PretvorjenoT") = VrednostDbl(txtPretvorjenoT.MyText)
         End If
 
         ' Heat and electricity shares always add up to 100. Example: 70 in gives 30 out, and
