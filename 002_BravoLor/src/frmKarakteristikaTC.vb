@@ -72,8 +72,9 @@ Public Class frmKarakteristikaTC
                 End With
                 Me.Width = 252
 
+            Case Else
+                Me.Width = gridInput.Width
         End Select
-        Me.Width = gridInput.Width
     End Sub
     Private Sub OmogociVnos()
         ' True opens the grid for entry with Potrdi and Prekliči; False locks the grid and shows
