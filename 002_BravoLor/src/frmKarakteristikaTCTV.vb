@@ -128,9 +128,10 @@ Public Class frmKarakteristikaTCTV
                     .Cols(9).Visible = False
                 End With
                 Width = 252
+            Case Else
+                Width = gridInput.Width
+                Width = gridInputTV.Width
         End Select
-        Width = gridInput.Width
-        Width = gridInputTV.Width
     End Sub
 
     ''' <summary>
