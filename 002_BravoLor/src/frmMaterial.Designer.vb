@@ -472,7 +472,7 @@ Partial Class frmMaterial
         Me.txtLamb.CheckInput = True
         Me.txtLamb.ErrorMessage = "Toplotna prevodnost je obvezno vnoso polje"
         Me.txtLamb.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.txtLamb.InputFormat = BravoLor.cTextBox.eInputFormat.Niz
+        Me.txtLamb.InputFormat = BravoLor.cTextBox.eInputFormat.SteviloZDecimalko
         Me.txtLamb.LineColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.txtLamb.Location = New System.Drawing.Point(136, 104)
         Me.txtLamb.MaxLength = 20
