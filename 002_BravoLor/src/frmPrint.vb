@@ -48,43 +48,48 @@ Public Class frmPrint
         'preveri stevilo vrstic
         With konstrukcija.Sloji.DefaultView
             Dim i2 As Short
+            Dim n As Integer = .Count
+            dorvinoI = konstrukcija.Sloji.DorvinoPanelSloj
+
+            If dorvinoI >= 0 Then
+                n += 1
+
+                ' Column 15 of the panel's row picks the heading text. Any code other than 4,
+                ' 5 or 6 leaves the heading cell empty.
+                Select Case CInt(konstrukcija.Sloji.Rows(dorvinoI).Item(15))
+                    'QB slojevi
+                    Case 4
+                        NazivSloja = "Qbiss One"
+                    Case 5
+                        NazivSloja = "Qbiss Air"
+                    Case 6
+                        NazivSloja = "Trimoterm"
+                    Case Else
+                        NazivSloja = ""
+                End Select
+            End If
 
             ' The template keeps one header row, so its data rows number Rows.Count - 1 and the
             ' first data row is row 2. Example: 6 rows (5 data) with 3 layers removes rows 6 and 5
             ' and leaves 4.
-            If .Count < tabela.Rows.Count - 1 Then
+            If n < tabela.Rows.Count - 1 Then
                 ' Rows go from the bottom up so that removing one does not shift the index of the
                 ' next to remove. Row 2 is never removed, so a list with no layers still leaves
                 ' one empty data row.
-                For i2 = tabela.Rows.Count To .Count + 2 Step -1
+                For i2 = tabela.Rows.Count To n + 2 Step -1
                     If i2 > 2 Then
                         Dim s1 As TableRow = tabela.Rows.GetItem(i2)
                         s1.[Select]()
                         tabela.Rows.Remove()
                     End If
                 Next
-            ElseIf .Count > tabela.Rows.Count - 1 Then
+            ElseIf n > tabela.Rows.Count - 1 Then
                 Dim s As Short = .Count - tabela.Rows.Count + 1
-                dorvinoI = konstrukcija.Sloji.DorvinoPanelSloj
 
                 If dorvinoI >= 0 Then
                     ' The panel needs a heading row of its own on top of its layers, hence one row
                     ' more than there are layers.
                     s += 1
-
-                    ' Column 15 of the panel's row picks the heading text. Any code other than 4,
-                    ' 5 or 6 leaves the heading cell empty.
-                    Select Case CInt(konstrukcija.Sloji.Rows(dorvinoI).Item(15))
-                        'QB slojevi
-                        Case 4
-                            NazivSloja = "Qbiss One"
-                        Case 5
-                            NazivSloja = "Qbiss Air"
-                        Case 6
-                            NazivSloja = "Trimoterm"
-                        Case Else
-                            NazivSloja = ""
-                    End Select
                 End If
 
                 If s > 0 Then
