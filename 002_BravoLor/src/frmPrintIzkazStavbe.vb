@@ -216,12 +216,12 @@ Public Class frmPrintIzkazStavbe
     End Sub
 
     ''' <summary>
-    ''' This switches ReadAndSelect to ReadOnly and marks every body and header text field editable.
-    ''' A second click keeps ReadOnly and marks the same fields again.
+    ''' This switches ReadOnly to ReadAndSelect and marks every body and header text field editable.
+    ''' A second click keeps ReadAndSelect and marks the same fields again.
     ''' </summary>
     Private Sub EditMode()
-        If txPrint.EditMode = TXTextControl.EditMode.ReadAndSelect Then _
-            txPrint.EditMode = TXTextControl.EditMode.ReadOnly
+        If txPrint.EditMode = TXTextControl.EditMode.ReadOnly Then _
+            txPrint.EditMode = TXTextControl.EditMode.ReadAndSelect
 
         Dim tf As TextField
         ' Set all header/footer text fields editable
@@ -285,7 +285,7 @@ Public Class frmPrintIzkazStavbe
 
             Case 8
                 'datum in kraj izpisa
-                Dim frmKrajPrint As New frmKrajPrint
+                Using frmKrajPrint As New frmKrajPrint
                 frmKrajPrint.Kraj = izbraniProjekt("IzpisKraj")
                 frmKrajPrint.Datum = izbraniProjekt("IzpisDatum")
                 If frmKrajPrint.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -306,6 +306,7 @@ Public Class frmPrintIzkazStavbe
                         tf.Text = frmKrajPrint.Datum
                     End If
                 End If
+                End Using
 
         End Select
 
