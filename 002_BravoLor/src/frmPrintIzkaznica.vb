@@ -304,6 +304,9 @@ Public Class frmPrintIzkaznica
 
 
         b.Save("razredT.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+        imgRazred.Dispose()
+        g.Dispose()
+        b.Dispose()
 
         Dim Tablica As TXTextControl.Table = txPrint.Tables.GetItem(300)
         ' Selection.Start is one less than the cell's Start here, which puts the insertion point
@@ -355,6 +358,9 @@ Public Class frmPrintIzkaznica
         defYText = defYText + 54
 
         b.Save("razredT.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+        imgRazred.Dispose()
+        g.Dispose()
+        b.Dispose()
 
         Dim Tablica As TXTextControl.Table = txPrint.Tables.GetItem(400)
         txPrint.Selection.Start = Tablica.Cells.GetItem(1, 1).Start - 1
@@ -428,6 +434,9 @@ Public Class frmPrintIzkaznica
         g.DrawString(String.Format("{0:#0} kg/m²a", emisije), fontArialB, Brushes.Black, defY + 58, defYText)
 
         b.Save("razredT.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+        imgRazred.Dispose()
+        g.Dispose()
+        b.Dispose()
 
         Dim Tablica As TXTextControl.Table = txPrint.Tables.GetItem(500)
         txPrint.Selection.Start = Tablica.Cells.GetItem(1, 1).Start - 1
@@ -580,19 +589,19 @@ Public Class frmPrintIzkaznica
                     dodajEIForma.txtStIzkaznica.Text = dodajEIFormaEI.Text
                 End If
                 dodajEIFormaEI = txPrint.TextFields.GetItem(102)
-                ' ParseExact expects the dd.MM.yyyy form written at load. An empty field leaves
-                ' the dialog's default date, and text edited into another form throws
-                ' FormatException.
+                ' The dd.MM.yyyy form written at load is read back. An empty field, or text edited
+                ' into another form, leaves the dialog's default date.
+                Dim datum As DateTime
                 If Not dodajEIFormaEI Is Nothing AndAlso dodajEIFormaEI.Text <> "" Then
-                    dodajEIForma.dtIzVeljaDo.Value = DateTime.ParseExact(dodajEIFormaEI.Text, "dd.MM.yyyy", System.Globalization.CultureInfo.CurrentCulture)
+                    If DateTime.TryParseExact(dodajEIFormaEI.Text, "dd.MM.yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, datum) Then dodajEIForma.dtIzVeljaDo.Value = datum
                 End If
                 dodajEIFormaEI = txPrint.TextFields.GetItem(604)
                 If Not dodajEIFormaEI Is Nothing AndAlso dodajEIFormaEI.Text <> "" Then
-                    dodajEIForma.dtPoobIzd.Value = DateTime.ParseExact(dodajEIFormaEI.Text, "dd.MM.yyyy", System.Globalization.CultureInfo.CurrentCulture)
+                    If DateTime.TryParseExact(dodajEIFormaEI.Text, "dd.MM.yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, datum) Then dodajEIForma.dtPoobIzd.Value = datum
                 End If
                 dodajEIFormaEI = txPrint.TextFields.GetItem(607)
                 If Not dodajEIFormaEI Is Nothing AndAlso dodajEIFormaEI.Text <> "" Then
-                    dodajEIForma.dtPoobIzde.Value = DateTime.ParseExact(dodajEIFormaEI.Text, "dd.MM.yyyy", System.Globalization.CultureInfo.CurrentCulture)
+                    If DateTime.TryParseExact(dodajEIFormaEI.Text, "dd.MM.yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, datum) Then dodajEIForma.dtPoobIzde.Value = datum
                 End If
                 ' On OK each value goes both into its document field and into
                 ' skupni.izbraniProjekt, which is where the load step reads these four fields
@@ -670,6 +679,7 @@ Public Class frmPrintIzkaznica
         ' the element order of the file. WriteStartDocument(False) adds standalone="no" to the
         ' declaration.
         writer = New System.Xml.XmlTextWriter(xmlFileName, System.Text.Encoding.UTF8)
+        Try
         writer.WriteStartDocument(False)
         writer.Formatting = System.Xml.Formatting.Indented
         writer.Indentation = 2
@@ -685,7 +695,9 @@ Public Class frmPrintIzkaznica
         writer.WriteEndElement() 'End reiXmlPrenos
 
         writer.WriteEndDocument()
-        writer.Close()
+        Finally
+            writer.Close()
+        End Try
     End Sub
 
     Private Sub ExportProjektData()
