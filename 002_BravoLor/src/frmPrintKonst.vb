@@ -102,6 +102,7 @@ Public Class frmPrintKonst
             tmpRT.Selection.Start = tf.Start - 1
             tmpRT.Selection.Length = tf.Length
             tmpRT.Selection.ForeColor = Color.DarkGray
+            tmpRT.Selection.FontName = tmpRT.Font.Name
             tf.Text = "x"
         End If
     End Sub
