@@ -227,7 +227,7 @@ Partial Class frmTipOkno
         Me.txtEnergPrehZasteklitve.CheckInput = True
         Me.txtEnergPrehZasteklitve.ErrorMessage = "Energijska preh. je obvezno vnoso polje"
         Me.txtEnergPrehZasteklitve.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.txtEnergPrehZasteklitve.InputFormat = BravoLor.cTextBox.eInputFormat.Niz
+        Me.txtEnergPrehZasteklitve.InputFormat = BravoLor.cTextBox.eInputFormat.SteviloZDecimalko
         Me.txtEnergPrehZasteklitve.LineColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.txtEnergPrehZasteklitve.Location = New System.Drawing.Point(271, 49)
         Me.txtEnergPrehZasteklitve.MaxLength = 20
