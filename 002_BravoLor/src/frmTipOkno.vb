@@ -131,6 +131,7 @@ Public Class frmTipOkno
             Catch ex As Exception
                 MsgBox(ex.Message)
                 Me.Close()
+                Exit Sub
             End Try
 
         End If
