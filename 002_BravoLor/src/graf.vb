@@ -48,6 +48,15 @@ Public Class graf
 
             ' The bitmap takes the control's size at this moment. Unpainted pixels stay
             ' transparent.
+            If (Not IsNothing(oG)) Then oG.Dispose()
+            If (Not IsNothing(oGraph)) Then
+                pictureMain.Image = Nothing
+                oGraph.Dispose()
+                oGraph = Nothing
+            End If
+            If (Not IsNothing(oPen)) Then oPen.Dispose()
+            If (Not IsNothing(oFont)) Then oFont.Dispose()
+            If (Not IsNothing(oSolidBrush)) Then oSolidBrush.Dispose()
             oGraph = New Bitmap(Me.Width, Me.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
             oG = Graphics.FromImage(oGraph)
 
@@ -94,7 +103,7 @@ Public Class graf
 
         Try
             If (bInitializedSheet = False Or posodobljeno = True) Then
-                initializeGraphSheet()
+                If (Not initializeGraphSheet()) Then Return False
             End If
 
             Me.Invalidate()
@@ -273,6 +282,7 @@ Public Class graf
         otg.Clear(Color.White)
         otg.DrawRectangle(Pens.Black, New Rectangle(0, 0, mImage.Width - 1, mImage.Height - 1))
         otg.DrawImage(oGraph, 0, 0)
+        otg.Dispose()
 
         Return mImage
     End Function
