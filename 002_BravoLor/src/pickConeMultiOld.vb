@@ -108,9 +108,10 @@ Public Class pickConeMultiOld
       ' 2) selektirani red povemo, katerega imamo pridobljenega v pIdConaIn spremenljivki ... 
       Dim t() = pIdConaIn.Split(",")
       For j = 0 To t.Count - 1
-        ' Each comma-separated entry of pIdConaIn must parse as an integer and match a value in
-        ' hidden column 0, because the returned row index is used directly.
-        Grid.Rows(Grid.FindRow(CInt(t(j)), 0, 0, False, True, False)).Selected = True
+        ' Each comma-separated entry of pIdConaIn must parse as an integer; entries that match no
+        ' value in hidden column 0 are skipped.
+        Dim r As Integer = Grid.FindRow(CInt(t(j)), 0, 0, False, True, False)
+        If r >= 0 Then Grid.Rows(r).Selected = True
       Next
     End If
 
@@ -230,7 +231,7 @@ Public Class pickConeMultiOld
   End Sub
 
   ' zapremo brez upeljave izbire ...
-  Private Sub pickConeMulti_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
+  Private Sub pickConeMulti_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus, MyBase.Deactivate
     ' Clicking outside the pop-up cancels, the same as Preklici.
     Me.Close()
   End Sub
