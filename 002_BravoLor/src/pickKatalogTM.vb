@@ -65,7 +65,9 @@ Public Class pickKatalogTM
         ' Image i, item i and Tag i all refer to catalogue row i. Both lists are cleared first so
         ' these indexes stay aligned.
         For i = 0 To pKatalogTM.Rows.Count - 1
-            imList.Images.Add(Image.FromFile(pKatalogTM.Rows(i).Item("PotSlika")))
+            Using slika As Image = Image.FromFile(pKatalogTM.Rows(i).Item("PotSlika"))
+                imList.Images.Add(New Bitmap(slika))
+            End Using
             ' Thickness-dependent types show no ψ label, because their values come from the
             ' Debeline and Prehodnosti lists.
             If pKatalogTM.Rows(i).Item("JeDebelina") Then
@@ -80,7 +82,7 @@ Public Class pickKatalogTM
         Next
 
         If TMIndex >= 0 Then
-            listTM.Items(TMIndex).Checked = True
+            listTM.Items(TMIndex).Selected = True
         End If
         listTM.Focus()
     End Sub
