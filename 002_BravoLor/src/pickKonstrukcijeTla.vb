@@ -90,6 +90,7 @@ Public Class pickKonstrukcijeTla
     End Sub
 
     Private Sub pickNacinGradnje_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+        tt.Dispose()
         If pPrenos Then
             If Not pParControl Is Nothing Then
                 Dim con As cKonstrukcijaTla
