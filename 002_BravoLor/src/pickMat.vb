@@ -139,6 +139,7 @@ Public Class pickMat
                                 End If
                                 cKonstrukt.txtMaterial.MyText = frmMaterial.Podatki.Item("ime")
                             End If
+                            frmMaterial.Dispose()
                         Else
                             cKonstrukt.cInputSloj.Item("idMaterial") = pMateriali.Rows(Grid.RowSel).Item(0)
                             cKonstrukt.cInputSloj.Item("lamb") = pMateriali.Rows(Grid.RowSel).Item(2)
@@ -204,6 +205,7 @@ Public Class pickMat
                                 End If
                                 cKonstrukt.txtMaterial.MyText = frmMaterial.Podatki.Item("ime")
                             End If
+                            frmMaterial.Dispose()
                         Else
                             cKonstrukt.cInputSloj.Item("idMaterial") = pMateriali.Rows(Grid.RowSel).Item(0)
                             cKonstrukt.cInputSloj.Item("lamb") = pMateriali.Rows(Grid.RowSel).Item(2)
