@@ -79,7 +79,7 @@ Public Class pickMultiNew
     ''' <summary>
     ''' Losing focus closes like cancel, with nothing reported.
     ''' </summary>
-    Private Sub pickConeMulti_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LostFocus
+    Private Sub pickConeMulti_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LostFocus, Me.Deactivate
         Me.Close()
     End Sub
 End Class
