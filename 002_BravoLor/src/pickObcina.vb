@@ -67,7 +67,7 @@ Public Class pickObcina
   Private Sub obcineGrid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles obcineGrid.Click
     If Not izhodEnabled Then Exit Sub
 
-    If obcineGrid.RowSel >= 0 Then
+    If obcineGrid.RowSel > 0 Then
       pPrenos = True
       Me.Close()
     End If
