@@ -71,7 +71,7 @@ Public Class pickPrevodnost
 
     Private Sub btnSprejmi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSprejmi.Click
 
-        pPrevodnost = gridPrevodnost.Row
+        pPrevodnost = CDbl(gridPrevodnost(gridPrevodnost.Row, gridPrevodnost.Cols.Fixed))
 
         Me.Close()
 
