@@ -40,7 +40,7 @@ Partial Class pickSencilaStalno
         Me.Grid.KeyActionEnter = C1.Win.C1FlexGrid.KeyActionEnum.None
         Me.Grid.Location = New System.Drawing.Point(0, 0)
         Me.Grid.Name = "Grid"
-        Me.Grid.Rows.Count = 8
+        Me.Grid.Rows.Count = 3
         Me.Grid.Rows.DefaultSize = 19
         Me.Grid.Rows.Fixed = 0
         Me.Grid.ScrollBars = System.Windows.Forms.ScrollBars.None
