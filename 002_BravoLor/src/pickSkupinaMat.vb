@@ -96,6 +96,7 @@ Public Class pickSkupinaMat
                             cKonstrukcija.cInputSloj.Item("idSkupinaMat") = frmSkupinaMat.Id
                             cKonstrukcija.txtMatVSkupini.MyText = frmSkupinaMat.Podatki("Naziv")
                         End If
+                        frmSkupinaMat.Dispose()
                     Else
                         cKonstrukcija.cInputSloj.Item("idSkupinaMat") = pSkupinaMat.Rows(Grid.RowSel)(0)
                         cKonstrukcija.txtMatVSkupini.MyText = pSkupinaMat.Rows(Grid.RowSel)(kolona)
@@ -123,6 +124,7 @@ Public Class pickSkupinaMat
                             cKonstrukcija.cInputSloj.Item("idSkupinaMat") = frmSkupinaMat.Id
                             cKonstrukcija.txtMatVSkupini.MyText = frmSkupinaMat.Podatki("Naziv")
                         End If
+                        frmSkupinaMat.Dispose()
                     Else
                         cKonstrukcija.cInputSloj.Item("idSkupinaMat") = pSkupinaMat.Rows(Grid.RowSel)(0)
                         cKonstrukcija.txtMatVSkupini.MyText = pSkupinaMat.Rows(Grid.RowSel)(kolona)
