@@ -49,7 +49,7 @@ Public Class pickSmer
                 Grid(1, 0) = "JV,JZ"
                 Grid(2, 0) = "V,Z"
                 Grid(3, 0) = "SV,SZ"
-                Grid(4, 0) = "Z"
+                Grid(4, 0) = "S"
             Case Else
                 Me.Height = 154
                 Grid(0, 0) = "S"
