@@ -59,6 +59,7 @@ Public Class pickTipiOkno : Inherits Form
         ' A right click first selects the row under the mouse, so that delete works on that row.
         ' The menu appears only for DovoljenZaBrisanje or Uporabljen; other results show nothing.
         If e.Button = Windows.Forms.MouseButtons.Right Then
+            If Grid.MouseRow < 0 Then Return
             Grid.Select(Grid.MouseRow, Grid.MouseCol)
             Dim IdTipOkno As Integer = Grid.Rows(Grid.RowSel).Item(0)
             Dim koliko As TipiOkno.eMoznostiBrisanja = pTipiOkno.MoznostBrisanja(IdTipOkno)
@@ -127,6 +128,6 @@ Public Class pickTipiOkno : Inherits Form
         Dim [TO] As New TipOkno(IdTipOkno)
         [TO].Brisi()
         ' Reloads the list so the deleted type disappears.
-        pTipiOkno.Pridobi(True, False)
+        pTipiOkno.Pridobi(True, showQbisAir)
     End Sub
 End Class
