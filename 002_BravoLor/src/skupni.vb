@@ -214,7 +214,7 @@ Public Module skupni
         Catch ex As Exception
             Throw New Exception("<Pridobi mesečne podatke TPrim>" + vbLf + ex.Message)
         Finally
-            rdrTPrim.Close()
+            If rdrTPrim IsNot Nothing Then rdrTPrim.Close()
         End Try
         PridobiDDMesec = TPrim
     End Function
@@ -586,7 +586,7 @@ Public Module skupni
         Catch ex As Exception
             Throw New Exception("<Pridobi mesečne podatke TPrim>" + vbLf + ex.Message)
         Finally
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         End Try
     End Sub
     ''' <summary>
