@@ -2,6 +2,7 @@ Public Class wizHla1
     Public selectedGenCodes As String = ""
     Public selectedType As Integer = 0
     Public selectedImage As Image
+    Private loadedImages As New System.Collections.Generic.List(Of Image)
     Private Sub btns_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim btnClicked As Syncfusion.Windows.Forms.ButtonAdv
         btnClicked = sender
@@ -43,10 +44,20 @@ Public Class wizHla1
             tTipBtn.SetToolTip(ENOx, oTipi.Rows(i).Item("Naziv"))
             ' The picture path is read relative to the working directory; a missing file throws
             ' and stops the form from loading.
-            ENOx.BackgroundImage = Image.FromFile("." + oTipi.Rows(i).Item("PotSlika"))
+            Using fileImage As Image = Image.FromFile("." + oTipi.Rows(i).Item("PotSlika"))
+                ENOx.BackgroundImage = New Bitmap(fileImage)
+            End Using
+            loadedImages.Add(ENOx.BackgroundImage)
             ENOx.BackgroundImageLayout = ImageLayout.Stretch
             AddHandler ENOx.Click, AddressOf btns_Click
             Me.pnlSelectImages.Controls.Add(ENOx)
         Next
+    End Sub
+
+    Private Sub wizHla1_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        For Each img As Image In loadedImages
+            If img IsNot selectedImage Then img.Dispose()
+        Next
+        loadedImages.Clear()
     End Sub
 End Class
