@@ -53,7 +53,13 @@ Public Class wizOg1
         podatkiTipiTV.Pridobi()
 
         ' Clears the old buttons so a reload does not add a second set.
+        Dim oldBtns(pnlSelectImages.Controls.Count - 1) As Control
+        pnlSelectImages.Controls.CopyTo(oldBtns, 0)
         pnlSelectImages.Controls.Clear()
+        For Each oldBtn As Control In oldBtns
+            If oldBtn.BackgroundImage IsNot Nothing Then oldBtn.BackgroundImage.Dispose()
+            oldBtn.Dispose()
+        Next
 
         Dim i As Integer = 0
         Dim btn As ButtonAdv
