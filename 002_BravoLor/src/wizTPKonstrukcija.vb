@@ -16,6 +16,7 @@ Public Class wizTPKonstrukcija
     Private idSkMatPlocevinaZ As Integer
     Private idSkMatPlocevinaZPrezrac As Integer
     Private idSkMatIzolacija As Integer
+    Private nalozeneSlike As New System.Collections.Generic.List(Of Image)
 
     ''' <summary>
     ''' This is the panel from the last gallery click, and Nothing before any click.
@@ -114,11 +115,21 @@ Public Class wizTPKonstrukcija
             btn.Tag = New With {.Naziv = tp.Rows(i).Item("Naziv"), .Nastavitve = tp.Rows(i).Item("Nastavitve")}
             ' The image path is taken relative to the current working directory. A missing file
             ' makes Image.FromFile throw.
-            btn.BackgroundImage = Image.FromFile("." + tp.Rows(i).Item("PotSlika"))
+            Using img As Image = Image.FromFile("." + tp.Rows(i).Item("PotSlika"))
+                btn.BackgroundImage = New Bitmap(img)
+            End Using
+            nalozeneSlike.Add(btn.BackgroundImage)
             btn.BackgroundImageLayout = ImageLayout.Center
             AddHandler btn.Click, AddressOf btns_Click
             pnlSelectImages.Controls.Add(btn)
         Next
+    End Sub
+
+    Private Sub wizTPKonstrukcija_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        For Each slika As Image In nalozeneSlike
+            If slika IsNot selectedImage Then slika.Dispose()
+        Next
+        nalozeneSlike.Clear()
     End Sub
 
     Friend Function SplitToolTip(ByVal strOrig As String) As String
