@@ -25,6 +25,7 @@ Public Class wizTPOkna
     Public delezZasteklitve As Double = 0.7
     Dim ts As DorvinoPanel     ' izbrani panel
     Dim tso As DorvinoOkno     ' mogoce je izbrano okno
+    Dim nalozeneSlike As New System.Collections.Generic.List(Of Image)
 
     Public ReadOnly Property IzbraniPanel() As DorvinoPanel
         Get
@@ -192,7 +193,10 @@ Public Class wizTPOkna
                 .Tag = New With {.Naziv = tp.Rows(i)("Naziv"), .Nastavitve = IIf(IsDBNull(tp.Rows(i)("Nastavitve")), "", tp.Rows(i)("Nastavitve"))}
                 ' PotSlika is appended to ".", so the image path resolves against the current
                 ' working directory.
-                .BackgroundImage = System.Drawing.Image.FromFile("." + tp.Rows(i)("PotSlika"))
+                Using slika As Image = System.Drawing.Image.FromFile("." + tp.Rows(i)("PotSlika"))
+                    .BackgroundImage = New Bitmap(slika)
+                End Using
+                nalozeneSlike.Add(.BackgroundImage)
                 .BackgroundImageLayout = ImageLayout.Center
 
                 ' dodaj event handlerja
@@ -201,6 +205,13 @@ Public Class wizTPOkna
             End With
             Me.pnlSelectImages.Controls.Add(bt)
         Next i
+    End Sub
+
+    Private Sub wizTPOkna_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        For Each slika As Image In nalozeneSlike
+            If slika IsNot selectedImage Then slika.Dispose()
+        Next
+        nalozeneSlike.Clear()
     End Sub
     ''' <summary>
     ''' Wraps text longer than 80 characters at spaces into lines of about 75 characters, joined
@@ -415,7 +426,7 @@ Public Class wizTPOkna
             ' The transmittance list depends on the core (see htPropustnost), so an earlier
             ' transmittance choice is cleared when the core changes.
             If pidPropustnost > -1 Then
-                pidPropustnost = 0
+                pidPropustnost = -1
                 txtPropustnost.MyText = ""
             End If
         End If
