@@ -5,6 +5,7 @@ Public Class wizTV1
     Public selectedGenCodes As String = ""
     Public selectedType As Integer = 0
     Public selectedImage As Image
+    Private loadedImages As New System.Collections.Generic.List(Of Image)
 
     Private Sub btns_Click(ByVal sender As Object, ByVal e As EventArgs)
 
@@ -12,12 +13,12 @@ Public Class wizTV1
         Dim btn As Syncfusion.Windows.Forms.ButtonAdv = DirectCast(sender, Syncfusion.Windows.Forms.ButtonAdv)
 
 
-        ' Each button's TabIndex is its row position, and index + 1 is the lookup key. This only
-        ' finds the right row if the keys run 1, 2, 3… in row order.
-        txtIzbranSistem.Text = tipiTV.Rows.Find(btn.TabIndex + 1).Item("Naziv")
+        ' Each button's TabIndex is its row position, so the row is read by position and not
+        ' looked up by key.
+        txtIzbranSistem.Text = tipiTV.Rows.Item(btn.TabIndex).Item("Naziv")
         selectedGenCodes = btn.Tag.ToString()
-        ' Uses the same index + 1 offset as the name lookup above, so type and name stay in step.
-        selectedType = btn.TabIndex + 1
+        ' Takes the key of the same row as the name above, so type and name stay in step.
+        selectedType = CInt(tipiTV.Rows.Item(btn.TabIndex).Item(tipiTV.PrimaryKey(0)))
 
         selectedImage = btn.BackgroundImage
 
@@ -70,7 +71,10 @@ Public Class wizTV1
                 tTipBtn.SetToolTip(btns, SplitToolTip(tipiTV.Rows.Item(i).Item("Naziv")))
 
                 ' The leading "." makes the stored path relative to the working directory.
-                btns.BackgroundImage = Image.FromFile(("." + tipiTV.Rows.Item(i).Item("PotSlika")))
+                Using fileImage As Image = Image.FromFile(("." + tipiTV.Rows.Item(i).Item("PotSlika")))
+                    btns.BackgroundImage = New Bitmap(fileImage)
+                End Using
+                loadedImages.Add(btns.BackgroundImage)
                 btns.BackgroundImageLayout = ImageLayout.Stretch
                 AddHandler btns.Click, AddressOf btns_Click
 
@@ -83,6 +87,13 @@ Public Class wizTV1
 
     End Sub
 
+
+    Private Sub wizTV1_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        For Each img As Image In loadedImages
+            If img IsNot selectedImage Then img.Dispose()
+        Next
+        loadedImages.Clear()
+    End Sub
 
     Friend Function SplitToolTip(ByVal strOrig As String) As String
         Dim strWhitespace As String = " "
