@@ -140,4 +140,30 @@ Public Class KonstrukcijaTlaTests
         End Using
     End Sub
 
+    ''' <summary>The analysis joins the increase of U into one cell; the next zone chosen, without one, joins none.</summary>
+    <Fact>
+    Public Sub TheConstructionAnalysisOfTheNextZoneJoinsNoRowOfTheLast()
+        Using f As Osnovni = Odpri("lblProjekt")
+            For Each metoda As Integer In New Integer() {1, 0}
+                Dim tm As New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, True)
+                tm("Naziv") = "Most " & metoda : tm("Metoda") = metoda : tm("Prehodnost") = 0.05
+                tm("idKatalogTM") = DBNull.Value : tm("idTipTM") = DBNull.Value
+                tm.Shrani()
+            Next
+            Dim klet As New Cona(skupni.izbraniProjekt, True)
+            klet("Cona") = "Klet"
+            klet.Shrani()
+            klet = New Cona(skupni.izbraniProjekt, skupni.PridobiIdent())
+
+            Sprozi(f.lblAnalizaKonstrukcij, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            Dim a As cAnalizaKonstrukcij = f.pnlBody.Controls(0)
+            Assert.True(a.gridKonstOvoj.Rows(a.gridKonstOvoj.FindRow("Most 0", 1, 0, False)).AllowMerging)
+            ' the zone picker's choice
+            skupni.izbranaCona = klet
+            a.Cona = "Klet"
+            Assert.Equal(-1, a.gridKonstOvoj.FindRow("Most 0", 1, 0, False))
+            Assert.False(Enumerable.Range(0, a.gridKonstOvoj.Rows.Count).Any(Function(r) a.gridKonstOvoj.Rows(r).AllowMerging))
+        End Using
+    End Sub
+
 End Class
