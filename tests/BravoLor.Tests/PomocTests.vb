@@ -26,4 +26,26 @@ Public Class PomocTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AClearedGainsFieldLeavesTheDialogWorking()
+        Using f As New BravoLor.CalcPomoc
+            f.Type = BravoLor.CalcPomoc.CalcType.Viri
+            f.SetZacetneVrednosti(12, 6, 3.5)
+            f.Show()
+            f.txtDanTemp.MyText = ""
+            Sprozi(f.txtDanTemp, "OnLeave")
+            f.bntOK.PerformClick()
+            ' 12 h at 0 and 12 h at 1
+            Assert.Equal(0.5, f.CalculateValue, 6)
+        End Using
+        ' summer: by day 2 W/m² + 500 W and two people over 100 m², by night 2.7 W/m²
+        Using f As New BravoLor.CalcViriP
+            f.SetZacetneVrednosti(12, 6, 2, 500, 2, 100)
+            f.Show()
+            f.txtStLjudi.MyText = ""
+            f.bntOK.PerformClick()
+            Assert.Equal(6.0, f.CalculateValue, 6)
+        End Using
+    End Sub
+
 End Class
