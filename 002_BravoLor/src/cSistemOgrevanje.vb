@@ -497,11 +497,13 @@ Public Class cSistemOgrevanje
 
     Private Sub NovGT()
         oldRowSelPovezani = gridPovezani.RowSel
+        Dim prejsnjiGT As GeneratorToplote = cGT
         cGT = New GeneratorToplote(cSistem, True)
         ' The limit is the system column StGen, compared with the regular and solar generators
         ' already stored.
         If cSistem.GT.stGen + cSistem.GT.stSol = cSistem("StGen") Then
             MsgBox("Vnešeno je že maksimalno število generatorjev!", MsgBoxStyle.Information, "Sistem ogrevanja")
+            cGT = prejsnjiGT
             Exit Sub
         End If
         ' With room for three and two regular generators but no solar one, the new generator gets
@@ -528,6 +530,7 @@ Public Class cSistemOgrevanje
 
     Private Sub NovRS()
         oldRowSelPovezani = gridPovezani.RowSel
+        Dim prejsnjiRS As RazvodniSistem = cRS
         cRS = New RazvodniSistem(cSistem, True)
         ' i counts the operating modes (idNacinDelovanja 1 and 2) that still have unused zones,
         ' and filterNamembnostRS limits the new distribution system to those modes. If only mode 2
@@ -546,6 +549,7 @@ Public Class cSistemOgrevanje
         End If
         If i = 0 Then
             MsgBox("Vse cone so že uporabljene")
+            cRS = prejsnjiRS
             Exit Sub
         ElseIf i = 2 Then
             cSistem("filterNamembnostRS") = " AND (id = 1 OR id = 2)"
