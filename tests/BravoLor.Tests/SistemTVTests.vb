@@ -236,6 +236,25 @@ Public Class SistemTVTests
         Assert.Equal(250.0, volumen())
     End Sub
 
+    ' Nov on the generator tab of a system already at its one generator says so; the generator still
+    ' selected is the one Briši then deletes.
+    <Fact>
+    Public Sub GeneratorRefusedAtTheLimitLeavesTheSelectedOneToDelete()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        NovKotel(s, "1")
+        Using f As New Osnovni, d As New Dialogi(Dialogi.Gumb("OK"), Dialogi.Gumb("Yes"))
+            Dim c As cSistemTV = SistemiOveTests.OdpriSekcijo(f, f.lblToplaVoda, "Hiša")
+            c.gridSistemi.Select(1, 1)
+            c.tabSistem.SelectedTab = c.tpGeneratorji
+            c.gridPovezani.Select(1, 1)
+            c.btnNovPovezani.PerformClick()
+            c.btnBrisiPovezani.PerformClick()
+            Assert.Equal({"Vnešeno je že maksimalno število generatorjev!", "Brisali boste izbrani generator toplote. Nadaljujem?"}, d.Sporocila)
+        End Using
+        Assert.Equal(0, New SistemTV(p, s.Id).GT().Rows.Count)
+    End Sub
+
     <Fact>
     Public Sub WizardBuildsTheSystemOfTheChosenTypeWithGeneratorDistributionAndTank()
         Dim p As Projekt = Nothing, idCona As Integer
