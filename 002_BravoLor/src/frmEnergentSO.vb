@@ -54,7 +54,7 @@ Public Class frmEnergentSO
             Else
                 vr = CDbl(txtLeto1.MyText)
             End If
-            If vr = 0 Then
+            If vr <= 0 Then
                 MsgBox("Podatek za " + lblLeto1.Text + " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto1.Focus()
                 res = False
@@ -65,7 +65,7 @@ Public Class frmEnergentSO
             Else
                 vr = CDbl(txtLeto2.MyText)
             End If
-            If vr = 0 Then
+            If vr <= 0 Then
                 MsgBox("Podatek za " + lblLeto2.Text + " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto2.Focus()
                 res = False
@@ -76,7 +76,7 @@ Public Class frmEnergentSO
             Else
                 vr = CDbl(txtLeto3.MyText)
             End If
-            If vr = 0 Then
+            If vr <= 0 Then
                 MsgBox("Podatek za " + lblLeto3.Text + " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto3.Focus()
                 res = False
@@ -168,8 +168,7 @@ Public Class frmEnergentSO
         ' loaded until a field changes after load.
         If Not vcEnable Then Exit Sub
         Dim k, l As Double
-        ' These are Integer, so decimals typed into the year fields are rounded before averaging.
-        Dim LetoD1, LetoD2, LetoD3 As Integer
+        Dim LetoD1, LetoD2, LetoD3 As Double
         Dim NumLet As Integer = 0
         Dim k1, p As Double
         If String.IsNullOrEmpty(txtLeto1.MyText) Then
