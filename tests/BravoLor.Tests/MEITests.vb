@@ -151,4 +151,44 @@ Public Class MEITests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub WhatIsTypedIntoTheEnergyCarrierDialogsIsReckoned()
+        TestDb.Create()
+        Using f As New OsnovniMEI
+            f.Show()
+            Dim c = f.comMEI
+            NovaIzkaznica(c, "1000")
+            c.btnUredi.PerformClick()
+            c.tabProjekt.SelectedTab = c.tPageEnergent
+            ' another carrier, 1000 units a year at 10 kWh a unit, primary factor 1
+            Using dialog As New Dialogi(Sub(d)
+                    Dim e As frmEnergent = d
+                    IzberiEnergent(e.pickEnergent, MEI.eEnergenti.drugo)
+                    e.txtLeto1.MyText = "-"
+                    e.txtLeto1.MyText = "1000"
+                    e.txtLeto2.MyText = "1000"
+                    e.txtLeto3.MyText = "1000"
+                    e.txtKurilnost.MyText = "10"
+                    e.btnPotrdi.PerformClick()
+                End Sub)
+                c.btnDodajE.PerformClick()
+            End Using
+            Assert.Equal(10000.0, CDbl(c.oMEI.Energenti.Rows(0)("Primarna")))
+            c.tabProjekt.SelectedTab = c.tPageSoproizvodnja
+            Using dialog As New Dialogi(Sub(d)
+                    Dim e As frmEnergentSO = d
+                    IzberiEnergent(e.pickEnergent, MEI.eEnergenti.drugo)
+                    e.txtLeto1.MyText = "1000"
+                    e.txtLeto2.MyText = "1000"
+                    e.txtLeto3.MyText = "1000"
+                    e.txtKurilnost.MyText = ""
+                    e.btnPotrdi.PerformClick()
+                End Sub)
+                c.btnDodajESO.PerformClick()
+            End Using
+            Assert.Equal(0.0, CDbl(c.oMEI.Energentiso.Rows(0)("Kurilnost")))
+            f.Close()
+        End Using
+    End Sub
+
 End Class
