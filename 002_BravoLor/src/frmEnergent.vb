@@ -191,19 +191,19 @@ Public Class frmEnergent
         Dim vPorabljeno As Double
         Dim vStLet As Integer = 0
 
-        If String.IsNullOrEmpty(txtLeto1.MyText) Then
+        If Not IsNumeric(txtLeto1.MyText) Then
             vLeto1 = 0
         Else
             vLeto1 = txtLeto1.MyText
         End If
 
-        If String.IsNullOrEmpty(txtLeto2.MyText) Then
+        If Not IsNumeric(txtLeto2.MyText) Then
             vLeto2 = 0
         Else
             vLeto2 = txtLeto2.MyText
         End If
 
-        If String.IsNullOrEmpty(txtLeto3.MyText) Then
+        If Not IsNumeric(txtLeto3.MyText) Then
             vLeto3 = 0
         Else
             vLeto3 = txtLeto3.MyText
@@ -216,19 +216,19 @@ Public Class frmEnergent
         ' division by zero.
         If (vStLet = 0) Then vStLet = 1
 
-        If String.IsNullOrEmpty(txtKurilnost.MyText) Then
+        If Not IsNumeric(txtKurilnost.MyText) Then
             vKurilnost = 0
         Else
             vKurilnost = txtKurilnost.MyText
         End If
 
-        If String.IsNullOrEmpty(txtPorabljeno.MyText) Then
+        If Not IsNumeric(txtPorabljeno.MyText) Then
             pEnergent("Porabljeno") = 0
         Else
             pEnergent("Porabljeno") = CDbl(txtPorabljeno.MyText)
         End If
 
-        If String.IsNullOrEmpty(txtDelezOVE.MyText) Then
+        If Not IsNumeric(txtDelezOVE.MyText) Then
             pEnergent("OVE") = 0
         Else
             pEnergent("OVE") = CDbl(txtDelezOVE.MyText)
