@@ -171,17 +171,17 @@ Public Class frmEnergentSO
         Dim LetoD1, LetoD2, LetoD3 As Double
         Dim NumLet As Integer = 0
         Dim k1, p As Double
-        If String.IsNullOrEmpty(txtLeto1.MyText) Then
+        If Not IsNumeric(txtLeto1.MyText) Then
             LetoD1 = 0
         Else
             LetoD1 = CDbl(txtLeto1.MyText)
         End If
-        If String.IsNullOrEmpty(txtLeto2.MyText) Then
+        If Not IsNumeric(txtLeto2.MyText) Then
             LetoD2 = 0
         Else
             LetoD2 = CDbl(txtLeto2.MyText)
         End If
-        If String.IsNullOrEmpty(txtLeto3.MyText) Then
+        If Not IsNumeric(txtLeto3.MyText) Then
             LetoD3 = 0
         Else
             LetoD3 = CDbl(txtLeto3.MyText)
@@ -193,17 +193,17 @@ Public Class frmEnergentSO
         ' 0 and there is no division by zero.
         If NumLet = 0 Then NumLet = 1
 
-        If String.IsNullOrEmpty(txtKurilnost.MyText) Then
+        If Not IsNumeric(txtKurilnost.MyText) Then
             k = 0
         Else
             k = CDbl(txtKurilnost.MyText)
         End If
-        If String.IsNullOrEmpty(txtOdvedenaT.MyText) Then
+        If Not IsNumeric(txtOdvedenaT.MyText) Then
             l = 0
         Else
             l = CDbl(txtOdvedenaT.MyText)
         End If
-        If String.IsNullOrEmpty(txtOdvedenaE.MyText) Then k1 = 0 Else k1 = CDbl(txtOdvedenaE.MyText)
+        If Not IsNumeric(txtOdvedenaE.MyText) Then k1 = 0 Else k1 = CDbl(txtOdvedenaE.MyText)
         ' Primary energy is the mean of the years with consumption above 0, times Kurilnost and
         ' the primary factor, minus heat led out times the same factor, minus electricity led out
         ' times 2.5. Example: 1000, 0 and 2000 give a mean of 1500 over two years. With Kurilnost
@@ -300,7 +300,7 @@ Public Class frmEnergentSO
         Me.Close()
     End Sub
     Private Function VrednostDbl(ByVal s As String) As Double
-        If String.IsNullOrEmpty(s) Then Return 0
+        If Not IsNumeric(s) Then Return 0
         Return CDbl(s)
     End Function
 
