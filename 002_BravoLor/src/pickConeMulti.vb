@@ -216,7 +216,7 @@ Public Class pickConeMulti
     ''' <summary>
     ''' Clicking outside closes the pop-up like a drop-down and discards the ticks.
     ''' </summary>
-    Private Sub pickConeMulti_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LostFocus
+    Private Sub pickConeMulti_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LostFocus, Me.Deactivate
         Me.Close()
     End Sub
 
