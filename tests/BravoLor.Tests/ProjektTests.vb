@@ -124,6 +124,22 @@ Public Class ProjektTests
     End Sub
 
     <Fact>
+    Public Sub SortingWithNothingSelectedAndCancellingANewProjectLeaveNoProject()
+        TestDb.Create()
+        Using f As New Osnovni
+            f.Show()
+            Dim cp As cProjekt = f.pnlBody.Controls(0)
+            ' a click on the "Projekt" caption sorts the list
+            Sprozi(cp.gridProjekti, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 50, cp.gridProjekti.Rows(0).Bottom \ 2, 0))
+            cp.mnuNov.PerformClick()
+            cp.btnPreklici.PerformClick()
+            Assert.Null(skupni.izbraniProjekt)
+            Assert.False(cp.btnUredi.Visible OrElse cp.btnIzvozi.Visible OrElse cp.btnBrisi.Visible)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ACopyOfTheTopRowTakesTheZonesAlongUnderANewNameAndIsThePanelsProject()
         Dim p = NovProjekt()
         Using f As New Osnovni
@@ -199,6 +215,15 @@ Public Class ProjektTests
             Assert.False(New Projekt(p.Id).Valid)
             Assert.Equal("Hiša", New Projekt(id).Item("Stavba"))
             Assert.Equal({"Pritličje", "Klet"}, ImenaCon(id))
+
+            ' an import over it that fails on the file's zones keeps the stored project
+            izvoz.Tables("Cona").Columns("idCona").ColumnName = "id"
+            izvoz.WriteXml(pot, XmlWriteMode.WriteSchema)
+            Using d As New Dialogi(Dialogi.Datoteka(pot), Dialogi.Gumb("Yes"), Dialogi.Gumb("OK"))
+                cp.mnuUvozi.PerformClick()
+                Assert.Equal(2, d.Sporocila.Count)
+            End Using
+            Assert.Contains(Enumerable.Range(1, cp.gridProjekti.Rows.Count - 1).Where(Function(r) CStr(cp.gridProjekti(r, 1)) = "Hiša").Select(Function(r) ImenaCon(CInt(cp.gridProjekti(r, 0)))), Function(c) c.SequenceEqual({"Pritličje", "Klet"}))
 
             Dim drugo = Path.Combine(Environment.CurrentDirectory, "drugo.xml")
             Dim ds As New DataSet("Drugo")
