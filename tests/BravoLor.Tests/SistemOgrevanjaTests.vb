@@ -173,6 +173,7 @@ Public Class SistemOgrevanjaTests
                                       g("idDelovanjeTC") = 4
                                       g("tempIzstop") = 35
                                       g("mocTC") = 8
+                                      g("mocPrimarni") = 100
                                       g("bivalentnaTocka") = -7
                                       ' the COP and power curve of the chosen kind, as the generator panel takes it
                                       g.PridobiVrednostiTabelaTC()
@@ -183,6 +184,42 @@ Public Class SistemOgrevanjaTests
         Assert.True(qhf > s.LetnaVr("QNH,1"))
         ' brine/water: the COP of the curve is well above 1
         Assert.True(etc > 0 AndAlso etc < qhf / 2)
+        ' the 100 W drive runs the hours its heat needs at mocTC times the curve's power (11.0 to 15.8)
+        Assert.InRange(s.LetnaVr("Wtč") / 0.1, qhf / (8 * 15.8), qhf / (8 * 11.0))
+    End Sub
+
+    ' Two collectors (Prioriteta S) beside the boiler: each gets its own rows, and together they
+    ' leave the boiler less heat to give than it gives alone.
+    <Fact>
+    Public Sub TwoSolarCollectorsAreAnalysedAndLowerTheBoilersHeat()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Dim s = Sistem(p, idCona, Kotel(0.9))
+        s.AnalizirajSistem()
+        Dim sam = s.LetnaVr("Qh,f,G1")
+        For Each ime In {"S1", "S2"}
+            Dim g As New BravoLor.GeneratorToplote(s, True)
+            g("naziv") = ime
+            g("Prioriteta") = "S"
+            g("idVirEnergije") = 6
+            g("idVrstaGT") = 15
+            g("idVrstaSSE") = 1
+            g("povrsinaSSE") = 10
+            g("Smer") = "J"
+            g("Naklon") = 30
+            g("idVrstaOgrevanjaSSE") = 3
+            g.Shrani()
+            ' the collector's tank of 300 l
+            Dim h As New BravoLor.HranilnikToplote(s, True)
+            h("naziv") = "H" & ime
+            h("idGT") = CStr(g.Id)
+            h("volAku") = 300
+            h.Shrani()
+        Next
+        Dim l As New BravoLor.SistemOgrevanja(p, s.Id)
+        l.AnalizirajSistem()
+        Assert.True(l.LetnaVr("Qout,h,sol2") > 0)
+        Assert.True(l.LetnaVr("Qh,f,G1") < sam)
     End Sub
 
     <Fact>
