@@ -72,8 +72,10 @@ Public Class OvojTests
 
             okna.btnUredi.PerformClick()
             okna.txtPovrsina.MyText = "3"
+            okna.txtDelezZasteklitve.MyText = (0.6).ToString()
             okna.btnPotrdi.PerformClick()
             Assert.Equal(3.0, okna.gridOkna(1, 3))
+            Assert.Equal(0.6, CDbl((New Okno(pProjekt, pCona, o.Id))("DelezZasteklitve")), 6)
             f.Close()
         End Using
     End Sub
