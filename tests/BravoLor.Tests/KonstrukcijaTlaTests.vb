@@ -65,6 +65,16 @@ Public Class KonstrukcijaTlaTests
             t.btnUp.PerformClick()
             t.btnPotrdi.PerformClick()
             Assert.Equal("Armirani beton,EPS 15", Imena(New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, id)))
+            ' a layer added while editing takes a later edit after its save
+            t.btnUredi.PerformClick()
+            DodajSloj(t, "Gradbeni materiali", "Beton in malte", "Apnenocementna malta", "2")
+            t.btnPotrdi.PerformClick()
+            t.btnUredi.PerformClick()
+            t.gridSloji.Select(3, 1)
+            t.txtDebelina.MyText = "3"
+            t.btnPopraviSloj.PerformClick()
+            t.btnPotrdi.PerformClick()
+            Assert.Equal(3.0, CDbl(New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, id).Sloji.DefaultView(2)("Debelina")))
 
             t.btnAnaliza.PerformClick()
             Application.DoEvents()
@@ -72,6 +82,22 @@ Public Class KonstrukcijaTlaTests
                 Assert.Contains("Tla 1", izpis.txPrint.Text)
                 Assert.Contains("EPS 15", izpis.txPrint.Text)
             End Using
+        End Using
+    End Sub
+
+    ' Two ground floors of one name each keep their own layers.
+    <Fact>
+    Public Sub GroundFloorsOfOneNameKeepTheirOwnLayers()
+        Using f As Osnovni = Odpri("lblTla")
+            Dim t As cKonstrukcijaTla = f.pnlBody.Controls(0)
+            For Each material In {"Armirani beton", "Apnenocementna malta"}
+                t.btnNov.ContextMenu.MenuItems(0).PerformClick()
+                t.txtNaziv.MyText = "Tla"
+                t.txtPovrsina.MyText = "100" : t.txtObseg.MyText = "40" : t.txtDebelinaZidu.MyText = "30"
+                DodajSloj(t, "Gradbeni materiali", "Beton in malte", material, "20")
+                t.btnPotrdi.PerformClick()
+            Next
+            Assert.Equal({"Armirani beton", "Apnenocementna malta"}, From r In {1, 2} Select Imena(New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, CInt(t.gridKonstrukcije(r, 0)))))
         End Using
     End Sub
 
