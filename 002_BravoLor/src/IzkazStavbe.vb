@@ -268,7 +268,7 @@ Partial Public Class IzkazStavbe
         For Each r As DataRow In t.Rows
             Dim ime As String = CStr(r(0))
             Dim tabela() As Double = Nothing
-            If ime.StartsWith("Qout,") AndAlso ime.EndsWith("sol") Then
+            If ime.StartsWith("Qout,") AndAlso ime.Contains(",sol") Then
                 tabela = Qoutwsol
             ElseIf ime.StartsWith("Qd,sol,l") Then
                 tabela = Qdsoll
