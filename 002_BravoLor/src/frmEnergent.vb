@@ -51,7 +51,7 @@ Public Class frmEnergent
             Else
                 vVrednost = txtLeto1.MyText
             End If
-            If vVrednost = 0 Then
+            If vVrednost <= 0 Then
                 MsgBox("Podatek za " & lblLeto1.Text & " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto1.Focus()
                 vOk = False
@@ -63,7 +63,7 @@ Public Class frmEnergent
             Else
                 vVrednost = txtLeto2.MyText
             End If
-            If vVrednost = 0 Then
+            If vVrednost <= 0 Then
                 MsgBox("Podatek za " & lblLeto2.Text & " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto2.Focus()
                 vOk = False
@@ -75,7 +75,7 @@ Public Class frmEnergent
             Else
                 vVrednost = txtLeto3.MyText
             End If
-            If vVrednost = 0 Then
+            If vVrednost <= 0 Then
                 MsgBox("Podatek za " & lblLeto3.Text & " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto3.Focus()
                 vOk = False
@@ -127,7 +127,7 @@ Public Class frmEnergent
 
         txtPorabljeno.MyText = pEnergent("Porabljeno")
         txtPrimarna.MyText = pEnergent("Primarna")
-        txtEmisije.MyText = pEnergent("CO2")
+        txtEmisije.MyText = pEnergent("Emisije")
 
         setKurilnostLabel()
         vcEnable = True
@@ -184,26 +184,26 @@ Public Class frmEnergent
 
         Dim vKurilnost As Double
 
-        Dim vLeto1 As Integer
-        Dim vLeto2 As Integer
-        Dim vLeto3 As Integer
+        Dim vLeto1 As Double
+        Dim vLeto2 As Double
+        Dim vLeto3 As Double
 
         Dim vPorabljeno As Double
         Dim vStLet As Integer = 0
 
-        If String.IsNullOrEmpty(txtLeto1.MyText) Then
+        If Not IsNumeric(txtLeto1.MyText) Then
             vLeto1 = 0
         Else
             vLeto1 = txtLeto1.MyText
         End If
 
-        If String.IsNullOrEmpty(txtLeto2.MyText) Then
+        If Not IsNumeric(txtLeto2.MyText) Then
             vLeto2 = 0
         Else
             vLeto2 = txtLeto2.MyText
         End If
 
-        If String.IsNullOrEmpty(txtLeto3.MyText) Then
+        If Not IsNumeric(txtLeto3.MyText) Then
             vLeto3 = 0
         Else
             vLeto3 = txtLeto3.MyText
@@ -216,19 +216,19 @@ Public Class frmEnergent
         ' division by zero.
         If (vStLet = 0) Then vStLet = 1
 
-        If String.IsNullOrEmpty(txtKurilnost.MyText) Then
+        If Not IsNumeric(txtKurilnost.MyText) Then
             vKurilnost = 0
         Else
             vKurilnost = txtKurilnost.MyText
         End If
 
-        If String.IsNullOrEmpty(txtPorabljeno.MyText) Then
+        If Not IsNumeric(txtPorabljeno.MyText) Then
             pEnergent("Porabljeno") = 0
         Else
             pEnergent("Porabljeno") = CDbl(txtPorabljeno.MyText)
         End If
 
-        If String.IsNullOrEmpty(txtDelezOVE.MyText) Then
+        If Not IsNumeric(txtDelezOVE.MyText) Then
             pEnergent("OVE") = 0
         Else
             pEnergent("OVE") = CDbl(txtDelezOVE.MyText)
@@ -257,7 +257,7 @@ Public Class frmEnergent
         pEnergent("Emisije") = vEmisije
     End Sub
     Private handleChangePorabljeno As Boolean = True
-    Private Sub txtFields_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtPorabljeno.ValueChanged, txtLeto2.ValueChanged, txtLeto3.ValueChanged, txtLeto1.ValueChanged, txtDelezOVE.ValueChanged
+    Private Sub txtFields_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtPorabljeno.ValueChanged, txtLeto2.ValueChanged, txtLeto3.ValueChanged, txtLeto1.ValueChanged, txtDelezOVE.ValueChanged, txtKurilnost.ValueChanged
         If handleChangePorabljeno Then
             NapolniIzracune()
         End If
@@ -315,7 +315,7 @@ Public Class frmEnergent
 
         txtPorabljeno.MyText = pEnergent("Porabljeno")
         txtPrimarna.MyText = pEnergent("Primarna")
-        txtEmisije.MyText = pEnergent("CO2")
+        txtEmisije.MyText = pEnergent("Emisije")
 
         lblEnota1.Text = pEnergent("Enota")
         lblEnota2.Text = pEnergent("Enota")

@@ -54,7 +54,7 @@ Public Class frmEnergentSO
             Else
                 vr = CDbl(txtLeto1.MyText)
             End If
-            If vr = 0 Then
+            If vr <= 0 Then
                 MsgBox("Podatek za " + lblLeto1.Text + " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto1.Focus()
                 res = False
@@ -65,7 +65,7 @@ Public Class frmEnergentSO
             Else
                 vr = CDbl(txtLeto2.MyText)
             End If
-            If vr = 0 Then
+            If vr <= 0 Then
                 MsgBox("Podatek za " + lblLeto2.Text + " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto2.Focus()
                 res = False
@@ -76,7 +76,7 @@ Public Class frmEnergentSO
             Else
                 vr = CDbl(txtLeto3.MyText)
             End If
-            If vr = 0 Then
+            If vr <= 0 Then
                 MsgBox("Podatek za " + lblLeto3.Text + " mora biti večji od 0", MsgBoxStyle.Critical, "Napaka")
                 txtLeto3.Focus()
                 res = False
@@ -128,7 +128,7 @@ Public Class frmEnergentSO
         txtOdvedenaT.MyText = pEnergent("OdvedenoT")
         txtOdvedenaE.MyText = pEnergent("OdvedenoE")
         txtPrimarna.MyText = pEnergent("Primarna")
-        txtEmisije.MyText = pEnergent("CO2")
+        txtEmisije.MyText = pEnergent("Emisije")
         vcEnable = True
     End Sub
 
@@ -168,21 +168,20 @@ Public Class frmEnergentSO
         ' loaded until a field changes after load.
         If Not vcEnable Then Exit Sub
         Dim k, l As Double
-        ' These are Integer, so decimals typed into the year fields are rounded before averaging.
-        Dim LetoD1, LetoD2, LetoD3 As Integer
+        Dim LetoD1, LetoD2, LetoD3 As Double
         Dim NumLet As Integer = 0
         Dim k1, p As Double
-        If String.IsNullOrEmpty(txtLeto1.MyText) Then
+        If Not IsNumeric(txtLeto1.MyText) Then
             LetoD1 = 0
         Else
             LetoD1 = CDbl(txtLeto1.MyText)
         End If
-        If String.IsNullOrEmpty(txtLeto2.MyText) Then
+        If Not IsNumeric(txtLeto2.MyText) Then
             LetoD2 = 0
         Else
             LetoD2 = CDbl(txtLeto2.MyText)
         End If
-        If String.IsNullOrEmpty(txtLeto3.MyText) Then
+        If Not IsNumeric(txtLeto3.MyText) Then
             LetoD3 = 0
         Else
             LetoD3 = CDbl(txtLeto3.MyText)
@@ -194,17 +193,17 @@ Public Class frmEnergentSO
         ' 0 and there is no division by zero.
         If NumLet = 0 Then NumLet = 1
 
-        If String.IsNullOrEmpty(txtKurilnost.MyText) Then
+        If Not IsNumeric(txtKurilnost.MyText) Then
             k = 0
         Else
             k = CDbl(txtKurilnost.MyText)
         End If
-        If String.IsNullOrEmpty(txtOdvedenaT.MyText) Then
+        If Not IsNumeric(txtOdvedenaT.MyText) Then
             l = 0
         Else
             l = CDbl(txtOdvedenaT.MyText)
         End If
-        If String.IsNullOrEmpty(txtOdvedenaE.MyText) Then k1 = 0 Else k1 = CDbl(txtOdvedenaE.MyText)
+        If Not IsNumeric(txtOdvedenaE.MyText) Then k1 = 0 Else k1 = CDbl(txtOdvedenaE.MyText)
         ' Primary energy is the mean of the years with consumption above 0, times Kurilnost and
         ' the primary factor, minus heat led out times the same factor, minus electricity led out
         ' times 2.5. Example: 1000, 0 and 2000 give a mean of 1500 over two years. With Kurilnost
@@ -222,7 +221,7 @@ Public Class frmEnergentSO
 
     End Sub
 #Region "Osvezevanje polj pri spremembah"
-    Private Sub txtFields_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtLeto2.ValueChanged, txtOdvedenaE.ValueChanged, txtOdvedenaT.ValueChanged, txtLeto3.ValueChanged, txtLeto1.ValueChanged
+    Private Sub txtFields_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtLeto2.ValueChanged, txtOdvedenaE.ValueChanged, txtOdvedenaT.ValueChanged, txtLeto3.ValueChanged, txtLeto1.ValueChanged, txtKurilnost.ValueChanged
         NapolniIzracune()
     End Sub
 
@@ -256,7 +255,7 @@ Public Class frmEnergentSO
         txtSpecificneC02.MyText = pEnergent("FaktorCO2")
         txtDelezOVE.MyText = pEnergent("OVE")
         txtPrimarna.MyText = pEnergent("Primarna")
-        txtEmisije.MyText = pEnergent("CO2")
+        txtEmisije.MyText = pEnergent("Emisije")
         lblEnota1.Text = pEnergent("Enota")
         lblEnota2.Text = pEnergent("Enota")
         lblEnota3.Text = pEnergent("Enota")
@@ -290,26 +289,27 @@ Public Class frmEnergentSO
         Else
             pEnergent("Kurilnost") = CDbl(txtKurilnost.MyText)
         End If
-        pEnergent("Leto1") = CDbl(txtLeto1.MyText)
-        pEnergent("Leto2") = CDbl(txtLeto2.MyText)
-        pEnergent("Leto3") = CDbl(txtLeto3.MyText)
-        pEnergent("Kurilnost") = CDbl(txtKurilnost.MyText)
-        pEnergent("OVE") = CDbl(txtDelezOVE.MyText)
-        pEnergent("Porabljeno") = CDbl(txtPretvorjenoT.MyText)
-        pEnergent("PretvorjenoT") = CDbl(txtPretvorjenoT.MyText)
-        pEnergent("PretvorjenoE") = CDbl(txtPretvorjenoE.MyText)
-        pEnergent("OdvedenoT") = CDbl(txtOdvedenaT.MyText)
-        pEnergent("OdvedenoE") = CDbl(txtOdvedenaE.MyText)
+        pEnergent("OVE") = VrednostDbl(txtDelezOVE.MyText)
+        pEnergent("Porabljeno") = VrednostDbl(txtPretvorjenoT.MyText)
+        pEnergent("PretvorjenoT") = VrednostDbl(txtPretvorjenoT.MyText)
+        pEnergent("PretvorjenoE") = VrednostDbl(txtPretvorjenoE.MyText)
+        pEnergent("OdvedenoT") = VrednostDbl(txtOdvedenaT.MyText)
+        pEnergent("OdvedenoE") = VrednostDbl(txtOdvedenaE.MyText)
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
+    Private Function VrednostDbl(ByVal s As String) As Double
+        If Not IsNumeric(s) Then Return 0
+        Return CDbl(s)
+    End Function
+
     Private Sub txtPretvorjenoT_ValueChanged(ByVal sender As BravoLor.cTextBox) Handles txtPretvorjenoT.ValueChanged
-        If CDbl(txtPretvorjenoT.MyText) > 100 Then
+        If VrednostDbl(txtPretvorjenoT.MyText) > 100 Then
             pEnergent("PretvorjenoT") = 100
             txtPretvorjenoT.MyText = pEnergent("PretvorjenoT")
         Else
-            pEnergent("PretvorjenoT") = CDbl(txtPretvorjenoT.MyText)
+            pEnergent("PretvorjenoT") = VrednostDbl(txtPretvorjenoT.MyText)
         End If
 
         ' Heat and electricity shares always add up to 100. Example: 70 in gives 30 out, and

@@ -65,6 +65,16 @@ Public Class KonstrukcijaTlaTests
             t.btnUp.PerformClick()
             t.btnPotrdi.PerformClick()
             Assert.Equal("Armirani beton,EPS 15", Imena(New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, id)))
+            ' a layer added while editing takes a later edit after its save
+            t.btnUredi.PerformClick()
+            DodajSloj(t, "Gradbeni materiali", "Beton in malte", "Apnenocementna malta", "2")
+            t.btnPotrdi.PerformClick()
+            t.btnUredi.PerformClick()
+            t.gridSloji.Select(3, 1)
+            t.txtDebelina.MyText = "3"
+            t.btnPopraviSloj.PerformClick()
+            t.btnPotrdi.PerformClick()
+            Assert.Equal(3.0, CDbl(New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, id).Sloji.DefaultView(2)("Debelina")))
 
             t.btnAnaliza.PerformClick()
             Application.DoEvents()
@@ -72,6 +82,22 @@ Public Class KonstrukcijaTlaTests
                 Assert.Contains("Tla 1", izpis.txPrint.Text)
                 Assert.Contains("EPS 15", izpis.txPrint.Text)
             End Using
+        End Using
+    End Sub
+
+    ' Two ground floors of one name each keep their own layers.
+    <Fact>
+    Public Sub GroundFloorsOfOneNameKeepTheirOwnLayers()
+        Using f As Osnovni = Odpri("lblTla")
+            Dim t As cKonstrukcijaTla = f.pnlBody.Controls(0)
+            For Each material In {"Armirani beton", "Apnenocementna malta"}
+                t.btnNov.ContextMenu.MenuItems(0).PerformClick()
+                t.txtNaziv.MyText = "Tla"
+                t.txtPovrsina.MyText = "100" : t.txtObseg.MyText = "40" : t.txtDebelinaZidu.MyText = "30"
+                DodajSloj(t, "Gradbeni materiali", "Beton in malte", material, "20")
+                t.btnPotrdi.PerformClick()
+            Next
+            Assert.Equal({"Armirani beton", "Apnenocementna malta"}, From r In {1, 2} Select Imena(New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, CInt(t.gridKonstrukcije(r, 0)))))
         End Using
     End Sub
 
@@ -137,6 +163,32 @@ Public Class KonstrukcijaTlaTests
                 Assert.Contains("Južna stena", CType(izpis.Controls.Find("txPrint", True)(0), RichTextBox).Text)
                 izpis.Dispose()
             Next
+        End Using
+    End Sub
+
+    ''' <summary>The analysis joins the increase of U into one cell; the next zone chosen, without one, joins none.</summary>
+    <Fact>
+    Public Sub TheConstructionAnalysisOfTheNextZoneJoinsNoRowOfTheLast()
+        Using f As Osnovni = Odpri("lblProjekt")
+            For Each metoda As Integer In New Integer() {1, 0}
+                Dim tm As New ToplotniMost(skupni.izbraniProjekt, skupni.izbranaCona, True)
+                tm("Naziv") = "Most " & metoda : tm("Metoda") = metoda : tm("Prehodnost") = 0.05
+                tm("idKatalogTM") = DBNull.Value : tm("idTipTM") = DBNull.Value
+                tm.Shrani()
+            Next
+            Dim klet As New Cona(skupni.izbraniProjekt, True)
+            klet("Cona") = "Klet"
+            klet.Shrani()
+            klet = New Cona(skupni.izbraniProjekt, skupni.PridobiIdent())
+
+            Sprozi(f.lblAnalizaKonstrukcij, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            Dim a As cAnalizaKonstrukcij = f.pnlBody.Controls(0)
+            Assert.True(a.gridKonstOvoj.Rows(a.gridKonstOvoj.FindRow("Most 0", 1, 0, False)).AllowMerging)
+            ' the zone picker's choice
+            skupni.izbranaCona = klet
+            a.Cona = "Klet"
+            Assert.Equal(-1, a.gridKonstOvoj.FindRow("Most 0", 1, 0, False))
+            Assert.False(Enumerable.Range(0, a.gridKonstOvoj.Rows.Count).Any(Function(r) a.gridKonstOvoj.Rows(r).AllowMerging))
         End Using
     End Sub
 
