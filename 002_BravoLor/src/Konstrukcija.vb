@@ -2,7 +2,7 @@
 ''' One opaque construction of a zone (wall, roof, internal wall, partition): its row held as column
 ''' name to value, its layers (Sloj with idMode 0), the indoor temperature and humidity per month,
 ''' and pending layer edits saved with Shrani. The U-value and the condensation analysis are in
-''' Konstrukcija.2.vb.
+''' Konstrukcija.Analiza.vb.
 ''' </summary>
 Public Class Konstrukcija
     Private pId As Integer = -1

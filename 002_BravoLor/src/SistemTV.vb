@@ -3,7 +3,7 @@ Imports System.IO
 ''' <summary>
 ''' Hot-water system of a project: its row in SistemTV, the zones it serves with their hot-water
 ''' need (SistemTVCona), and the generators, storage tanks and distribution systems that point at
-''' it by idSistem. The monthly analysis is in SistemTV.2.vb.
+''' it by idSistem. The monthly analysis is in SistemTV.Analiza.vb.
 ''' </summary>
 Partial Public Class SistemTV
     Private pId As Integer = -1
