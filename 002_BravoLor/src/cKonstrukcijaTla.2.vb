@@ -1,4 +1,0 @@
-Partial Public Class cKonstrukcijaTla
-    Inherits System.Windows.Forms.UserControl
-
-End Class
