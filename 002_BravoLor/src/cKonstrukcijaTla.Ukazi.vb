@@ -1,4 +1,4 @@
-Imports CustomControl.OrientedTextControls
+Imports CustomControl.OrientAbleTextControls
 
 Partial Public Class cKonstrukcijaTla
     Inherits System.Windows.Forms.UserControl
