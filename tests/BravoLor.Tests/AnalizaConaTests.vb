@@ -1,4 +1,4 @@
-' The seasonal heat balance of a zone (issue 16): a made-up house zone in Ljubljana with a south
+' The seasonal heat balance of a zone: a made-up house zone in Ljubljana with a south
 ' wall, a flat roof, a floor on the ground, a south window and a thermal bridge, all made and saved
 ' through the program's own classes in a test database.
 Public Class AnalizaConaTests
@@ -166,7 +166,7 @@ Public Class AnalizaConaTests
         Assert.Equal(0.34 * 125 * (20 - p.MesecnaTemperatura(1) - 0.6 * 5) * 24 * 31 / 1000, CDbl(z.Rows(1)(1)), 6)
     End Sub
 
-    ''' <summary>The zone's analysis and the building's, opened and printed as a user does (jobs 40, 41).</summary>
+    ''' <summary>The zone's analysis and the building's, opened and printed as a user does.</summary>
     <Fact>
     Public Sub TheZoneAndBuildingAnalysesShowTheNeedsAndPrintThem()
         Dim p = NovProjekt()

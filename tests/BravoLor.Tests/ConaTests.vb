@@ -1,4 +1,4 @@
-' Zones (jobs 20-25) through cCona as Osnovni hosts it: the list, adding, editing and deleting a
+' Zones through cCona as Osnovni hosts it: the list, adding, editing and deleting a
 ' zone, and the calculators of the intermittent-heating temperature, the internal gains, the air
 ' change and the pre-heating of the supply air.
 Public Class ConaTests

@@ -1,4 +1,4 @@
-' The program's resources and the XML tables it reads beside the exe (issue 9): each table loads
+' The program's resources and the XML tables it reads beside the exe: each table loads
 ' through the program's own class and gives the values the calculations look up.
 Public Class DataFilesTests
 

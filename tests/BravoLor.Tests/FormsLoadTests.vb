@@ -1,5 +1,5 @@
 ' Every form and control of the program loads its resources and the files its designer and Load
-' name (issue 9): one test, so that its message names every form that fails.
+' name: one test, so that its message names every form that fails.
 Public Class FormsLoadTests
 
     ''' <summary>A resource or file error anywhere in the chain; a cast or null error only from a

@@ -1,4 +1,4 @@
-' The grid (issue 5) as the program's grid dialogs use it: the operating-hours dialog and the heat
+' The grid as the program's grid dialogs use it: the operating-hours dialog and the heat
 ' pump characteristic dialog (their columns come from the ColumnInfo in their .resx); the window
 ' list's selection, the stored-window picker's project groups and the generator panel's locked
 ' cells. Binding and refresh of a list: OvojTests, through the window list.

@@ -1,6 +1,6 @@
 Imports BravoLor
 
-' The building's energy-performance statement (issue 17, jobs 57-61): a made-up house in Ljubljana,
+' The building's energy-performance statement: a made-up house in Ljubljana,
 ' one heated zone of 100 m² with its envelope, a gas boiler for heating and an oil boiler for hot
 ' water, all saved through the program's own classes in a test database.
 Public Class IzkazStavbeTests

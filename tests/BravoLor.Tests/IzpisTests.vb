@@ -1,6 +1,6 @@
 Imports BravoLor
 
-' The printed reports (issue 7, jobs 40, 41, 57-62): each opens from its button with its template
+' The printed reports: each opens from its button with its template
 ' filled with the house's figures (IzkazStavbeTests.NovProjekt) and saves a PDF and a DOC that hold
 ' them; the rules of their toolbars and fields.
 Public Class IzpisTests
@@ -102,7 +102,7 @@ Public Class IzpisTests
         Next
     End Sub
 
-    ''' <summary>The certificate with its scales and pie (issue 6: the chart's image in table 900);
+    ''' <summary>The certificate with its scales and pie (the chart's image in table 900);
     ''' a click on a recommended measure (fields 3000-3999) toggles it, other fields stay.</summary>
     <Fact>
     Public Sub CertificatePrintsItsFiguresAndPieAndTogglesItsMeasures()

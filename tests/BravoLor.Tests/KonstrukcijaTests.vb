@@ -1,4 +1,4 @@
-' Constructions (jobs 26-30): U-value of the layers, the condensation analysis, layer order and copy,
+' Constructions: U-value of the layers, the condensation analysis, layer order and copy,
 ' through Konstrukcija as cKonstrukcija drives it.
 Public Class KonstrukcijaTests
 

@@ -1,5 +1,5 @@
 ' Ground constructions and their print, own materials and groups, the zone's construction
-' analysis and its prints (jobs 31-33, 39), through the controls Osnovni shows.
+' analysis and its prints, through the controls Osnovni shows.
 Public Class KonstrukcijaTlaTests
 
     ''' <summary>Osnovni on a new project with one zone, chosen, showing the section of the label.</summary>

@@ -1,4 +1,4 @@
-' The measured energy certificate (jobs 63-65) through OsnovniMEI and cMEI as the start screen
+' The measured energy certificate through OsnovniMEI and cMEI as the start screen
 ' opens them; the modal dialogs are filled in while they are shown.
 Public Class MEITests
 

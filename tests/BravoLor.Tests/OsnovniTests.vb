@@ -1,4 +1,4 @@
-' The main windows (issue 11): the session start on load, the sections the navigation puts into
+' The main windows: the session start on load, the sections the navigation puts into
 ' the body, the title bar and its zone picker, and the measured-certificate window's list.
 Public Class OsnovniTests
 

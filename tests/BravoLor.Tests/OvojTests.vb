@@ -1,5 +1,5 @@
 ' Windows and doors, the Qbiss Air element, window types, thermal bridges with the catalogue
-' (issue 18) and the unheated zone's envelope (jobs 34-38), through the sections as the main window
+' and the unheated zone's envelope, through the sections as the main window
 ' shows them and the pickers they open.
 Public Class OvojTests
 
@@ -38,7 +38,7 @@ Public Class OvojTests
         Return Application.OpenForms.OfType(Of T)().Single()
     End Function
 
-    ' Job 34: type, area, orientation, an obstruction and outer blinds give U = f·Ug + (1-f)·Uf and
+    ' Type, area, orientation, an obstruction and outer blinds give U = f·Ug + (1-f)·Uf and
     ' the sun protection gg·Fs·Fc; the list shows the stored window and follows an edit.
     <Fact>
     Public Sub WindowIsStoredWithItsUAndSunProtectionAndListed()
@@ -80,7 +80,7 @@ Public Class OvojTests
         End Using
     End Sub
 
-    ' Job 35: the chosen element gives its window type (by glass, core, frame and transmittance),
+    ' The chosen element gives its window type (by glass, core, frame and transmittance),
     ' the glazing share of its size and, on the window, the element's own U.
     <Fact>
     Public Sub QbissAirElementGivesTheWindowItsTypeShareAndU()
@@ -110,7 +110,7 @@ Public Class OvojTests
         End Using
     End Sub
 
-    ' Job 36: a new type is stored from its dialog; an edit re-saves the windows of that type, and
+    ' A new type is stored from its dialog; an edit re-saves the windows of that type, and
     ' a type in use can't be deleted.
     <Fact>
     Public Sub WindowTypeIsAddedAndItsEditReachesItsWindows()
@@ -148,7 +148,7 @@ Public Class OvojTests
         Assert.Equal(TipiOkno.eMoznostiBrisanja.DovoljenZaBrisanje, New TipiOkno().MoznostBrisanja(id))
     End Sub
 
-    ' Issue 18: a thickness-dependent catalogue bridge takes the ψ of the thickness chosen in the
+    ' A thickness-dependent catalogue bridge takes the ψ of the thickness chosen in the
     ' picker; it is stored and the zone's Ht adds length × ψ.
     <Fact>
     Public Sub ThicknessDependentCatalogueBridgeGivesThePsiOfTheChosenThickness()
@@ -183,7 +183,7 @@ Public Class OvojTests
         End Using
     End Sub
 
-    ' Job 37's type rules: a fixed catalogue picture gives its ψ and no thickness, a
+    ' The type rules: a fixed catalogue picture gives its ψ and no thickness, a
     ' thickness-dependent one asks for the thickness; the known types (11, 12) take a typed ψ or χ.
     <Fact>
     Public Sub CataloguePictureOrKnownTypeDecideWhereThePsiComesFrom()
@@ -217,7 +217,7 @@ Public Class OvojTests
         End Using
     End Sub
 
-    ' Job 38: the unheated zone's envelope is stored, marks the zone's state and gives its b factor
+    ' The unheated zone's envelope is stored, marks the zone's state and gives its b factor
     ' against the zone's windows.
     <Fact>
     Public Sub UnheatedZoneEnvelopeIsStoredAndGivesB()

@@ -1,4 +1,4 @@
-' The zone helpers for intermittent heating and internal gains (jobs 22-23).
+' The zone helpers for intermittent heating and internal gains.
 Public Class PomocTests
 
     <Fact>

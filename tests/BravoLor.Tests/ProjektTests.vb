@@ -1,4 +1,4 @@
-' Projects (jobs 11-18) through cProjekt as Osnovni hosts it: the list, a new project with its
+' Projects through cProjekt as Osnovni hosts it: the list, a new project with its
 ' location and climate, edit and cancel, copy, delete, export and import.
 Public Class ProjektTests
 

@@ -1,4 +1,4 @@
-' The grid (issue 25) in the jobs that stopped on it: the heating component list, whose bound table
+' The grid in the lists that stopped on it: the heating component list, whose bound table
 ' is cleared and refilled under its cursor; a picker's list scrolled with the mouse; the lighting
 ' input grid left with an editor open on an empty cell; the heating system's hot-water figure
 ' emptied again; a figure typed into the wizard's boiler.

@@ -1,4 +1,4 @@
-' The shipped database under the program's own fixed SQL (issue 4): every list and picker's read
+' The shipped database under the program's own fixed SQL: every list and picker's read
 ' path gives rows.
 Public Class SeznamiTests
 

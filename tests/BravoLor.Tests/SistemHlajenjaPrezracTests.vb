@@ -1,4 +1,4 @@
-' Cooling and ventilation systems (jobs 50-53): made by hand and by the wizard, saved, loaded,
+' Cooling and ventilation systems: made by hand and by the wizard, saved, loaded,
 ' exported and imported, and analysed month by month on a made-up zone.
 Public Class SistemHlajenjaPrezracTests
 

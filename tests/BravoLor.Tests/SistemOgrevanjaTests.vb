@@ -1,4 +1,4 @@
-' The heating system (jobs 42-46): stored and loaded back, and its monthly analysis.
+' The heating system: stored and loaded back, and its monthly analysis.
 Public Class SistemOgrevanjaTests
 
     ''' <summary>The template project with one heated zone of 100 m2 losing heat by ventilation.</summary>
@@ -131,7 +131,7 @@ Public Class SistemOgrevanjaTests
         Assert.True(slab.primarnaEnergijaLeto > dober.primarnaEnergijaLeto)
     End Sub
 
-    ' Lesna biomasa in the generator's own control offers the wood-biomass boiler (issue 37): picked
+    ' Lesna biomasa in the generator's own control offers the wood-biomass boiler: picked
     ' and given 20 kW, it is stored with its type and the analysis counts its generation losses.
     <Fact>
     Public Sub WoodBiomassBoilerPickedInTheGeneratorControlIsStoredWithItsLosses()

@@ -1,6 +1,6 @@
 Imports BravoLor
 
-' The hot-water system (jobs 47-49): saved and read back, analysed, and heating taking the heat
+' The hot-water system: saved and read back, analysed, and heating taking the heat
 ' its losses leave in the building.
 Public Class SistemTVTests
 

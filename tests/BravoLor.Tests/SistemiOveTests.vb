@@ -1,7 +1,7 @@
 Imports System.Reflection
 
-' Renewables, solar collectors, lighting and the own ventilation system (jobs 54-56) as the main
-' window opens them; then the call-site mends of issue 10 that decide a figure.
+' Renewables, solar collectors, lighting and the own ventilation system as the main
+' window opens them; then the figures that the call sites decide.
 Public Class SistemiOveTests
 
     ''' <summary>A project in Ljubljana with an office zone of 100 m², both saved.</summary>
@@ -186,7 +186,7 @@ Public Class SistemiOveTests
         End Using
     End Sub
 
-    ' Issue 10: the mends that carry a figure.
+    ' Figures that the call sites carry.
 
     <Fact>
     Public Sub AWindowTypeFromItsDialogIsListedWithItsFigures()

@@ -1,4 +1,4 @@
-' The start screen (issue 8): the update check keeps both panels disabled until the updater
+' The start screen: the update check keeps both panels disabled until the updater
 ' reports, with the server named by the UpdateServerUri setting.
 Public Class ZacetniEkranTests
 

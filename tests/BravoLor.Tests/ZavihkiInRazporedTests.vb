@@ -1,4 +1,4 @@
-' The Syncfusion stand-ins (issue 6) as the program's own forms use them: a tab the code hides is
+' The Syncfusion stand-ins as the program's own forms use them: a tab the code hides is
 ' off the strip and comes back in its place; the wizard's picture buttons flow in centred rows.
 Public Class ZavihkiInRazporedTests
 
