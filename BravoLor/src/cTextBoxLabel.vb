@@ -32,10 +32,10 @@ Public Class cTextBoxLabel
     Private Sub UserControl2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Using myPen As New Pen(pLineColor, 1)
 
-        ' The underline runs from the end of the caption label to the start of the unit label, on
-        ' the last pixel row. With the designer sizes (484 wide, 20 high, labels 120, 44 and 100)
-        ' it spans x = 120 to 340 at y = 19.
-        e.Graphics.DrawLine(myPen, TextBox1.Left, Me.Height - 1, Me.Width - Label2.Width - Label7.Width, Me.Height - 1)
+            ' The underline runs from the end of the caption label to the start of the unit label, on
+            ' the last pixel row. With the designer sizes (484 wide, 20 high, labels 120, 44 and 100)
+            ' it spans x = 120 to 340 at y = 19.
+            e.Graphics.DrawLine(myPen, TextBox1.Left, Me.Height - 1, Me.Width - Label2.Width - Label7.Width, Me.Height - 1)
         End Using
 
     End Sub
