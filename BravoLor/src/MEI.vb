@@ -430,8 +430,7 @@ Public Class MEI
 
         Try
             cmd.ExecuteNonQuery()
-            cmd = New OleDbCommand("SELECT @@IDENTITY", con)
-            pId = CInt(cmd.ExecuteScalar())
+            pId = skupni.PridobiIdent()
         Catch ex As Exception
             Throw New Exception("<Vstavi MEI>" & vbLf & ex.Message)
 

@@ -356,9 +356,7 @@ Imports BravoLor.Skupni
 
         Try
             cmd.ExecuteNonQuery()
-            cmd.Parameters.Clear()
-            cmd.CommandText = "SELECT @@IDENTITY"
-            pId = CInt(cmd.ExecuteScalar())
+            pId = PridobiIdent()
 
         Catch ex As Exception
             Throw New Exception("<Vstavi sloj>" & Chr(10) & ex.Message)
