@@ -265,6 +265,8 @@ Partial Public Class GeneratorToplote
     Public Function Wtc(ByVal mesec As Integer, ByVal Qloadwsol As Double, Optional ByVal predpona As String = "") As Double
         mesec += 1 'correction for indexing
         Dim mocTC As Double = MocKotla(predpona)
+        ' The backup heat taken off: pbutc for heating, pbutcw for hot water.
+        Dim pbutcKljuc As String = If(predpona = "", "pbutc", "pbutcw")
         If pPodatki("idVrstaTC") = 1 Then 'Hibridna Toplotna Črpalka
             Dim W, tc10, Win, Wbp As Double
             W = 0
@@ -280,7 +282,7 @@ Partial Public Class GeneratorToplote
                 Else
                     Wbp = tc.WTCRazreda(mesec, tc(j), tc.Tdo(j))
                 End If
-                Dim kljuc As String = CStr(IIf(predpona = "", "pbutc", "pbutcw")) & CStr(j)
+                Dim kljuc As String = pbutcKljuc & CStr(j)
                 If Not pPodatki.ContainsKey(kljuc) Then pPodatki(kljuc) = 0
                 ' Running time is the load hours still to cover after backup, capped at the
                 ' class's available hours. That cap is Win * 24 scaled by (24 - casMirovanja) /
@@ -295,7 +297,7 @@ Partial Public Class GeneratorToplote
             Dim p As Double
             ' The cap uses the days of the month. For 31 days and 6 idle hours it is 744 * 18 / 24
             ' = 558.
-            p = Math.Min((Qloadwsol - pPodatki(CStr(IIf(predpona = "", "pbutc", "pbutcw")))) / (mocTC * Moc(mesec, predpona, 0, 0)), ((skupni.stDniMesec(mesec - 1) * 24) * (24 - pPodatki("casMirovanja"))) / 24)
+            p = Math.Min((Qloadwsol - pPodatki(pbutcKljuc)) / (mocTC * Moc(mesec, predpona, 0, 0)), ((skupni.stDniMesec(mesec - 1) * 24) * (24 - pPodatki("casMirovanja"))) / 24)
             pPodatki("Wtc") = (pPodatki("mocPrimarni") + pPodatki("mocSekundarni")) * 0.001 * p
         End If
         Return pPodatki("Wtc")
