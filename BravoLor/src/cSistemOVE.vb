@@ -90,12 +90,8 @@ Public Class cSistemOVE
     Private Sub PolniPodatkeOsistemuGrid(Optional ByVal editMode As Boolean = False)
 
         pnlForm.SuspendLayout()
-        Dim stari(pnlForm.Controls.Count - 1) As Control
-        pnlForm.Controls.CopyTo(stari, 0)
         pnlForm.Controls.Clear()
-        For Each c As Control In stari
-            c.Dispose()
-        Next
+        If comSistem IsNot Nothing Then comSistem.Dispose()
 
 
         If cSistem Is Nothing Then
