@@ -998,40 +998,6 @@ Public Class KonstrukcijaTla
 
     End Function
 
-    Private Function PridobiIdKonstrukcije() As Boolean
-
-        Dim sql As String = "SELECT idKonstrukcijaTla from KonstrukcijaTla WHERE Naziv =? AND idTipKonstrukcije=? AND idCona=? AND idProjekt=? "
-
-        Dim cmd As OleDb.OleDbCommand
-        Dim par_Naziv As OleDb.OleDbParameter
-        Dim par_idTipKonstrukcije As OleDb.OleDbParameter
-        Dim par_idCona As OleDb.OleDbParameter
-        Dim par_idProjekt As OleDb.OleDbParameter
-
-        cmd = New OleDb.OleDbCommand(sql, con)
-        par_Naziv = cmd.Parameters.Add("Naziv", OleDb.OleDbType.VarChar, 50)
-        par_Naziv.Value = Me.pKonstrukcija.Item("Naziv")
-        par_idTipKonstrukcije = cmd.Parameters.Add("idTipKonstrukcije", OleDb.OleDbType.Integer)
-        par_idTipKonstrukcije.Value = Me.pKonstrukcija.Item("idTipKonstrukcije")
-        par_idCona = cmd.Parameters.Add("idCona", OleDb.OleDbType.Integer)
-        par_idCona.Value = Me.pCona.Id
-        par_idProjekt = cmd.Parameters.Add("idProjekt", OleDb.OleDbType.Integer)
-        par_idProjekt.Value = Me.pProjekt.Id
-
-        Try
-
-            pId = cmd.ExecuteScalar
-
-        Catch ex As Exception
-
-            Throw New Exception("<Pridobi ID konstrukcije tla>" + vbLf + ex.Message)
-
-        End Try
-
-        Return True
-
-    End Function
-
     Private Sub AzurirajKonstrukcijo()
 
         Dim sql As String
