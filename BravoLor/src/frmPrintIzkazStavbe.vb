@@ -286,26 +286,26 @@ Public Class frmPrintIzkazStavbe
             Case 8
                 'datum in kraj izpisa
                 Using frmKrajPrint As New frmKrajPrint
-                frmKrajPrint.Kraj = izbraniProjekt("IzpisKraj")
-                frmKrajPrint.Datum = izbraniProjekt("IzpisDatum")
-                If frmKrajPrint.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    izbraniProjekt("IzpisKraj") = frmKrajPrint.Kraj
-                    izbraniProjekt("IzpisDatum") = frmKrajPrint.Datum
-                    ' Field 115 also shows the date, so it is updated together with 505 and 506.
-                    ' Each field is skipped when the template does not contain it.
-                    Dim tf As TextField = txPrint.TextFields.GetItem(505)
-                    If Not tf Is Nothing Then
-                        tf.Text = frmKrajPrint.Kraj
+                    frmKrajPrint.Kraj = izbraniProjekt("IzpisKraj")
+                    frmKrajPrint.Datum = izbraniProjekt("IzpisDatum")
+                    If frmKrajPrint.ShowDialog = Windows.Forms.DialogResult.OK Then
+                        izbraniProjekt("IzpisKraj") = frmKrajPrint.Kraj
+                        izbraniProjekt("IzpisDatum") = frmKrajPrint.Datum
+                        ' Field 115 also shows the date, so it is updated together with 505 and 506.
+                        ' Each field is skipped when the template does not contain it.
+                        Dim tf As TextField = txPrint.TextFields.GetItem(505)
+                        If Not tf Is Nothing Then
+                            tf.Text = frmKrajPrint.Kraj
+                        End If
+                        tf = txPrint.TextFields.GetItem(506)
+                        If Not tf Is Nothing Then
+                            tf.Text = frmKrajPrint.Datum
+                        End If
+                        tf = txPrint.TextFields.GetItem(115)
+                        If Not tf Is Nothing Then
+                            tf.Text = frmKrajPrint.Datum
+                        End If
                     End If
-                    tf = txPrint.TextFields.GetItem(506)
-                    If Not tf Is Nothing Then
-                        tf.Text = frmKrajPrint.Datum
-                    End If
-                    tf = txPrint.TextFields.GetItem(115)
-                    If Not tf Is Nothing Then
-                        tf.Text = frmKrajPrint.Datum
-                    End If
-                End If
                 End Using
 
         End Select

@@ -680,21 +680,21 @@ Public Class frmPrintIzkaznica
         ' declaration.
         writer = New System.Xml.XmlTextWriter(xmlFileName, System.Text.Encoding.UTF8)
         Try
-        writer.WriteStartDocument(False)
-        writer.Formatting = System.Xml.Formatting.Indented
-        writer.Indentation = 2
+            writer.WriteStartDocument(False)
+            writer.Formatting = System.Xml.Formatting.Indented
+            writer.Indentation = 2
 
-        writer.WriteStartElement("reiXmlPrenos")
+            writer.WriteStartElement("reiXmlPrenos")
 
-        ExportProjektData() 'Naziv, SM ....
+            ExportProjektData() 'Naziv, SM ....
 
-        ExportEnergenti()
+            ExportEnergenti()
 
-        ExportREI()
+            ExportREI()
 
-        writer.WriteEndElement() 'End reiXmlPrenos
+            writer.WriteEndElement() 'End reiXmlPrenos
 
-        writer.WriteEndDocument()
+            writer.WriteEndDocument()
         Finally
             writer.Close()
         End Try
