@@ -42,6 +42,10 @@ Partial Public Class cCona
     End Sub
 
     Private Sub pickIzmenjava_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pickIzmenjava.Click
+        If Trim(txtNetoProstor.MyText) = "" Then
+            ' The net volume is required because the rate and the airflow are converted through it.
+            MsgBox(txtNetoProstor.ErrorMessage, MsgBoxStyle.Critical, "Napaka") : Exit Sub
+        End If
         Dim cc As CalcPrezrac = New CalcPrezrac
         cc.Location = IzracunjaPozicijoZaCalc(pickIzmenjava, cc.Width)
         ' Natural ventilation is edited as an exchange rate and mechanical ventilation as an
@@ -172,6 +176,9 @@ Partial Public Class cCona
     End Sub
 
     Private Sub pickIzmenjavaP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pickIzmenjavaP.Click
+        If Trim(txtNetoProstor.MyText) = "" Then
+            MsgBox(txtNetoProstor.ErrorMessage, MsgBoxStyle.Critical, "Napaka") : Exit Sub
+        End If
         Dim cc As CalcPrezrac = New CalcPrezrac
         cc.Location = IzracunjaPozicijoZaCalc(pickIzmenjavaP, cc.Width)
         If j("idPrezracevanje") = 1 Then

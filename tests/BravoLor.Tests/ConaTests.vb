@@ -237,6 +237,19 @@ Public Class ConaTests
             Assert.Equal(n * 250, CDbl(z("KolZrakaP")), 6)
             Assert.Equal(n * 250, CDbl(z("VcP")), 6)
             Assert.Equal(125.0, CDbl(z("KolZraka")))
+
+            ' the air change needs the net volume: with the box emptied, a message instead of the
+            ' calculator (confirmed, it would take the empty box as a number)
+            c.btnUredi.PerformClick()
+            c.txtNetoProstor.MyText = ""
+            Dim potrdi As Action(Of Form) = Sub(o)
+                                                If TypeOf o Is CalcPrezrac Then CType(o, CalcPrezrac).bntOK.PerformClick() Else Dialogi.Gumb("OK")(o)
+                                            End Sub
+            Using d As New Dialogi(potrdi, potrdi)
+                c.pickIzmenjava.PerformClick()
+                c.pickIzmenjavaP.PerformClick()
+                Assert.Equal({c.txtNetoProstor.ErrorMessage, c.txtNetoProstor.ErrorMessage}, d.Sporocila)
+            End Using
             f.Close()
         End Using
     End Sub
