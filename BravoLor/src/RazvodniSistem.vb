@@ -318,11 +318,12 @@ Public Class RazvodniSistem
 		For Each entry In pPovezaneCone
 			povezanaCona = entry.Value
 			' Volume-weighted mean. Example: 300 at 20 and 100 at 24 give 8400 / 400 = 21.
-			' With no linked zones this is 0 / 0, which gives NaN in Double arithmetic.
+			' With no linked volume there is nothing to weigh, and 0 is returned, as U does.
 			ret += povezanaCona("BrutoVolumen") * povezanaCona("NotranjaTemp")
 			pbVolumen += povezanaCona("BrutoVolumen")
 		Next
 
+		If pbVolumen = 0 Then Return 0
 		Return ret / pbVolumen
 	End Function
 

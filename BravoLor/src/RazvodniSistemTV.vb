@@ -233,7 +233,7 @@ Public Class RazvodniSistemTV
     ''' <summary>
     ''' From June through September the inside temperature is fixed at 22. In other months it is the
     ''' gross-volume-weighted mean of the linked zones. For example, 100 m3 at 20 and 300 m3 at 24
-    ''' give (2000 + 7200) / 400 = 23.
+    ''' give (2000 + 7200) / 400 = 23. With no linked volume there is nothing to weigh, and it is 0.
     ''' </summary>
     Public Function Ti(ByVal mesec As Integer) As Double
         If mesec >= 6 AndAlso mesec <= 9 Then
@@ -248,6 +248,7 @@ Public Class RazvodniSistemTV
             zmnozkiTempVol += povezanaCona("BrutoVolumen") * povezanaCona("NotranjaTemp")
             prostorniny += povezanaCona("BrutoVolumen")
         Next
+        If prostorniny = 0 Then Return 0
         Return zmnozkiTempVol / prostorniny
     End Function
 

@@ -131,6 +131,21 @@ Public Class SistemOgrevanjaTests
         Assert.True(slab.primarnaEnergijaLeto > dober.primarnaEnergijaLeto)
     End Sub
 
+    ' A distribution whose zones are taken off still has losses to count.
+    <Fact>
+    Public Sub DistributionWithoutZonesCountsItsLosses()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Dim s = Sistem(p, idCona, Kotel(0.9))
+        Dim r As New BravoLor.RazvodniSistem(s, CInt(s.RS().Rows(0)("idRS")))
+        r("idCona") = ""
+        r.Shrani()
+        Dim l As New BravoLor.SistemOgrevanja(p, s.Id)
+        l.AnalizirajSistem()
+        Assert.True(l.LetnaVr("Qh,d,l") > 0)
+        Assert.True(l.primarnaEnergijaLeto > 0)
+    End Sub
+
     ' Lesna biomasa in the generator's own control offers the wood-biomass boiler: picked
     ' and given 20 kW, it is stored with its type and the analysis counts its generation losses.
     <Fact>

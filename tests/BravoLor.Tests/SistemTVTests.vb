@@ -140,6 +140,25 @@ Public Class SistemTVTests
         Assert.True(a.LetnaVr("Qp") > qp)
     End Sub
 
+    ' A distribution saved with no zone still has losses to count in the heating months.
+    <Fact>
+    Public Sub DistributionWithoutZonesCountsItsLosses()
+        Dim p As Projekt = Nothing, idCona As Integer
+        Dim s = NovSistem(p, idCona)
+        NovKotel(s, "1")
+        Dim rs As New RazvodniSistemTV(s, True)
+        rs("naziv") = "R1"
+        rs("idLegaRazvoda") = 1
+        rs("lv") = 20
+        rs("topPrehHor") = 0.2
+        rs.Shrani()
+
+        Dim a As New SistemTV(p, s.Id)
+        a.AnalizirajSistem()
+        Assert.True(CDbl(a.AnalizaSistema.Rows.Find("Qw,d,l")(1)) > 0)
+        Assert.True(a.LetnaVr("Qp") > 0)
+    End Sub
+
     <Fact>
     Public Sub HeatPumpLeavesItsBackupShareToTheSecondGenerator()
         Dim p As Projekt = Nothing, idCona As Integer
