@@ -485,6 +485,7 @@ Partial Public Class cKonstrukcijaTla
         ' Deselecting gives RowSel -1, which AfterSelChange ignores, so cSloj and cInputSloj are
         ' not reloaded here.
         gridSloji.Select(-1, 1, True)
+        OmogociGumbeSlojev()
         PolniOsnovnePodatke()
         lblU.Text = formatU(cKonstrukcija.IzracunajU)
     End Sub

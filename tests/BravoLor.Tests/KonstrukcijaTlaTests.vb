@@ -85,6 +85,26 @@ Public Class KonstrukcijaTlaTests
         End Using
     End Sub
 
+    ' A deleted layer leaves no layer chosen: a click on where its fix button stood changes nothing.
+    <Fact>
+    Public Sub ADeletedLayerStaysDeleted()
+        Using f As Osnovni = Odpri("lblTla")
+            Dim t As cKonstrukcijaTla = f.pnlBody.Controls(0)
+            t.btnNov.ContextMenu.MenuItems(0).PerformClick()
+            t.txtPovrsina.MyText = "100" : t.txtObseg.MyText = "40" : t.txtDebelinaZidu.MyText = "30"
+            DodajSloj(t, "Gradbeni materiali", "Beton in malte", "Armirani beton", "20")
+            DodajSloj(t, "Toplotne izolacije", "Ekspandirani polistiren (EPS)", "EPS 15", "10")
+            t.btnPotrdi.PerformClick()
+            t.btnUredi.PerformClick()
+            t.gridSloji.Select(1, 1)
+            t.btnBrisiSloj.PerformClick()
+            t.txtDebelina.MyText = "12"
+            t.btnPopraviSloj.PerformClick()
+            t.btnPotrdi.PerformClick()
+            Assert.Equal("EPS 15", Imena(New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, t.cKonstrukcija.Id)))
+        End Using
+    End Sub
+
     ' Two ground floors of one name each keep their own layers.
     <Fact>
     Public Sub GroundFloorsOfOneNameKeepTheirOwnLayers()
