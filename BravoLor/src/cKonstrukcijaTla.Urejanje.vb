@@ -458,7 +458,7 @@ Partial Public Class cKonstrukcijaTla
         PolniPodatkeSloja()
 
         cInputSloj.KopirajPodatke(cSloj)
-        cSloj.Status = Sloj.eStatus.Popravljen
+        If cSloj.Status <> Sloj.eStatus.Shranjen Then cSloj.Status = Sloj.eStatus.Popravljen
 
         cKonstrukcija.DodajSloj(cSloj)
         cKonstrukcija.Sloji.AzurirajSloj(cSloj)

@@ -105,6 +105,29 @@ Public Class KonstrukcijaTlaTests
         End Using
     End Sub
 
+    ' A layer added and fixed before its save takes a later fix.
+    <Fact>
+    Public Sub ALayerFixedBeforeItsSaveTakesALaterFix()
+        Using f As Osnovni = Odpri("lblTla")
+            Dim t As cKonstrukcijaTla = f.pnlBody.Controls(0)
+            t.btnNov.ContextMenu.MenuItems(0).PerformClick()
+            t.txtPovrsina.MyText = "100" : t.txtObseg.MyText = "40" : t.txtDebelinaZidu.MyText = "30"
+            DodajSloj(t, "Gradbeni materiali", "Beton in malte", "Armirani beton", "20")
+            t.btnPotrdi.PerformClick()
+            t.btnUredi.PerformClick()
+            DodajSloj(t, "Gradbeni materiali", "Beton in malte", "Apnenocementna malta", "2")
+            t.txtDebelina.MyText = "3"
+            t.btnPopraviSloj.PerformClick()
+            t.btnPotrdi.PerformClick()
+            t.btnUredi.PerformClick()
+            t.gridSloji.Select(2, 1)
+            t.txtDebelina.MyText = "4"
+            t.btnPopraviSloj.PerformClick()
+            t.btnPotrdi.PerformClick()
+            Assert.Equal(4.0, CDbl(New KonstrukcijaTla(skupni.izbraniProjekt, skupni.izbranaCona, t.cKonstrukcija.Id).Sloji.DefaultView(1)("Debelina")))
+        End Using
+    End Sub
+
     ' Two ground floors of one name each keep their own layers.
     <Fact>
     Public Sub GroundFloorsOfOneNameKeepTheirOwnLayers()
