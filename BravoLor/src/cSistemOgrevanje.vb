@@ -1162,16 +1162,16 @@ Public Class cSistemOgrevanje
                                 Else
                                     ' Once full coverage is reached early, the heaters after this
                                     ' one are taken out of arr and lO4 and deleted.
-                                    If k = 1 Then
+                                    If k = lO4.Count - 2 Then
                                         ko2 = lO4.Item(k + 1)
                                         ko2.Pridobi()
                                         arr.Remove(ko2)
                                         lO4.Remove(ko2)
                                         ko2.Brisi()
                                     Else
-                                        ' For the first heater the entry at k+2 is removed first,
-                                        ' so index k+1 still points at the second heater when that
-                                        ' one is removed.
+                                        ' With two heaters after this one, the entry at k+2 is
+                                        ' removed first, so index k+1 still points at the second
+                                        ' heater when that one is removed.
                                         ko3 = lO4.Item(k + 2)
                                         ko3.Pridobi()
                                         arr.Remove(ko3)

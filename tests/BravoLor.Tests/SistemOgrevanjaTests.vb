@@ -306,4 +306,63 @@ Public Class SistemOgrevanjaTests
         Assert.Equal(1, s.RSVse().Rows.Count)
     End Sub
 
+    ' A zone over 4 m high gets an upper heater: 50 % adds a second one with the other 50 %;
+    ' back on the first, 100 % removes the second and the wizard ends.
+    <Fact>
+    Public Sub WizardDropsTheSecondUpperHeaterWhenTheFirstIsSetBackToFullCoverage()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Dim c0 As New BravoLor.Cona(p, idCona)
+        c0("Visina") = 6
+        c0.Shrani()
+        Dim ogrevala As Integer = 0, sporocilo As String = Nothing
+        Using f As New Form, c As New BravoLor.cSistemOgrevanje
+            f.Controls.Add(c)
+            f.Show()
+            c.PrikaziSisteme()
+            Dim videni As New List(Of Form)
+            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick,
+                Sub()
+                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg1)().ToList()
+                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = 102).PerformClick()
+                        w.btnNaprej.PerformClick()
+                    Next
+                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg2)().Where(Function(x) Not videni.Contains(x)).ToList()
+                        videni.Add(w)
+                        If w.InputType = 0 Then w.cSistem("idCona") = CStr(idCona)
+                        If w.InputType = 4 Then
+                            ogrevala += 1
+                            Dim o = w.pnlVsebina.Controls.OfType(Of BravoLor.cOgrevalaOnly)().Single()
+                            ' the first heater 50, the second: back, the first again 100
+                            If ogrevala = 2 Then
+                                w.btnNazaj.PerformClick()
+                                Continue For
+                            End If
+                            o.txtPokritjeEnergije.MyText = If(ogrevala = 1, "50", "100")
+                        End If
+                        w.btnNaprej.PerformClick()
+                    Next
+                    For Each o In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f AndAlso x.Modal AndAlso Not TypeOf x Is BravoLor.wizOg1 AndAlso Not TypeOf x Is BravoLor.wizOg2).ToList()
+                        sporocilo = o.Text
+                        o.Close()
+                    Next
+                End Sub
+            t.Start()
+            Try
+                c.mnuWizard.PerformClick()
+            Finally
+                t.Stop()
+            End Try
+        End Using
+        Assert.Null(sporocilo)
+        Assert.Equal(3, ogrevala)
+        Dim sistemi As New BravoLor.SistemiOgrevanja(p)
+        sistemi.Pridobi()
+        Dim s As New BravoLor.SistemOgrevanja(p, CInt(sistemi.Rows(0)("idSistem")))
+        Assert.Equal(1, s.Ogrevala().Rows.Count)
+        Dim o1 As New BravoLor.Ogrevalo(s, CInt(s.Ogrevala().Rows(0)(0)))
+        Assert.Equal(100.0, CDbl(o1("pokritjeEnergije")))
+    End Sub
+
 End Class
