@@ -33,17 +33,17 @@ Public Class cSistemOnly
             Return False
         End If
 
-        cSistem("Naziv") = txtNaziv.MyText
-        cSistem("StGen") = CDbl(txtSteviloGen.MyText)
-        cSistem("TempTV") = CDbl(txtTempTV.MyText)
-        cSistem("TempHV") = CDbl(txtTempHV.MyText)
-        ' Vezava 0 means parallel and 1 means series, matching the radio Tags. Prioriteta 1 means
-        ' with priority.
-        cSistem("Vezava") = IIf(rbVzporedno.Checked, 0, 1)
-        cSistem("Prioriteta") = IIf(rbPrioritetaDa.Checked, 1, 0)
-
-
         Try
+            cSistem("Naziv") = txtNaziv.MyText
+            cSistem("StGen") = CDbl(txtSteviloGen.MyText)
+            cSistem("TempTV") = CDbl(txtTempTV.MyText)
+            cSistem("TempHV") = CDbl(txtTempHV.MyText)
+            ' Vezava 0 means parallel and 1 means series, matching the radio Tags. Prioriteta 1 means
+            ' with priority.
+            cSistem("Vezava") = IIf(rbVzporedno.Checked, 0, 1)
+            cSistem("Prioriteta") = IIf(rbPrioritetaDa.Checked, 1, 0)
+
+
             ' On failure the message is shown and False is returned. The values already written to
             ' cSistem stay there.
             cSistem.Shrani()

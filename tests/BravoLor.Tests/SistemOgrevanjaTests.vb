@@ -365,4 +365,29 @@ Public Class SistemOgrevanjaTests
         Assert.Equal(100.0, CDbl(o1("pokritjeEnergije")))
     End Sub
 
+    ' The system's own panel (the wizard's first screen): a cold-water temperature left empty
+    ' is answered with a message and False, so the wizard stays on the step, and nothing is stored.
+    <Fact>
+    Public Sub SystemPanelRefusesAnEmptyTemperatureWithAMessage()
+        Dim idCona As Integer
+        Dim p = Projekt(idCona)
+        Using f As New Form, c As New BravoLor.cSistemOnly
+            c.cSistem = New BravoLor.SistemOgrevanja(p, True)
+            c.cSistem("Naziv") = "Sistem ogrevanja"
+            c.cSistem("idCona") = CStr(idCona)
+            c.cSistem("toplaVoda") = True
+            c.EditMode = True
+            f.Controls.Add(c)
+            f.Show()
+            c.txtTempHV.MyText = ""
+            Using d As New Dialogi(Dialogi.Gumb("OK"))
+                Assert.False(c.shrani())
+                Assert.Equal(1, d.Sporocila.Count)
+            End Using
+        End Using
+        Dim sistemi As New BravoLor.SistemiOgrevanja(p)
+        sistemi.Pridobi()
+        Assert.Equal(0, sistemi.Rows.Count)
+    End Sub
+
 End Class
