@@ -6,6 +6,10 @@ Public Class AnalizaKonstNotranje
     Inherits DataTable
     Private pCona As Cona
     Private pProjekt As Projekt
+    ''' <summary>
+    ''' Ids of the internal constructions, in row order.
+    ''' </summary>
+    Public TabelaIzpis As New ArrayList
 
 #Region " Properties "
     Public Property Projekt() As Projekt
@@ -74,6 +78,7 @@ Public Class AnalizaKonstNotranje
         param.Value = pCona.Id
         Dim newRow As DataRow
         Me.Clear()
+        TabelaIzpis = New ArrayList
 
         Try
             reader = ukaz.ExecuteReader()
@@ -92,6 +97,7 @@ Public Class AnalizaKonstNotranje
                     ' ustreza".
                     newRow("Ustreza") = IIf(reader.GetValue(6) = 1, "Ustreza", "Ne ustreza")
                     Me.Rows.Add(newRow)
+                    TabelaIzpis.Add(CInt(reader.GetValue(0)))
                 Loop
             End If
         Catch ex As Exception

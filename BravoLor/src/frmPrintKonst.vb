@@ -50,7 +50,7 @@ Public Class frmPrintKonst
         '''''''' NOTRANJE
 
         For i = 0 To parentC.tKonstNotranje.Rows.Count - 1
-            cona = New Konstrukcija(skupni.izbraniProjekt, skupni.izbranaCona, CInt(parentC.tKonstOvoj.TabelaIzpis(i)))
+            cona = New Konstrukcija(skupni.izbraniProjekt, skupni.izbranaCona, CInt(parentC.tKonstNotranje.TabelaIzpis(i)))
             Call PolniPoljaNaRTFTempKonst(cona)
             tmpRT.Save(data, TXTextControl.BinaryStreamType.RichTextFormat)
             txPrint.Selection.Load(data, TXTextControl.BinaryStreamType.RichTextFormat)

@@ -183,4 +183,25 @@ Public Class IzpisTests
         skupni.izbranaCona = Nothing
     End Sub
 
+    ''' <summary>The zone's constructions print with its internal ones, more of them than of the envelope.</summary>
+    <Fact>
+    Public Sub ConstructionsPrintTheInternalOnes()
+        Dim p = IzkazStavbeTests.NovProjekt(20)
+        Dim cone As New cone(p)
+        cone.PridobiSamoOgrevane()
+        skupni.izbranaCona = New Cona(p, CInt(cone.Rows(0)(0)))
+        For i = 1 To 3
+            Dim k As New Konstrukcija(p, skupni.izbranaCona, True)
+            k("Naziv") = "Notranja stena " & i
+            k("idTipKonstrukcije") = 5
+            k("Povrsina") = 10
+            k.Shrani()
+        Next
+        Dim a As New cAnalizaKonstrukcij()
+        a.NapolniAnalizo()
+        Dim f = Odpri(Of frmPrintKonst)(a, a.btnTiskaj)
+        VsebujeVse(Besedili(f.txPrint), "Konstrukcija 1", "Tla", "Notranja stena 1", "Notranja stena 2", "Notranja stena 3")
+        skupni.izbranaCona = Nothing
+    End Sub
+
 End Class
