@@ -132,7 +132,7 @@ Public Class frmPrintStavba
         AddData("Transmisijske izgube na enoto prostornine (preračunano Ve, bruto)", prn.getProperty(AnalizaStavba.ePropertyType.TransmisijskeIzgube), prn.getProperty(AnalizaStavba.ePropertyType.TransmisijskeIzgubeDovoljeno), prn.getProperty(AnalizaStavba.ePropertyType.TransmisijskeIzgubeUstreza))
         AddData("Ventilacijske izgube na enoto prostornine (preračunano Ve, bruto)", prn.getProperty(AnalizaStavba.ePropertyType.PrezracevalneIzgube), prn.getProperty(AnalizaStavba.ePropertyType.PrezracevalneIzgubeDovoljeno), prn.getProperty(AnalizaStavba.ePropertyType.PrezracevalneIzgubeUstreza))
         AddData("Specifična toplotna obremenitev", prn.getProperty(AnalizaStavba.ePropertyType.SkupneToplotneIzgube), prn.getProperty(AnalizaStavba.ePropertyType.SkupneToplotneIzgubeDovoljeno), prn.getProperty(AnalizaStavba.ePropertyType.SkupneToplotneIzgubeUstreza))
-        AddData("Specifična hladilna obremenitev", prn.getProperty(AnalizaStavba.ePropertyType.ToplotnaObremenitevVolumen), prn.getProperty(AnalizaStavba.ePropertyType.ToplotnaObremenitevDovoljeno), prn.getProperty(AnalizaStavba.ePropertyType.ToplotnaObremenitevUstreza))
+        AddData("Specifična hladilna obremenitev", prn.getProperty(AnalizaStavba.ePropertyType.HladilnaObremenitevVolumen), prn.getProperty(AnalizaStavba.ePropertyType.HladilnaObremenitevDovoljeno), prn.getProperty(AnalizaStavba.ePropertyType.HladilnaObremenitevUstreza))
         FinalizeTable()
 
     End Sub

@@ -204,4 +204,23 @@ Public Class IzpisTests
         skupni.izbranaCona = Nothing
     End Sub
 
+    ''' <summary>Under the 2002 rules the building's report gives the specific cooling load its own figures.</summary>
+    <Fact>
+    Public Sub BuildingAnalysisUnder2002PrintsTheCoolingLoad()
+        Dim p = IzkazStavbeTests.NovProjekt(20)
+        p("Pravilnik") = skupni.PravilnikEnum.Pravilnik2002
+        p.Shrani()
+        Dim stavba As New cAnalizaStavba()
+        stavba.NapolniAnalizo()
+        Dim s = Odpri(Of frmPrintStavba)(stavba, stavba.btnIzpis)
+        Dim analiza As New AnalizaStavba(p)
+        analiza.NastaviPravilnik()
+        analiza.pridobi()
+        Dim tabela = s.txPrint.Tables.GetItem(103)
+        Assert.Equal("Specifična hladilna obremenitev", tabela.Cells.GetItem(5, 1).Text)
+        Assert.Equal(analiza.getProperty(AnalizaStavba.ePropertyType.HladilnaObremenitevVolumen), tabela.Cells.GetItem(5, 2).Text)
+        Assert.Equal(analiza.getProperty(AnalizaStavba.ePropertyType.HladilnaObremenitevDovoljeno), tabela.Cells.GetItem(5, 3).Text)
+        Assert.Equal(analiza.getProperty(AnalizaStavba.ePropertyType.HladilnaObremenitevUstreza), tabela.Cells.GetItem(5, 4).Text)
+    End Sub
+
 End Class
