@@ -155,32 +155,16 @@ Public Class SeznamiMrezeTests
     Public Sub WizardBoilerTakesTheEfficiencyTypedWithReturn()
         Dim idCona As Integer
         Dim p = SistemOgrevanjaTests.Projekt(idCona)
-        Using f As New Form, c As New BravoLor.cSistemOgrevanje
-            f.Controls.Add(c)
-            f.Show()
-            c.PrikaziSisteme()
-            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler t.Tick,
-                Sub()
-                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg1)().ToList()
-                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = 101).PerformClick()
-                        w.btnNaprej.PerformClick()
-                    Next
-                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg2)().ToList()
-                        If w.InputType = 0 Then w.cSistem("idCona") = CStr(idCona)
-                        If w.InputType = 1 Then
-                            Dim g As C1.Win.C1FlexGrid.C1FlexGrid = w.Controls.Find("gridInput", True).Single()
-                            g.StartEditing(3, 2)
-                            g.EditingControl.Text = "0,92"
-                            g.EditingControl.PreProcessMessage(Message.Create(g.EditingControl.Handle, &H100, New IntPtr(CInt(Keys.Enter)), IntPtr.Zero))
-                        End If
-                        w.btnNaprej.PerformClick()
-                    Next
-                End Sub
-            t.Start()
-            c.mnuWizard.PerformClick()
-            t.Stop()
-        End Using
+        Assert.Null(SistemOgrevanjaTests.Carovnik(idCona, 101,
+            Sub(w)
+                If w.InputType = 1 Then
+                    Dim g As C1.Win.C1FlexGrid.C1FlexGrid = w.Controls.Find("gridInput", True).Single()
+                    g.StartEditing(3, 2)
+                    g.EditingControl.Text = "0,92"
+                    g.EditingControl.PreProcessMessage(Message.Create(g.EditingControl.Handle, &H100, New IntPtr(CInt(Keys.Enter)), IntPtr.Zero))
+                End If
+                w.btnNaprej.PerformClick()
+            End Sub))
         Dim sistemi As New BravoLor.SistemiOgrevanja(p)
         sistemi.Pridobi()
         Dim s As New BravoLor.SistemOgrevanja(p, CInt(sistemi.Rows(0)("idSistem")))

@@ -22,6 +22,44 @@ Public Class SistemOgrevanjaTests
         Return p
     End Function
 
+    ''' <summary>
+    ''' Runs the heating wizard from the system control's menu as a user clicks through its modal
+    ''' screens (from a timer): the first takes the picture with TabIndex slika, the system screen the
+    ''' zone, and each screen goes to korak, which clicks Naprej or Nazaj. A message box would wait
+    ''' for a user: it is closed, and its title returned (Nothing if none came up).
+    ''' </summary>
+    Friend Shared Function Carovnik(idCona As Integer, slika As Integer, korak As Action(Of BravoLor.wizOg2)) As String
+        Dim sporocilo As String = Nothing
+        Using f As New Form, c As New BravoLor.cSistemOgrevanje
+            f.Controls.Add(c)
+            f.Show()
+            c.PrikaziSisteme()
+            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick,
+                Sub()
+                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg1)().ToList()
+                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = slika).PerformClick()
+                        w.btnNaprej.PerformClick()
+                    Next
+                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg2)().ToList()
+                        If w.InputType = 0 Then w.cSistem("idCona") = CStr(idCona)
+                        korak(w)
+                    Next
+                    For Each o In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f AndAlso x.Modal AndAlso Not TypeOf x Is BravoLor.wizOg1 AndAlso Not TypeOf x Is BravoLor.wizOg2).ToList()
+                        sporocilo = o.Text
+                        o.Close()
+                    Next
+                End Sub
+            t.Start()
+            Try
+                c.mnuWizard.PerformClick()
+            Finally
+                t.Stop()
+            End Try
+        End Using
+        Return sporocilo
+    End Function
+
     ''' <summary>A system with one generator (set by nastavi), a distribution and 55/45 radiators.</summary>
     Friend Shared Function Sistem(p As BravoLor.Projekt, idCona As Integer, nastavi As Action(Of BravoLor.GeneratorToplote)) As BravoLor.SistemOgrevanja
         Dim s As New BravoLor.SistemOgrevanja(p, True)
@@ -261,39 +299,17 @@ Public Class SistemOgrevanjaTests
     Public Sub WizardBuildsTheSystemOfTheChosenTypeWithItsKindAndBoilerTables()
         Dim idCona As Integer
         Dim p = Projekt(idCona)
-        Dim vrsta As String = Nothing, tabela13 As Integer = -1, sporocilo As String = Nothing
-        Using f As New Form, c As New BravoLor.cSistemOgrevanje
-            f.Controls.Add(c)
-            f.Show()
-            c.PrikaziSisteme()
-            ' the wizard's dialogs are modal: the user's clicks come from a timer
-            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler t.Tick,
-                Sub()
-                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg1)().ToList()
-                        ' gas condensing boiler with floor heating
-                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = 102).PerformClick()
-                        w.btnNaprej.PerformClick()
-                    Next
-                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg2)().ToList()
-                        If w.InputType = 0 Then
-                            vrsta = CStr(w.cSistem("Vrsta"))
-                            w.cSistem("idCona") = CStr(idCona)
-                        ElseIf w.InputType = 1 Then
-                            tabela13 = CInt(w.cGT("idTabela13"))
-                        End If
-                        w.btnNaprej.PerformClick()
-                    Next
-                    ' a message box would wait for a user: note it and close it
-                    For Each o In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f AndAlso x.Modal AndAlso Not TypeOf x Is BravoLor.wizOg1 AndAlso Not TypeOf x Is BravoLor.wizOg2).ToList()
-                        sporocilo = o.Text
-                        o.Close()
-                    Next
-                End Sub
-            t.Start()
-            c.mnuWizard.PerformClick()
-            t.Stop()
-        End Using
+        Dim vrsta As String = Nothing, tabela13 As Integer = -1
+        ' gas condensing boiler with floor heating
+        Dim sporocilo = Carovnik(idCona, 102,
+            Sub(w)
+                If w.InputType = 0 Then
+                    vrsta = CStr(w.cSistem("Vrsta"))
+                ElseIf w.InputType = 1 Then
+                    tabela13 = CInt(w.cGT("idTabela13"))
+                End If
+                w.btnNaprej.PerformClick()
+            End Sub)
         Assert.Null(sporocilo)
         ' the kind's name and the boiler's efficiency tables are there on the wizard's screens
         Assert.Equal("Ploskovno ogrevanje", vrsta)
@@ -315,46 +331,24 @@ Public Class SistemOgrevanjaTests
         Dim c0 As New BravoLor.Cona(p, idCona)
         c0("Visina") = 6
         c0.Shrani()
-        Dim ogrevala As Integer = 0, sporocilo As String = Nothing
-        Using f As New Form, c As New BravoLor.cSistemOgrevanje
-            f.Controls.Add(c)
-            f.Show()
-            c.PrikaziSisteme()
-            Dim videni As New List(Of Form)
-            Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler t.Tick,
-                Sub()
-                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg1)().ToList()
-                        w.pnlSelectImages.Controls.OfType(Of Button)().Single(Function(b) b.TabIndex = 102).PerformClick()
-                        w.btnNaprej.PerformClick()
-                    Next
-                    For Each w In Application.OpenForms.OfType(Of BravoLor.wizOg2)().Where(Function(x) Not videni.Contains(x)).ToList()
-                        videni.Add(w)
-                        If w.InputType = 0 Then w.cSistem("idCona") = CStr(idCona)
-                        If w.InputType = 4 Then
-                            ogrevala += 1
-                            Dim o = w.pnlVsebina.Controls.OfType(Of BravoLor.cOgrevalaOnly)().Single()
-                            ' the first heater 50, the second: back, the first again 100
-                            If ogrevala = 2 Then
-                                w.btnNazaj.PerformClick()
-                                Continue For
-                            End If
-                            o.txtPokritjeEnergije.MyText = If(ogrevala = 1, "50", "100")
-                        End If
-                        w.btnNaprej.PerformClick()
-                    Next
-                    For Each o In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f AndAlso x.Modal AndAlso Not TypeOf x Is BravoLor.wizOg1 AndAlso Not TypeOf x Is BravoLor.wizOg2).ToList()
-                        sporocilo = o.Text
-                        o.Close()
-                    Next
-                End Sub
-            t.Start()
-            Try
-                c.mnuWizard.PerformClick()
-            Finally
-                t.Stop()
-            End Try
-        End Using
+        Dim ogrevala As Integer = 0
+        Dim videni As New List(Of Form)
+        Dim sporocilo = Carovnik(idCona, 102,
+            Sub(w)
+                If videni.Contains(w) Then Exit Sub
+                videni.Add(w)
+                If w.InputType = 4 Then
+                    ogrevala += 1
+                    Dim o = w.pnlVsebina.Controls.OfType(Of BravoLor.cOgrevalaOnly)().Single()
+                    ' the first heater 50, the second: back, the first again 100
+                    If ogrevala = 2 Then
+                        w.btnNazaj.PerformClick()
+                        Exit Sub
+                    End If
+                    o.txtPokritjeEnergije.MyText = If(ogrevala = 1, "50", "100")
+                End If
+                w.btnNaprej.PerformClick()
+            End Sub)
         Assert.Null(sporocilo)
         Assert.Equal(3, ogrevala)
         Dim sistemi As New BravoLor.SistemiOgrevanja(p)
